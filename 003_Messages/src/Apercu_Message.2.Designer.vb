@@ -1,0 +1,51 @@
+Partial Class Apercu_Message
+    Inherits DevExpress.XtraEditors.XtraUserControl
+
+    Private WithEvents lblaffaire As DevExpress.XtraEditors.LabelControl
+    Private WithEvents bte_Affaire As DevExpress.XtraEditors.ButtonEdit
+    Private WithEvents bte_Contact As DevExpress.XtraEditors.ButtonEdit
+    Private WithEvents lblcontact As DevExpress.XtraEditors.LabelControl
+    Private WithEvents ListViewExPj As DevComponents.DotNetBar.Controls.ListViewEx
+    Private WithEvents lcTitle As DevExpress.XtraEditors.LabelControl
+    Private WithEvents RichEditControl_Message As DevExpress.XtraRichEdit.RichEditControl
+    Private WithEvents btn_AfficherImages As DevExpress.XtraEditors.SimpleButton
+    Private WithEvents BarManager As DevExpress.XtraBars.BarManager
+    Private WithEvents barDockControlTop As DevExpress.XtraBars.BarDockControl
+    Private WithEvents barDockControlBottom As DevExpress.XtraBars.BarDockControl
+    Private WithEvents barDockControlLeft As DevExpress.XtraBars.BarDockControl
+    Private WithEvents barDockControlRight As DevExpress.XtraBars.BarDockControl
+    Private WithEvents btn_PJ_Selectiontout As DevExpress.XtraBars.BarButtonItem
+    Private WithEvents btn_PJ_Copier As DevExpress.XtraBars.BarButtonItem
+    Private WithEvents btn_PJ_EnregistrerSous As DevExpress.XtraBars.BarButtonItem
+    Private WithEvents ImageList As System.Windows.Forms.ImageList
+    Private WithEvents PopupMenuPj As DevExpress.XtraBars.PopupMenu
+    Private WithEvents pan_AffaireContact As DevExpress.XtraEditors.PanelControl
+    Private WithEvents pan_Destinataires As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents LayoutControl1 As DevExpress.XtraLayout.LayoutControl
+    Private WithEvents LayoutControlGroup1 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents LayoutControlItem1 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem2 As DevExpress.XtraLayout.LayoutControlItem
+    Private WithEvents btn_PJ_Ouvrir As DevExpress.XtraBars.BarButtonItem
+    Private WithEvents pan_OUVERTURE_Cci As DevExpress.XtraEditors.PanelControl
+    Private WithEvents MemoEdit_Cci As DevExpress.XtraEditors.MemoEdit
+    Private WithEvents lbl_Cci As DevExpress.XtraEditors.LabelControl
+    Private WithEvents pan_OUVERTURE_Cc As DevExpress.XtraEditors.PanelControl
+    Private WithEvents MemoEdit_Cc As DevExpress.XtraEditors.MemoEdit
+    Private WithEvents lbl_Cc As DevExpress.XtraEditors.LabelControl
+    Private WithEvents pan_OUVERTURE_A As DevExpress.XtraEditors.PanelControl
+    Private WithEvents MemoEdit_A As DevExpress.XtraEditors.MemoEdit
+    Private WithEvents lbl_A As DevExpress.XtraEditors.LabelControl
+    Private WithEvents pan_OUVERTURE_De As DevExpress.XtraEditors.PanelControl
+    Private WithEvents Be_De As DevExpress.XtraEditors.ButtonEdit
+    Private WithEvents lbl_De As DevExpress.XtraEditors.LabelControl
+    Private WithEvents pan_OUVERTURE_Date As DevExpress.XtraEditors.PanelControl
+    Private WithEvents lblTitreDate As DevExpress.XtraEditors.LabelControl
+    Private WithEvents lblDate As DevExpress.XtraEditors.LabelControl
+    Private WithEvents Pan_Message As DevExpress.XtraEditors.PanelControl
+    Private WithEvents chk_Message As DevExpress.XtraEditors.CheckButton
+    Private WithEvents pan_PJs As DevExpress.XtraEditors.PanelControl
+    Private WithEvents Apercu_Fichier As Apercu_Fichier
+    Private WithEvents lbl_DateReponse As DevExpress.XtraEditors.LabelControl
+    Private WithEvents BarCalendrier As DevExpress.XtraBars.Bar
+    Private WithEvents btn_Calendrier_Accepter As DevExpress.XtraBars.BarButtonItem
+End Class
