@@ -67,7 +67,7 @@ Public Class Principal
         ' The same password is used for the domain account, for every service account and for the
         ' sa login (SAPWD), including on a workstation setup.
         Dim Str_UtilisateurAD As String = My.Settings.SQLSERVER_Utilisateur
-        Dim Str_PasswordAD As String = My.Settings.SQLQSERVER_Password
+        Dim Str_PasswordAD As String = My.Settings.SQLSERVER_Password
 
         'Creation de l'utilisateur Service SQL dans l'AD (à partir du .NET 4.5 il y a un controle lors de la creation d'un compte local avec un mot de passe trop complexe)
         'Le cas mot de passe trop complexe est dans le but d'avoir une autre erreur et non creer un autre compte non voulu malgré l'erreur "User Already Exists"
@@ -596,11 +596,11 @@ Public Class Principal
                 Case tTypeInstallation.Install_32
                     'http://www.microsoft.com/en-us/download/details.aspx?id=43341
                     strFichier = "SQLEXPRADV_x86_FRA.exe"
-                    strURL = "https://download.microsoft.com/download/B/8/5/B856F507-1B8A-4A5F-BCBF-ABEE9C70CA84/ExpressAdv%2032BIT/SQLEXPRADV_x86_FRA.exe"
+                    strURL = My.Settings.URL_SQLEXPRADV_x86
                 Case tTypeInstallation.Install_64
                     'http://www.microsoft.com/en-us/download/details.aspx?id=43358
                     strFichier = "SQLEXPRADV_x64_FRA.exe"
-                    strURL = "https://download.microsoft.com/download/B/8/5/B856F507-1B8A-4A5F-BCBF-ABEE9C70CA84/ExpressAdv%2064BIT/SQLEXPRADV_x64_FRA.exe"
+                    strURL = My.Settings.URL_SQLEXPRADV_x64
             End Select
 
             Dim strPathFichier As String = System.IO.Path.Combine(Windows.Forms.Application.StartupPath, strFichier)
