@@ -15,7 +15,7 @@ namespace Tx4oleLib
 	[TypeLibType(TypeLibTypeFlags.FCanCreate | TypeLibTypeFlags.FLicensed | TypeLibTypeFlags.FControl)]
 	[ClassInterface(ClassInterfaceType.None)]
 	[ComImport]
-	public class TXTextControlClass : _DTX4OLE, TXTextControl, _DTX4OLEEvents_Event
+	public partial class TXTextControlClass : _DTX4OLE, TXTextControl, _DTX4OLEEvents_Event
 	{
 		/// <summary>
 		/// PreserveSig means a failing HRESULT is not converted to an exception here. A failed call

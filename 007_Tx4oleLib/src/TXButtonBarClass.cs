@@ -13,7 +13,7 @@ namespace Tx4oleLib
 	[Guid("B6A084E0-BF8F-101C-AED5-00608CF525A5")]
 	[TypeLibType(34)]
 	[ComImport]
-	public class TXButtonBarClass : _DTXBBAR, TXButtonBar, _DTXBBAREvents_Event
+	public partial class TXButtonBarClass : _DTXBBAR, TXButtonBar, _DTXBBAREvents_Event
 	{
 		/// <summary>
 		/// DispId -552 is the standard AboutBox dispatch id.

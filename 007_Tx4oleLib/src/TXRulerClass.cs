@@ -14,7 +14,7 @@ namespace Tx4oleLib
 	[ComImport]
 	[TypeLibType(34)]
 	[ComSourceInterfaces("Tx4oleLib._DTXRULEREvents\0\0")]
-	public class TXRulerClass : _DTXRULER, TXRuler, _DTXRULEREvents_Event
+	public partial class TXRulerClass : _DTXRULER, TXRuler, _DTXRULEREvents_Event
 	{
 		/// <summary>
 		/// DispId -552 is the standard AboutBox id shared by all three bar classes.

@@ -13,7 +13,7 @@ namespace Tx4oleLib
 	[TypeLibType(34)]
 	[ClassInterface(ClassInterfaceType.None)]
 	[ComImport]
-	public class TXStatusBarClass : _DTXSBAR, TXStatusBar, _DTXSBAREvents_Event
+	public partial class TXStatusBarClass : _DTXSBAR, TXStatusBar, _DTXSBAREvents_Event
 	{
 		/// <summary>
 		/// Calls go to the control itself through DispId -552.
