@@ -493,6 +493,7 @@ Partial Public Class Synchronisation_Contact
             End If
 
             _Contact.UserProperties("IdContactValnenia").Value = EcrireIdValnenia(CStr(_Contact.UserProperties("IdContactValnenia").Value), Mycontact.IdContact)
+            _Contact.Save()
 
             StrDernierLogContacts.Append("Création du contact [" & _Contact.FileAs & "] dans Valnenia." & vbCrLf)
             Return Mycontact.IdContact

@@ -225,6 +225,7 @@ Partial Public Class Synchronisation_Contact
                         synchroRow = synchroForEach
                     End If
                 Next
+                If synchroRow Is Nothing Then synchroRow = AjouterCompteDanstableGmail()
 
                 If synchroRow Is Nothing Then
                     DevExpress.XtraEditors.XtraMessageBox.Show("Compte Gmail non trouvé dans la table.", "Synchronisation Gmail", System.Windows.Forms.MessageBoxButtons.OK, MessageBoxIcon.Hand)
