@@ -163,7 +163,7 @@ Namespace DevExpress.Utils
         Inherits Component
         Implements ISupportInitialize
 
-        Private ReadOnly m_Images As New ImageList
+        Private ReadOnly m_Images As New ImageList With {.ColorDepth = ColorDepth.Depth32Bit}
 
         Public Sub New()
         End Sub
@@ -198,6 +198,8 @@ Namespace DevExpress.Utils
             Set(value As ImageCollectionStreamer)
                 m_Images.Images.Clear()
                 If value IsNot Nothing Then
+                    Dim first = value.Images.FirstOrDefault
+                    If first IsNot Nothing AndAlso first.Width <= 256 AndAlso first.Height <= 256 Then m_Images.ImageSize = first.Size
                     For Each img In value.Images
                         m_Images.Images.Add(img)
                     Next

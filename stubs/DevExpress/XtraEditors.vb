@@ -175,6 +175,11 @@ Namespace DevExpress.XtraEditors
             End Set
         End Property
 
+        Protected Overrides Sub OnTextChanged(e As EventArgs)
+            MyBase.OnTextChanged(e)
+            If MyBase.Image IsNot Nothing Then OnImageChanged(Me, e)
+        End Sub
+
         Private Sub OnImageChanged(sender As Object, e As EventArgs)
             MyBase.Image = ImageOptions.Image
             If MyBase.Image IsNot Nothing Then
@@ -664,7 +669,6 @@ Namespace DevExpress.XtraEditors
                     m_Updating = False
                 End Try
             End If
-            MyBase.Enabled = Not m_Properties.ReadOnly OrElse Not Created
             m_ReadOnly = m_Properties.ReadOnly
             AppearanceHelper.Apply(Me, m_Properties.Appearance)
         End Sub
@@ -679,6 +683,16 @@ Namespace DevExpress.XtraEditors
         Protected Overrides Sub OnKeyPress(e As KeyPressEventArgs)
             If m_ReadOnly Then e.Handled = True
             MyBase.OnKeyPress(e)
+        End Sub
+
+        Protected Overrides Sub OnKeyDown(e As KeyEventArgs)
+            If m_ReadOnly AndAlso (e.KeyCode = Keys.Up OrElse e.KeyCode = Keys.Down OrElse e.KeyCode = Keys.PageUp OrElse e.KeyCode = Keys.PageDown OrElse e.KeyCode = Keys.Delete) Then e.Handled = True
+            MyBase.OnKeyDown(e)
+        End Sub
+
+        Protected Overrides Sub OnMouseWheel(e As MouseEventArgs)
+            If m_ReadOnly AndAlso TypeOf e Is HandledMouseEventArgs Then DirectCast(e, HandledMouseEventArgs).Handled = True : Exit Sub
+            MyBase.OnMouseWheel(e)
         End Sub
 
         Private Function IndexOfValue(value As Object) As Integer

@@ -23,7 +23,6 @@ Namespace DevExpress.XtraGrid
         Private m_DataSource As Object
         Private m_DataMember As String = ""
         Private m_MainView As BaseView
-        Public Event DataSourceChanged2 As EventHandler
 
         Public Sub New()
             Display.Owner = Me
@@ -78,7 +77,6 @@ Namespace DevExpress.XtraGrid
             Set(value As Object)
                 m_DataSource = value
                 If m_MainView IsNot Nothing Then m_MainView.OnDataSourceChanged()
-                RaiseEvent DataSourceChanged2(Me, EventArgs.Empty)
             End Set
         End Property
 
@@ -117,7 +115,7 @@ Namespace DevExpress.XtraGrid
     End Class
 
     ''' <summary>The DataGridView inside a GridControl; it asks the view for every value (virtual mode).</summary>
-    Public Class GridDisplay
+    Partial Public Class GridDisplay
         Inherits DataGridView
 
         Friend Owner As GridControl
@@ -252,7 +250,7 @@ Namespace DevExpress.XtraGrid
 
         Protected Overrides Sub OnCellBeginEdit(e As DataGridViewCellCancelEventArgs)
             MyBase.OnCellBeginEdit(e)
-            If View IsNot Nothing AndAlso Not e.Cancel Then e.Cancel = Not View.RaiseShowingEditor()
+            If View IsNot Nothing AndAlso Not e.Cancel Then e.Cancel = Not View.CellEditable(e.RowIndex, e.ColumnIndex) OrElse Not View.RaiseShowingEditor()
         End Sub
     End Class
 End Namespace
@@ -1033,6 +1031,20 @@ Namespace DevExpress.XtraGrid.Views.Base
             RebuildDisplay()
         End Sub
 
+        ''' <summary>Gives the shown columns the positions 0, 1, 2... in their order; moved (if given) takes the place it asked for.</summary>
+        Friend Sub RenumberColumns(moved As GridColumn)
+            Dim shown = m_Columns.Where(Function(c) c.Visible AndAlso c IsNot moved).OrderBy(Function(c) c.RawVisibleIndex).ToList
+            If moved IsNot Nothing AndAlso moved.Visible Then shown.Insert(Math.Max(0, Math.Min(moved.RawVisibleIndex, shown.Count)), moved)
+            For i = 0 To shown.Count - 1
+                shown(i).SetRawVisibleIndex(i)
+            Next
+        End Sub
+
+        Public Overrides Sub EndInit()
+            If m_InInit = 1 Then RenumberColumns(Nothing)
+            MyBase.EndInit()
+        End Sub
+
         Friend Sub OnColumnChanged(column As GridColumn)
             If m_InInit = 0 Then RebuildDisplay()
         End Sub
@@ -1164,9 +1176,25 @@ Namespace DevExpress.XtraGrid.Views.Base
         End Sub
 
         ''' <summary>A cell edited by the user: the text (or tick) is turned into the field's type by the column's editor and stored.</summary>
+        ''' <summary>False when the cell's editor is read-only, or when CustomRowCellEdit gives it an editor that shows no value.</summary>
+        Friend Function CellEditable(rowIndex As Integer, columnIndex As Integer) As Boolean
+            Dim col = ColumnAt(columnIndex)
+            Dim gv = TryCast(Me, GridView)
+            If col Is Nothing OrElse gv Is Nothing OrElse Not IsValidRowHandle(rowIndex) Then Return True
+            Dim editor = gv.GetRowCellRepositoryItem(rowIndex, col)
+            If editor Is Nothing Then Return True
+            If editor.ReadOnly Then Return False
+            Dim be = TryCast(editor, RepositoryItemButtonEdit)
+            Return editor Is col.ColumnEdit OrElse be Is Nothing OrElse be.TextEditStyle = DevExpress.XtraEditors.Controls.TextEditStyles.Standard
+        End Function
+
         Friend Sub DisplayValuePushed(e As DataGridViewCellValueEventArgs)
             Dim col = ColumnAt(e.ColumnIndex)
             If col Is Nothing OrElse Not IsValidRowHandle(e.RowIndex) Then Exit Sub
+            If Not CellEditable(e.RowIndex, e.ColumnIndex) Then
+                RefreshRow(e.RowIndex)
+                Exit Sub
+            End If
             Dim t = GetColumnType(col)
             Dim value As Object
             Try
@@ -1466,7 +1494,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
             End If
             If editor IsNot col.ColumnEdit AndAlso TypeOf editor Is RepositoryItemButtonEdit AndAlso DirectCast(editor, RepositoryItemButtonEdit).TextEditStyle <> DevExpress.XtraEditors.Controls.TextEditStyles.Standard Then
                 ' Another editor that shows no value for this cell.
-                e.PaintBackground(e.CellBounds, (e.State And DataGridViewElementStates.Selected) <> 0)
+                PaintCellBackground(e)
                 e.Handled = True
                 Exit Sub
             End If
@@ -1474,11 +1502,19 @@ Namespace DevExpress.XtraGrid.Views.Grid
             If app.BackColor <> Color.Empty AndAlso app.BackColor.A > 0 Then e.CellStyle.BackColor = app.BackColor
             If app.FontSet IsNot Nothing Then e.CellStyle.Font = app.FontSet
             If args.DisplayText <> text AndAlso TypeOf Display.Columns(e.ColumnIndex) Is DataGridViewTextBoxColumn Then
-                e.PaintBackground(e.CellBounds, (e.State And DataGridViewElementStates.Selected) <> 0)
+                PaintCellBackground(e)
                 Dim fore = If((e.State And DataGridViewElementStates.Selected) <> 0, e.CellStyle.SelectionForeColor, e.CellStyle.ForeColor)
                 TextRenderer.DrawText(e.Graphics, args.DisplayText, e.CellStyle.Font, e.CellBounds, fore, TextFormatFlags.VerticalCenter Or TextFormatFlags.Left Or TextFormatFlags.EndEllipsis)
                 e.Handled = True
             End If
+        End Sub
+
+        Private Shared Sub PaintCellBackground(e As DataGridViewCellPaintingEventArgs)
+            Dim selected = (e.State And DataGridViewElementStates.Selected) <> 0
+            Using b As New SolidBrush(If(selected, e.CellStyle.SelectionBackColor, e.CellStyle.BackColor))
+                e.Graphics.FillRectangle(b, e.CellBounds)
+            End Using
+            e.Paint(e.CellBounds, DataGridViewPaintParts.Border)
         End Sub
 
         Friend Sub DisplayEmptyForeground(g As Graphics, bounds As Rectangle)

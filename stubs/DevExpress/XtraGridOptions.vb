@@ -218,11 +218,13 @@ Namespace DevExpress.XtraGrid.Columns
                 ElseIf Not value Then
                     m_VisibleIndex = -1
                 End If
+                If View IsNot Nothing AndAlso View.IsInitialized Then View.RenumberColumns(Nothing)
                 Changed()
             End Set
         End Property
 
-        ''' <summary>Position among the shown columns; a negative value hides the column.</summary>
+        ''' <summary>Position among the shown columns; a negative value hides the column. Once the view is
+        ''' initialized, the shown columns keep the positions 0, 1, 2... (the others move up or down).</summary>
         Public Property VisibleIndex As Integer
             Get
                 Return If(m_Visible, m_VisibleIndex, -1)
@@ -230,9 +232,14 @@ Namespace DevExpress.XtraGrid.Columns
             Set(value As Integer)
                 m_VisibleIndex = value
                 m_Visible = value >= 0
+                If View IsNot Nothing AndAlso View.IsInitialized Then View.RenumberColumns(Me)
                 Changed()
             End Set
         End Property
+
+        Friend Sub SetRawVisibleIndex(value As Integer)
+            m_VisibleIndex = value
+        End Sub
 
         Friend ReadOnly Property RawVisibleIndex As Integer
             Get

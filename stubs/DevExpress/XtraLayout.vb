@@ -13,7 +13,7 @@ Namespace DevExpress.XtraLayout.Utils
     End Enum
 
     ''' <summary>Inner spacing of a layout item or group.</summary>
-    Public Structure Padding
+    Partial Public Structure Padding
         Public Sub New(all As Integer)
             Me.New(all, all, all, all)
         End Sub

@@ -47,5 +47,21 @@ Namespace DevExpress.XtraRichEdit
         Public Sub CreateNewDocument()
             Clear()
         End Sub
+
+        ' Mono's RichTextBox sometimes fails to lay out a wrapped line of formatted text (ArgumentException
+        ' "Item has already been added"); the text is laid out again on the next paint, so the error is let go.
+        Protected Overrides Sub OnVisibleChanged(e As EventArgs)
+            Try
+                MyBase.OnVisibleChanged(e)
+            Catch ex As ArgumentException
+            End Try
+        End Sub
+
+        Protected Overrides Sub WndProc(ByRef m As Message)
+            Try
+                MyBase.WndProc(m)
+            Catch ex As ArgumentException
+            End Try
+        End Sub
     End Class
 End Namespace

@@ -451,6 +451,7 @@ Namespace DevExpress.XtraScheduler
             Dim l As AppointmentCollection = Items
             apt.Lier(mStorage, mSource)
             l.Add(apt)
+            mStorage.SignalerAjout(apt)
             Return l.Count - 1
         End Function
     End Class
@@ -464,7 +465,22 @@ Namespace DevExpress.XtraScheduler
         Public Function CreateAppointment(ByVal type As AppointmentType) As Appointment
             Return New Appointment(type) With {.Storage = Me}
         End Function
+        ''' <summary>Raised once appointments are added, so that the host saves their rows (and gets their keys) at once.</summary>
+        Public Event AppointmentsInserted As PersistentObjectsEventHandler
+        Friend Sub SignalerAjout(ByVal apt As Appointment)
+            RaiseEvent AppointmentsInserted(Me, New PersistentObjectsEventArgs(apt))
+        End Sub
     End Class
+
+    Public Class PersistentObjectsEventArgs
+        Inherits EventArgs
+        Public ReadOnly Property Objects As New List(Of Object)
+        Public Sub New(ByVal ParamArray objets() As Object)
+            Objects.AddRange(objets)
+        End Sub
+    End Class
+
+    Public Delegate Sub PersistentObjectsEventHandler(ByVal sender As Object, ByVal e As PersistentObjectsEventArgs)
 
     Partial Public Class SchedulerControl
         Inherits System.Windows.Forms.Control

@@ -72,8 +72,9 @@ Namespace DevExpress.XtraSplashScreen
             End Get
         End Property
 
+        ''' <summary>Shows the wait form (nothing happens if it is already shown).</summary>
         Public Sub ShowWaitForm()
-            If IsSplashFormVisible Then Throw New InvalidOperationException("Splash Form has already been opened.")
+            If IsSplashFormVisible Then Exit Sub
             Dim f = If(m_FormType Is Nothing, New WaitForm, DirectCast(Activator.CreateInstance(m_FormType), Form))
             Select Case SplashFormStartPosition
                 Case SplashFormStartPosition.Manual
@@ -94,8 +95,9 @@ Namespace DevExpress.XtraSplashScreen
             f.Refresh()
         End Sub
 
+        ''' <summary>Closes the wait form (nothing happens if none is shown).</summary>
         Public Sub CloseWaitForm()
-            If m_Form Is Nothing Then Throw New InvalidOperationException("Splash Form is not opened.")
+            If m_Form Is Nothing Then Exit Sub
             Dim f = m_Form
             m_Form = Nothing
             If Not f.IsDisposed Then
