@@ -75,6 +75,7 @@ Module Declaration
 
     Public Enum tSearch
         Aucun
+        NoSearch = Aucun
         Auto
         Manuel
 

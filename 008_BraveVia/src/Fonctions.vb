@@ -289,7 +289,7 @@ Module Fonctions
                 If g_UseProxy And myWebProxy IsNot Nothing Then
                     webClient.Proxy = myWebProxy
                 End If
-                Dim request As WebRequest = WebRequest.Create("http://www.majlogiciels.example/2015/scripts/Maj_Multidoc_Verification.php")
+                Dim request As WebRequest = WebRequest.Create(My.Settings.SiteMaJ & "/2015/scripts/Maj_Multidoc_Verification.php")
                 request.Credentials = CredentialCache.DefaultCredentials
                 request.Method = "POST"
                 Dim postData As String = "User=" + TraiterCaracteresSpeciauxURL(g_Login) + "&MotDePasse=" + TraiterCaracteresSpeciauxURL(g_MotDePasse)
@@ -734,9 +734,9 @@ CONTINUER_BOUCLE2:
                         Try
                             Dim urlAdr As String = ""
                             If Environment.Is64BitProcess Then
-                                urlAdr = "http://www.majlogiciels.example/2015/downloads/MaJ_Multidoc_12_x64.config"
+                                urlAdr = My.Settings.SiteMaJ & "/2015/downloads/MaJ_Multidoc_12_x64.config"
                             Else
-                                urlAdr = "http://www.majlogiciels.example/2015/downloads/MaJ_Multidoc_12_x86.config"
+                                urlAdr = My.Settings.SiteMaJ & "/2015/downloads/MaJ_Multidoc_12_x86.config"
                             End If
 
                             Stream = webClient.OpenRead(urlAdr)
@@ -745,13 +745,13 @@ CONTINUER_BOUCLE2:
                         End Try
                         'Aide Mutldoc
                         Try
-                            Stream = webClient.OpenRead("http://www.majlogiciels.example/2015/downloads/MaJ_Multidoc_Aide_12.config")
+                            Stream = webClient.OpenRead(My.Settings.SiteMaJ & "/2015/downloads/MaJ_Multidoc_Aide_12.config")
                             LectureConfig(MyListMaj, Stream, tLogiciel.AideMultidoc, Version_Appli_Actual)
                         Catch ex As Exception
                         End Try
                         Try
                             'BatiC
-                            Stream = webClient.OpenRead("http://www.majlogiciels.example/2015/downloads/MaJ_BatiC_12.config")
+                            Stream = webClient.OpenRead(My.Settings.SiteMaJ & "/2015/downloads/MaJ_BatiC_12.config")
                             LectureConfig(MyListMaj, Stream, tLogiciel.BatiC, Version_Appli_Actual)
                         Catch ex As Exception
 
@@ -761,9 +761,9 @@ CONTINUER_BOUCLE2:
                         Try
                             Dim urlAdr As String = ""
                             If Environment.Is64BitProcess Then
-                                urlAdr = "http://www.majlogiciels.example/2015/downloads/MaJ_ValneNia_5_x64.config"
+                                urlAdr = My.Settings.SiteMaJ & "/2015/downloads/MaJ_ValneNia_5_x64.config"
                             Else
-                                urlAdr = "http://www.majlogiciels.example/2015/downloads/MaJ_ValneNia_5_x86.config"
+                                urlAdr = My.Settings.SiteMaJ & "/2015/downloads/MaJ_ValneNia_5_x86.config"
                             End If
                             Stream = webClient.OpenRead(urlAdr)
                             LectureConfig(MyListMaj, Stream, g_TypeLogiciel, Version_Appli_Actual)
@@ -773,9 +773,9 @@ CONTINUER_BOUCLE2:
                     Case tLogiciel.BimEstim
                         Dim urlAdr As String = ""
                         If Environment.Is64BitProcess Then
-                            urlAdr = "http://www.majlogiciels.example/2015/downloads/MaJ_BimEstim_2_x64.config"
+                            urlAdr = My.Settings.SiteMaJ & "/2015/downloads/MaJ_BimEstim_2_x64.config"
                         Else
-                            urlAdr = "http://www.majlogiciels.example/2015/downloads/MaJ_BimEstim_2_x86.config"
+                            urlAdr = My.Settings.SiteMaJ & "/2015/downloads/MaJ_BimEstim_2_x86.config"
                         End If
                         Stream = webClient.OpenRead(urlAdr)
                         LectureConfig(MyListMaj, Stream, g_TypeLogiciel, Version_Appli_Actual)

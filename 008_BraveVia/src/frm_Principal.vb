@@ -1016,7 +1016,7 @@ Public Class frm_Principal
 
                     If oResult.Type_Appli = tLogiciel.AideMultidoc OrElse
                                               g_PasserInterrogationWeb Or oResult.FichierLocal OrElse
-                                              FichierWebExiste("http://www.editeur-logiciels.example/2015/downloads" & MyDossier & oResult.str_Fichier_Update) Then
+                                              FichierWebExiste(My.Settings.SiteEditeurLogiciels & "/2015/downloads" & MyDossier & oResult.str_Fichier_Update) Then
 
                         Dim NewLigne As DataRow = datatable.NewRow
 
@@ -1027,7 +1027,7 @@ Public Class frm_Principal
                         If oResult.FichierLocal Then
                             NewLigne("UrlFichier") = oResult.str_Fichier_Update
                         Else
-                            NewLigne("UrlFichier") = "http://www.editeur-logiciels.example/2015/downloads" & MyDossier & oResult.str_Fichier_Update
+                            NewLigne("UrlFichier") = My.Settings.SiteEditeurLogiciels & "/2015/downloads" & MyDossier & oResult.str_Fichier_Update
                         End If
 
                         NewLigne("Date") = oResult.Date_Update
@@ -1045,7 +1045,7 @@ Public Class frm_Principal
                             If g_PasserInterrogationWeb Then
                                 NewLigne("TailleLong") = 0
                             Else
-                                NewLigne("TailleLong") = GetTailleFichierWebenLong("http://www.editeur-logiciels.example/2015/downloads" & MyDossier & oResult.str_Fichier_Update)
+                                NewLigne("TailleLong") = GetTailleFichierWebenLong(My.Settings.SiteEditeurLogiciels & "/2015/downloads" & MyDossier & oResult.str_Fichier_Update)
                             End If
                             If CInt(NewLigne("TailleLong")) > 0 Then
                                 NewLigne("Taille") = TransformeTaille(NewLigne("TailleLong"))
@@ -1140,14 +1140,14 @@ Public Class frm_Principal
                             Dim myfichier As String = GridViewMAJ.GetRowCellValue(GridViewMAJ.FocusedRowHandle, "Fichier_Origine")
                             myfichier = Path.ChangeExtension(myfichier, "xml")
 
-                            WebBrowser_PatchNote.Url = New Uri("http://www.editeur-logiciels.example/2015/doc_logiciel/APropos/BatiC/" & myfichier, UriKind.Absolute)
+                            WebBrowser_PatchNote.Url = New Uri(My.Settings.SiteEditeurLogiciels & "/2015/doc_logiciel/APropos/BatiC/" & myfichier, UriKind.Absolute)
                         Case tLogiciel.MultiDoc
                             If GridViewMAJ.GetRowCellValue(GridViewMAJ.FocusedRowHandle, "Local") = True Then
                                 HyperLinkEdit1.Enabled = False
                                 WebBrowser_PatchNote.Url = New Uri("about:blank")
                             Else
                                 HyperLinkEdit1.Enabled = True
-                                WebBrowser_PatchNote.Url = New Uri("http://www.editeur-logiciels.example/2015/doc_logiciel/APropos/MultiDoc12/Historique.xml", UriKind.Absolute)
+                                WebBrowser_PatchNote.Url = New Uri(My.Settings.SiteEditeurLogiciels & "/2015/doc_logiciel/APropos/MultiDoc12/Historique.xml", UriKind.Absolute)
                             End If
                         Case tLogiciel.AideMultidoc
 
@@ -1156,10 +1156,10 @@ Public Class frm_Principal
 
                         Case tLogiciel.ValneNia, tLogiciel.Maintenance
                             HyperLinkEdit1.Enabled = True
-                            WebBrowser_PatchNote.Url = New Uri("http://www.editeur-logiciels.example/2015/doc_logiciel/APropos/ValneNia5/Historique.xml", UriKind.Absolute)
+                            WebBrowser_PatchNote.Url = New Uri(My.Settings.SiteEditeurLogiciels & "/2015/doc_logiciel/APropos/ValneNia5/Historique.xml", UriKind.Absolute)
                         Case tLogiciel.BimEstim
                             HyperLinkEdit1.Enabled = True
-                            WebBrowser_PatchNote.Url = New Uri("http://www.editeur-logiciels.example/2015/doc_logiciel/APropos/BimEstim2/Historique.xml", UriKind.Absolute)
+                            WebBrowser_PatchNote.Url = New Uri(My.Settings.SiteEditeurLogiciels & "/2015/doc_logiciel/APropos/BimEstim2/Historique.xml", UriKind.Absolute)
 
                     End Select
                 End If

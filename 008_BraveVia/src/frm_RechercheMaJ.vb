@@ -85,17 +85,17 @@ Public Class frm_RechercheMaJ
         ' bMultidoc is set only when exactly one update is listed, so with several updates the
         ' MultiDoc history link stays hidden.
         If bMultidoc = True Then
-          hle_PlusInformations.EditValue = "http://www.editeur.example/2015/doc_logiciel/APropos/MultiDoc12/Historique.xml"
-          hle_PlusInformations.Text = "http://www.editeur.example/2015/doc_logiciel/APropos/MultiDoc12/Historique.xml"
+          hle_PlusInformations.EditValue = My.Settings.SiteEditeur & "/2015/doc_logiciel/APropos/MultiDoc12/Historique.xml"
+          hle_PlusInformations.Text = My.Settings.SiteEditeur & "/2015/doc_logiciel/APropos/MultiDoc12/Historique.xml"
         Else
           hle_PlusInformations.Visible = False
         End If
       Case tLogiciel.ValneNia, tLogiciel.Maintenance
-        hle_PlusInformations.EditValue = "http://www.editeur.example/2015/doc_logiciel/APropos/ValneNia5/Historique.xml"
-        hle_PlusInformations.Text = "http://www.editeur.example/2015/doc_logiciel/APropos/ValneNia5/Historique.xml"
+        hle_PlusInformations.EditValue = My.Settings.SiteEditeur & "/2015/doc_logiciel/APropos/ValneNia5/Historique.xml"
+        hle_PlusInformations.Text = My.Settings.SiteEditeur & "/2015/doc_logiciel/APropos/ValneNia5/Historique.xml"
       Case tLogiciel.BimEstim
-        hle_PlusInformations.EditValue = "http://www.editeur.example/2015/doc_logiciel/APropos/BimEstim2/Historique.xml"
-        hle_PlusInformations.Text = "http://www.editeur.example/2015/doc_logiciel/APropos/BimEstim2/Historique.xml"
+        hle_PlusInformations.EditValue = My.Settings.SiteEditeur & "/2015/doc_logiciel/APropos/BimEstim2/Historique.xml"
+        hle_PlusInformations.Text = My.Settings.SiteEditeur & "/2015/doc_logiciel/APropos/BimEstim2/Historique.xml"
       Case Else
         hle_PlusInformations.Visible = False
 

@@ -388,7 +388,7 @@ Namespace AutoUpdate
 				'Init Numéro de version actuel du logiciel installé
 				m_str_NumeroVersionEnCours = NumVersionActuelle
 
-				m_str_AdresseFTP = "http://www.updates.example/2015/downloads"
+				m_str_AdresseFTP = My.Settings.SiteUpdates & "/2015/downloads"
 
 				Select Case TypeLogiciel
 					Case tLogiciel.BatiC
