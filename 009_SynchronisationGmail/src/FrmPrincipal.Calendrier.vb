@@ -1,8 +1,8 @@
 ' The caller's part of the calendar dialog: the Calendrier page gets a button, as the Contacts page,
 ' that opens Synchronisation_Calendrier on a SchedulerStorage bound to the ERP's RENDEZVOUS table
-' (RENDEZVOUSTableAdapter: FillBy the window, Fill, Update), with the options from the settings and
-' the appointment's author as its ERP description; the account's calendars are then listed on the
-' page (GetAllUserCalendars).
+' (RENDEZVOUSTableAdapter: FillBy the window, Fill, Update; a new appointment saved at once), with
+' the options from the settings and the appointment's author as its ERP description; the account's
+' calendars are then listed on the page (GetAllUserCalendars).
 Imports DevExpress.XtraScheduler
 
 Partial Class FrmPrincipal
@@ -14,7 +14,7 @@ Partial Class FrmPrincipal
 
     Private Sub FrmPrincipal_Load_Calendrier(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         BtnSynchroCalendrier = New DevExpress.XtraEditors.SimpleButton With {.Name = "BtnSynchroCalendrier", .Text = "Synchroniser le Calendrier", .Location = BtnSynchroContact.Location, .Size = BtnSynchroContact.Size}
-        lblAgendas = New DevExpress.XtraEditors.LabelControl With {.Name = "lblAgendas", .Location = New Point(10, 316), .AutoSizeMode = DevExpress.XtraEditors.LabelAutoSizeMode.None, .Size = New Size(380, 40), .Text = ""}
+        lblAgendas = New DevExpress.XtraEditors.LabelControl With {.Name = "lblAgendas", .Location = New Point(10, BtnSynchroContact.Bottom + 12), .AutoSizeMode = DevExpress.XtraEditors.LabelAutoSizeMode.None, .Size = New Size(380, 40), .Text = ""}
         XtraTabPageCalendrier.Controls.Add(BtnSynchroCalendrier)
         XtraTabPageCalendrier.Controls.Add(lblAgendas)
     End Sub
@@ -31,6 +31,9 @@ Partial Class FrmPrincipal
             storage.Appointments.CustomFieldMappings.Add(New AppointmentCustomFieldMapping(champ, champ))
         Next
         storage.Appointments.DataSource = Dst_RDV1.RENDEZVOUS
+        ' An appointment added by the sync is saved at once, so that its row holds the database's Id
+        ' when the dialog links it to its Gmail event.
+        AddHandler storage.AppointmentsInserted, Sub(o As Object, ev As PersistentObjectsEventArgs) RendezVousTableAdapter1.Update(ev.Objects.Cast(Of Appointment)().Select(Function(a) a.GetRow(storage)).ToArray())
         RendezVousTableAdapter1.Fill(Dst_RDV1.RENDEZVOUS)
         Using dialogue As New Synchronisation_Calendrier(storage, s.UtilisateurEnCours, SkinenCours)
             dialogue.ConnexionSql = s.Valnenia3ConnectionString

@@ -1482,10 +1482,10 @@ ProgressBarControl2:
             If Apt.CustomFields("DateModif") IsNot DBNull.Value Then
                 'Vérifier si la date de modif google est postérieure ou égale à valnenia 
                 Dim timediff As TimeSpan = CDate(Apt.CustomFields("DateModif")).Subtract(googleEntry.Updated)
-                ' timediff is the local DateModif minus the Gmail Updated time, and only its Days,
-                ' Minutes and Seconds parts are tested. For example, +20 s returns Valnenia, +2 s
-                ' or -3 min returns Gmail, and exactly +5 s returns Pareil.
-                If (timediff.Days > 0) Or (timediff.Minutes > 0) Or (timediff.Seconds > 5) Then
+                ' timediff is the local DateModif minus the Gmail Updated time. For example, +20 s
+                ' or +2 h returns Valnenia, +2 s or -3 min returns Gmail, and exactly +5 s returns
+                ' Pareil.
+                If (timediff.Days > 0) Or (timediff.Hours > 0) Or (timediff.Minutes > 0) Or (timediff.Seconds > 5) Then
                     Return TypeComparaisonRecent.Valnenia
                 ElseIf (timediff.Days < 0) Or (timediff.Minutes < 0) Or (timediff.Seconds < 5) Then
                     Return TypeComparaisonRecent.Gmail

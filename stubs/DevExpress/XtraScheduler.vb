@@ -2,7 +2,9 @@
 ' its mappings, its appointments (reminders, recurrence, custom fields), the scheduler control's update
 ' lock and the iCalendar export that the calendar sync calls. An appointment of a bound storage reads and
 ' writes its DataRow; the storage's RecurrenceInfo and ReminderInfo columns hold this stand-in's own
-' forms (an XML element of the recurrence's fields, the reminder's time before start).
+' forms (an XML element of the recurrence's fields, the reminder's time before start). The iCalendar
+' text is written here: the served Ical.Net can't be used on net48 (its netstandard2.0 build needs
+' Portable.System.DateTimeOnly, which is not served).
 Imports System.IO
 Imports System.Xml.Linq
 
