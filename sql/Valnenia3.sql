@@ -284,7 +284,8 @@ CREATE TABLE [dbo].[ACTIONS] (
     [CheminSousDossier] nvarchar(255),
     [PathFichier] varchar(255),
     [LiaisonCourrier] bit,
-    [IdMail] bigint
+    [IdMail] bigint,
+    [IsMail] bit
 );
 GO
 

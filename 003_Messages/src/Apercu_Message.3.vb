@@ -19,13 +19,6 @@ Imports DevExpress.Utils.Drawing
 Partial Public Class Apercu_Message
     Inherits DevExpress.XtraEditors.XtraUserControl
 
-    Private Const MessageTile As String = "<!DOCTYPE HTML PUBLIC ""-//W3C//DTD HTML 4.0 Transitional//EN""><html><body>" & _
-                                               "<style type=""text/css"">" & _
-                                               ".style1{font-size: x-small;font-family: ""Segoe UI"";}" & _
-                                               ".style2{font-family: ""Segoe UI"";color: #666666;}" & _
-                                               ".style3{font-family: ""Segoe UI"";}" & _
-                                               "</style>"
-
     Private WithEvents pan_Calendrier As DevExpress.XtraEditors.PanelControl
     Private WithEvents lbl_Calendrier As DevExpress.XtraEditors.LabelControl
 

@@ -292,7 +292,7 @@ Partial Public Class Arbre_Dossier
                       ' Cas du type de messagerie IMAP
                       ' ****************************************
                         Case cls_Utilisateur.TtypeMail.Imap
-                            Dim cnxImap As MyIMAP = m_Messages.ConnexionIMAP
+                            Dim cnxImap As Chilkat.Imap = m_Messages.ConnexionIMAP
                             Dim TreeNoeud As TreeListNode = Nothing
                             ' NoeudSelection, when set, takes priority over the focused node as
                             ' the parent of the new folder.
@@ -463,10 +463,10 @@ Partial Public Class Arbre_Dossier
         Try
             For Each noeudfils As TreeListNode In noeudpere.Nodes
 
-                ' The whole tag is lowercased before every occurrence of the old path is replaced,
-                ' so even the untouched segments end up lowercase. Old "archives/clients" and new
-                ' "projets/clients" turn "Archives/Clients/Old" into "projets/clients/old".
-                noeudfils.Tag = noeudfils.Tag.ToString.ToLower.Replace(AncienChemin.ToLower, NouveauChemin.ToLower)
+                ' Every occurrence of the old path, whatever its case, is replaced and the rest of
+                ' the tag keeps its case. Old "Archives/Clients" and new "Projets/Clients" turn
+                ' "Archives/Clients/Old" into "Projets/Clients/Old".
+                noeudfils.Tag = System.Text.RegularExpressions.Regex.Replace(noeudfils.Tag.ToString, System.Text.RegularExpressions.Regex.Escape(AncienChemin), NouveauChemin.Replace("$", "$$"), System.Text.RegularExpressions.RegexOptions.IgnoreCase)
                 ' Recurses so every descendant, not just direct children, gets the new path.
                 ChangerTagNoeud(noeudfils, AncienChemin, NouveauChemin)
             Next

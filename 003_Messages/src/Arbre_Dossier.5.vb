@@ -299,6 +299,7 @@ Partial Public Class Arbre_Dossier
                     NoeudSelection.SetValue(0, txt_RenommerDossier.Text)
                 End If
             End If
+            Popup_RenommerDossier.HidePopup()
         Catch ex As Exception
             MessageErreur(ex.Message, MSG_TITLE, System.Reflection.MethodInfo.GetCurrentMethod().Name, MessageBoxIcon.Error)
         End Try
@@ -590,12 +591,12 @@ Partial Public Class Arbre_Dossier
 
 #Region "Tools"
     ''' <summary>
-    ''' The new level is computed from blnMonter. After the node is detached, the order of its
-    ''' former parent is saved.
+    ''' The new place among the siblings is computed from blnMonter. After the node is moved there,
+    ''' the order of its parent is saved.
     ''' </summary>
     Private Sub DescendreMonterNoeudClassement(_DossierABouger As DevExpress.XtraTreeList.Nodes.TreeListNode, blnMonter As Boolean)
         Try
-            Dim intNiveau As Integer = _DossierABouger.Level
+            Dim intNiveau As Integer = _DossierABouger.Index
             Dim intnewNiveau As Integer
             If blnMonter Then
                 intnewNiveau = intNiveau - 1
@@ -605,7 +606,7 @@ Partial Public Class Arbre_Dossier
 
             Dim objNewParent As New DevExpress.XtraTreeList.Nodes.TreeListNode
             objNewParent = _DossierABouger.ParentNode
-            objNewParent.Nodes.Remove(_DossierABouger)
+            monTree_DossierBAL.SetNodeIndex(_DossierABouger, intnewNiveau)
 
             SauvegarderOrdre(objNewParent)
 

@@ -110,12 +110,13 @@ Partial Public Class Arbre_Dossier
     End Sub
     ''' <summary>
     ''' Every change to the tree goes through this function. Off the UI thread it re-enters itself
-    ''' through _GererDossiersMessage. In that case the marshalled result is not used, so the caller
-    ''' gets back the node it passed in, not the appended one.
+    ''' through _GererDossiersMessage, and the caller gets back the node handled there (monNoeud), the
+    ''' appended one.
     ''' </summary>
     Public Function GererTree(ByVal _Mode As tMode_GererDossiers, ByVal _Noeud As DevExpress.XtraTreeList.Nodes.TreeListNode, ByVal _NoeudPere As DevExpress.XtraTreeList.Nodes.TreeListNode, Optional ByVal _Text As String = "", Optional ByVal _imgImageIndex As Integer = 0, Optional ByVal _imgSelectImageIndex As Integer = 0) As TreeListNode
         If Me.monTree_DossierBAL.InvokeRequired Then
             Me.monTree_DossierBAL.Invoke(_GererDossiersMessage, _Mode, _Noeud, _NoeudPere, _Text, _imgImageIndex, _imgSelectImageIndex)
+            _Noeud = monNoeud
         Else
             Try
                 Select Case _Mode

@@ -239,13 +239,13 @@ Partial Public Class Arbre_Dossier
                             If .Tag > 0 Then
                                 If (.Level > 0) And ((.ParentNode.Nodes.Count) > 1) Then
 
-                                    If Not .PrevNode.Tag = -4 Then
+                                    If .PrevNode IsNot Nothing AndAlso Not .PrevNode.Tag = -4 Then
                                         If BlnCasMonter = True Then
                                             Return True
                                         End If
                                     End If
                                 End If
-                                If .Level < (.ParentNode.Nodes.Count) - 1 And .ParentNode.Nodes.Count > 1 Then
+                                If .Index < (.ParentNode.Nodes.Count) - 1 And .ParentNode.Nodes.Count > 1 Then
                                     If BlnCasMonter = False Then
                                         Return True
                                     End If

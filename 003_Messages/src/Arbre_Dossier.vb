@@ -43,7 +43,7 @@ Partial Public Class Arbre_Dossier
     ''' <summary>
     ''' Declared Private, so only this class can raise or subscribe to it.
     ''' </summary>
-    Private Event RafraichirAvancementMessage As RafraichirAvancementMessageEventHandler
+    Private Event RafraichirAvancementMessage As Liste_Message.Liste_Message.RafraichirAvancementMessageEventHandler
 
     Private m_Messages As MesMessages
     Private m_lst_Dossier_Check As List(Of String)

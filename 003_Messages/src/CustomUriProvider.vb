@@ -20,7 +20,10 @@ Public Class CustomUriStreamProvider
     Private m_Connexion As Defaut.tConnexion
 
 
-    Public WriteOnly Property MyMessage As MyMessage
+    Public Property MyMessage As MyMessage
+        Get
+            Return m_MyMessage
+        End Get
         Set(ByVal value As MyMessage)
             m_MyMessage = value
             ' Only the first candidate folder goes under m_Dir_Tmp_dir_tmp. Retries after a name

@@ -70,6 +70,9 @@ Public Class Editeur_Regle
         Mettre_Indicateur = 5
         Mettre_Importance = 6
         Transferer = 7
+        Sauver_Dans_Dossier = 8
+        Sauver_Sous_Dans_Dossier = 9
+        Modifier_Le_Sujet = 10
     End Enum
 
     ''' <summary>
@@ -106,9 +109,9 @@ Public Class Editeur_Regle
                     If be_Dossier_Contacts.Tag IsNot Nothing Then
                         Dim treeListNode As TreeListNode = CType(be_Dossier_Contacts.Tag, TreeListNode)
                         Select Case m_MesMessages.Connexion_Valnenia.Utilisateur.TypeMail
-                            Case cls_Utilisateur.TtypeMail.Mail_IMAP
+                            Case cls_Utilisateur.TtypeMail.Imap
                                 Return treeListNode.Tag.ToString()
-                            Case cls_Utilisateur.TtypeMail.Mail_EWS
+                            Case cls_Utilisateur.TtypeMail.Exchange
                                 Return treeListNode.Tag.ToString()
                             Case Else
                                 Return treeListNode.Tag.ToString()

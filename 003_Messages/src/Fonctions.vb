@@ -95,6 +95,7 @@ Module Fonctions
             ' Changes the settings in memory only; nothing here calls Save.
             My.Settings("MESSAGE_ConnectionString") = _Connexion.str_Messages_Chaine_Connexion
             My.Settings("CRC_ConnectionString") = _Connexion.str_Chaine_Connexion
+            My.Settings("VALNENIA_ConnectionString") = _Connexion.str_Chaine_Connexion
 
         Catch ex As Exception
             MessageErreur(_Connexion.str_Chaine_Connexion & vbNewLine &

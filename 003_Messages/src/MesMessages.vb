@@ -151,7 +151,11 @@ Partial Public Class MesMessages : Implements IDisposable
     End Property
 
     Private _ExchangeService As Microsoft.Exchange.WebServices.Data.ExchangeService
-    Public WriteOnly Property ConnexionExchange() As Microsoft.Exchange.WebServices.Data.ExchangeService
+    Public Property ConnexionExchange() As Microsoft.Exchange.WebServices.Data.ExchangeService
+        Get
+            If _ExchangeService Is Nothing Then _ExchangeService = Connecter_Exchange()
+            Return _ExchangeService
+        End Get
         Set(ByVal value As Microsoft.Exchange.WebServices.Data.ExchangeService)
             _ExchangeService = value
         End Set
@@ -1306,7 +1310,7 @@ Partial Public Class MesMessages : Implements IDisposable
     ''' <summary>
     ''' Ajouter le message envoyer a la table message et pjointe.
     ''' </summary>
-    Private Sub AjouterElementEnvoye(ByVal _Message As MyMessage, Optional _Classement As String = "", Optional _UID As Integer = 0, Optional _MessageID As String = "")
+    Friend Sub AjouterElementEnvoye(ByVal _Message As MyMessage, Optional _Classement As String = "", Optional _UID As Integer = 0, Optional _MessageID As String = "")
         Try
 
             Using Element As New Messages.dst_Messages.MESSAGEDataTable

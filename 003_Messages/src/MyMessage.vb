@@ -1044,7 +1044,7 @@ Public Class MyMessage
             If m_Mail.GetElementsByTagName("ContenuCharge").Item(0).FirstChild IsNot Nothing Then _ContenuCharge = CBool(m_Mail.GetElementsByTagName("ContenuCharge").Item(0).FirstChild.Value)
             If m_Mail.GetElementsByTagName("MessagePresent").Item(0).FirstChild IsNot Nothing Then m_MessagePresent = CBool(m_Mail.GetElementsByTagName("MessagePresent").Item(0).FirstChild.Value)
             If m_Mail.GetElementsByTagName("EstRecupere").Item(0).FirstChild IsNot Nothing Then _EstRecupere = CBool(m_Mail.GetElementsByTagName("EstRecupere").Item(0).FirstChild.Value)
-            If m_Mail.GetElementsByTagName("TypeTexte").Item(0).FirstChild IsNot Nothing Then m_TypeTexte = CInt(m_Mail.GetElementsByTagName("TypeTexte").Item(0).FirstChild.Value)
+            If m_Mail.GetElementsByTagName("TypeTexte").Item(0).FirstChild IsNot Nothing Then TypeBody = CInt(m_Mail.GetElementsByTagName("TypeTexte").Item(0).FirstChild.Value)
             If m_Mail.GetElementsByTagName("RelatedContent").Item(0).FirstChild IsNot Nothing Then RelatedContent = CBool(m_Mail.GetElementsByTagName("RelatedContent").Item(0).FirstChild.Value)
             If m_Mail.GetElementsByTagName("Brouillon").Item(0).FirstChild IsNot Nothing Then Brouillon = CBool(m_Mail.GetElementsByTagName("Brouillon").Item(0).FirstChild.Value)
             If m_Mail.GetElementsByTagName("AccuseLecture").Item(0).FirstChild IsNot Nothing Then AccuseLecture = CBool(m_Mail.GetElementsByTagName("AccuseLecture").Item(0).FirstChild.Value)

@@ -185,7 +185,7 @@ Public Class MyMessage_Exchange
             ' Brouillon overrides the stored state without changing _MessageLu, so clearing
             ' Brouillon brings the stored state back.
             If Me.Brouillon Then
-                Return MyMessage.tEtatMessage.MessageBrouillon
+                Return MyMessage.tEtatMessage.Brouillon
             Else
                 Return Me._MessageLu
             End If

@@ -231,7 +231,7 @@ Public Class frm_Calendrier_ProposerNouvelHoraire
                         End If
                         If regle.ByMonth.Count > 0 Then
                             Dim i_Compteur = 0
-                            For Each month In regle.ByMonth
+                            For Each month As Integer In regle.ByMonth
                                 ' ByMonth values are month numbers from 1 to 12; any other value
                                 ' adds no text but still counts, so the next name is preceded by a
                                 ' comma.

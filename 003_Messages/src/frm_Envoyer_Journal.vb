@@ -116,7 +116,7 @@ Public Class frm_Envoyer_Journal
                         ' Standardizing escape for special characters as related to Regex values
                         Dim invalidChars As String = "[" & New String(IO.Path.GetInvalidFileNameChars()).Replace("\", "\\") & "]"
                         ' Replace everything not deemed valid, with the replace value
-                        Dim newname As String = Text.RegularExpressions.Regex.Replace(_Export.str_Objet & ext, invalidChars, "")
+                        Dim newname As String = System.Text.RegularExpressions.Regex.Replace(_Export.str_Objet & ext, invalidChars, "")
 
                         ' The returned full path is both the export target and the value stored in
                         ' PathFichier.

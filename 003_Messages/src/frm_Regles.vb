@@ -165,7 +165,7 @@ Public Class frm_Regles
             End If
             If Peut_Valider Then
                 Select Case Me.Editeur_Regle.Action
-                    Case Editeur_Regle.tTypeAction.Deplacer_Dans_Dossier, Editeur_Regle.tTypeAction.Deplacer_Copie_Dans_Dossier, Editeur_Regle.tTypeAction.Modifier_Le_Sujet, Editeur_Regle.tTypeAction.Transferer_A
+                    Case Editeur_Regle.tTypeAction.Deplacer_Dans_Dossier, Editeur_Regle.tTypeAction.Deplacer_Copie_Dans_Dossier, Editeur_Regle.tTypeAction.Modifier_Le_Sujet, Editeur_Regle.tTypeAction.Transferer
                         If Me.Editeur_Regle.Action_Valeur.Trim.Equals("") Then
                             Peut_Valider = False
                         End If

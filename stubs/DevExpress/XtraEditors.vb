@@ -502,6 +502,19 @@ Namespace DevExpress.XtraEditors
 
         ''' <summary>Shows one small Button per visible EditorButton, at the right (or left) edge of the box.</summary>
         Private Sub LayoutButtons()
+            ' Removing a button can resize the box, which lays the buttons out again: that inner call waits.
+            If m_EnDisposition Then Exit Sub
+            m_EnDisposition = True
+            Try
+                LayoutButtonsCore()
+            Finally
+                m_EnDisposition = False
+            End Try
+        End Sub
+
+        Private m_EnDisposition As Boolean
+
+        Private Sub LayoutButtonsCore()
             For Each b In m_ButtonControls
                 Controls.Remove(b)
                 b.Dispose()

@@ -434,7 +434,7 @@ Namespace DevExpress.XtraGrid.Views.Base
         End Sub
         Public ReadOnly Property RowHandle As Integer
         Public ReadOnly Property Column As GridColumn
-        Public ReadOnly Property CellValue As Object
+        Public Property CellValue As Object
         Public Property DisplayText As String
     End Class
 
@@ -983,6 +983,8 @@ Namespace DevExpress.XtraGrid.Views.Base
         End Sub
 
         Friend Sub RaiseSelectionChanged()
+            ' A selection the view itself makes while it redraws or moves its focus is no user's change.
+            If m_SyncingDisplay Then Exit Sub
             RaiseEvent SelectionChanged(Me, EventArgs.Empty)
         End Sub
 

@@ -230,7 +230,7 @@ Partial Public Class Liste_Message
                     End If
                     Parallel.ForEach(_Selection_Messages,
                                  Sub(_Message)
-                                     _Message.Delete()
+                                     If Definitivement Then _Message.Delete() Else _Message.Deplacer(Defaut.tClassementStandard.ElementSupprimes, False)
                                  End Sub)
 
                     ' All selected messages are deleted before one commit. If anything throws, the

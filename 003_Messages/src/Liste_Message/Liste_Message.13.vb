@@ -54,7 +54,7 @@ Partial Public Class Liste_Message
                     Dim NoeudElementsSupprimes As DevExpress.XtraTreeList.Nodes.TreeListNode = Nothing
                     Dim SuppressionDefinitive As Boolean = False
                     Select Case _Message.Mode
-                        Case MyMessage.tMode.Interne
+                        Case MyMessage.tMode.Base
                             Throw New Exception("Mode interne pour un message IMAP ???")
                         Case MyMessage.tMode.Imap
                             ' For IMAP, deletion is permanent only when no "Éléments supprimés"
@@ -118,7 +118,7 @@ Partial Public Class Liste_Message
                     Dim NoeudElementsSupprimes As DevExpress.XtraTreeList.Nodes.TreeListNode = Nothing
                     Dim SuppressionDefinitive As Boolean = False
                     Select Case _Message.Mode
-                        Case MyMessage.tMode.Interne
+                        Case MyMessage.tMode.Base
                             Throw New Exception("Mode interne pour un message EXCHANGE ???")
                         Case MyMessage.tMode.Imap
                             Throw New Exception("Mode IMAP pour un message EXCHANGE ???")
@@ -176,7 +176,7 @@ Partial Public Class Liste_Message
                     ' permanent only from ELEMENTS_SUPPRIMES. _Dossier must be numeric; any other
                     ' value makes CInt throw into the Catch, which returns False.
                     Select Case CInt(_Dossier)
-                        Case cls_Mailbox.tSysFolders.ELEMENTS_SUPPRIMES
+                        Case Defaut.tClassementStandard.ElementSupprimes
                             SuppressionDefinitive = True
                         Case Else
                             SuppressionDefinitive = False
@@ -194,7 +194,7 @@ Partial Public Class Liste_Message
                     If SuppressionDefinitive Then
                         If Not CType(_Message, MyMessage).Supprimer() Then Return False
                     Else
-                        If Not CType(_Message, MyMessage).Deplacer(cls_Mailbox.tSysFolders.ELEMENTS_SUPPRIMES, True) Then Return False
+                        If Not CType(_Message, MyMessage).Deplacer(Defaut.tClassementStandard.ElementSupprimes, True) Then Return False
                         Arbre_Dossiers.RafraichirDossier("Éléments supprimés")
                     End If
 
@@ -304,7 +304,7 @@ Partial Public Class Liste_Message
                         Else
                             ' Without a selected node, POP replies use the MESSAGES_RECUS system
                             ' folder.
-                            frm.Dossier = cls_Mailbox.tSysFolders.MESSAGES_RECUS
+                            frm.Dossier = Defaut.tClassementStandard.BoiteReception
                         End If
                 End Select
 
@@ -380,7 +380,7 @@ Partial Public Class Liste_Message
 
     ''' <summary>
     ''' Forwards the selection. A single message opens a forward form. With several messages,
-    ''' nothing is forwarded; their addresses are gathered instead.
+    ''' nothing is forwarded; a new message is opened to all their addresses.
     ''' </summary>
     Public Sub Transferer()
         Try
@@ -485,7 +485,7 @@ Partial Public Class Liste_Message
                 TransfererMessage(_Message)
             Else
 
-                Nouveau(, _ListeAdresse)
+                Nouveau(String.Join(";", _ListeAdresse))
 
             End If
 
@@ -530,7 +530,7 @@ Partial Public Class Liste_Message
                         If _NoeudEnSelection IsNot Nothing Then
                             frm.Dossier = _NoeudEnSelection.Tag.ToString
                         Else
-                            frm.Dossier = cls_Mailbox.tSysFolders.MESSAGES_RECUS
+                            frm.Dossier = Defaut.tClassementStandard.BoiteReception
                         End If
                 End Select
 
@@ -625,7 +625,7 @@ Partial Public Class Liste_Message
                     Case cls_Utilisateur.TtypeMail.Imap
                         frm.Dossier = "Brouillons"
                     Case cls_Utilisateur.TtypeMail.Pop
-                        frm.Dossier = cls_Mailbox.tSysFolders.BROUILLONS
+                        frm.Dossier = Defaut.tClassementStandard.Brouillons
                 End Select
 
                 AddHandler frm.MessageClosed, AddressOf MessageClosed

@@ -165,7 +165,7 @@ Partial Public Class Liste_Message
         End Try
     End Function
 
-    Public Sub MettreFlag(_Valeur As Boolean, Optional _Mail As Objets.MyMessage = Nothing)
+    Public Sub MettreFlag(_Valeur As Boolean, Optional _Mail As MyMessage = Nothing)
 
         Try
             ' For a single mail, SetFlag is skipped when the flag already holds the requested
@@ -179,7 +179,7 @@ Partial Public Class Liste_Message
                         ' through UnitOfWork_Message. The changes are saved on those reloaded
                         ' objects, not on the selected instances.
                         Dim list As List(Of Long) = (From msg In _Selection_Messages_Imap Select msg.Id).ToList()
-                        Dim Query = From _Ligne As Objets.MyMessage_Imap In UnitOfWork_Message.Query(Of Objets.MyMessage_Imap)() Where list.Contains(_Ligne.Id)
+                        Dim Query = From _Ligne As MyMessage_Imap In UnitOfWork_Message.Query(Of MyMessage_Imap)() Where list.Contains(_Ligne.Id)
                         ' A transaction is opened only when none is running; CommitChanges then
                         ' writes every row saved in the loop.
                         If UnitOfWork_Message.InTransaction = False Then
@@ -188,30 +188,30 @@ Partial Public Class Liste_Message
                         ' Parallel.ForEach returns only after every row has been changed and
                         ' saved, so CommitChanges below always runs after the last Save.
                         Threading.Tasks.Parallel.ForEach(Query, Sub(_Ligne)
-                                                                    _Ligne.Flag = _Valeur
+                                                                    _Ligne.SetFlag(_Valeur, False)
                                                                     _Ligne.Save()
                                                                 End Sub)
                         UnitOfWork_Message.CommitChanges()
                     Case tModeSelection.Exchange
 
                         Dim list As List(Of Long) = (From msg In _Selection_Messages_Exchange Select msg.Id).ToList()
-                        Dim Query = From _Ligne As Objets.MyMessage_Exchange In UnitOfWork_Message.Query(Of Objets.MyMessage_Exchange)() Where list.Contains(_Ligne.Id)
+                        Dim Query = From _Ligne As MyMessage_Exchange In UnitOfWork_Message.Query(Of MyMessage_Exchange)() Where list.Contains(_Ligne.Id)
                         If UnitOfWork_Message.InTransaction = False Then
                             UnitOfWork_Message.BeginTransaction()
                         End If
                         Threading.Tasks.Parallel.ForEach(Query, Sub(_Ligne)
-                                                                    _Ligne.Flag = _Valeur
+                                                                    _Ligne.SetFlag(_Valeur, False)
                                                                     _Ligne.Save()
                                                                 End Sub)
                         UnitOfWork_Message.CommitChanges()
                     Case tModeSelection.Interne
                         Dim list As List(Of Long) = (From msg In _Selection_Messages Select msg.Id).ToList()
-                        Dim Query = From _Ligne As Objets.MyMessage In UnitOfWork_Message.Query(Of Objets.MyMessage)() Where list.Contains(_Ligne.Id)
+                        Dim Query = From _Ligne As MyMessage In UnitOfWork_Message.Query(Of MyMessage)() Where list.Contains(_Ligne.Id)
                         If UnitOfWork_Message.InTransaction = False Then
                             UnitOfWork_Message.BeginTransaction()
                         End If
                         Threading.Tasks.Parallel.ForEach(Query, Sub(_Ligne)
-                                                                    _Ligne.Flag = _Valeur
+                                                                    _Ligne.SetFlag(_Valeur, False)
                                                                     _Ligne.Save()
                                                                 End Sub)
                         UnitOfWork_Message.CommitChanges()

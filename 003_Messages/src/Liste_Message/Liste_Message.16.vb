@@ -179,7 +179,7 @@ Namespace Liste_Message
             End Try
         End Sub
 
-        Public Sub Ajouter_Message_Journal(_fnt As Actions.frm_Message)
+        Public Sub Ajouter_Message_Journal(_fnt As frm_Message)
 
             Try
 

@@ -58,15 +58,6 @@ Partial Public Class Liste_Message
         End Set
     End Property
 
-    Public Property Arbre_Dossiers As Arbre_Dossier
-        Get
-            Return m_Arbre
-        End Get
-        Set(value As Arbre_Dossier)
-            m_Arbre = value
-
-        End Set
-    End Property
 
     Private WriteOnly Property Contacts As dst_Contact.CONTACTDataTable
         Set(value As dst_Contact.CONTACTDataTable)

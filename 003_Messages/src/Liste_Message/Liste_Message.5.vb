@@ -20,7 +20,7 @@ Partial Public Class Liste_Message
     ''' <summary>
     '''     Mise à jour du message lors de la sauvegarde d'un brouillon
     ''' </summary>
-    Private Sub Message_BrouillonUpdated(_Mail As Email, _MessageId_Origine As String, _Uid As Integer, _Uid_Origine As Integer, _Fiche As Fiches.Messages.frm_Message)
+    Private Sub Message_BrouillonUpdated(_Mail As Email, _MessageId_Origine As String, _Uid As Integer, _Uid_Origine As Integer, _Fiche As frm_Message)
         Try
             Dim _NoeudDeplace As DevExpress.XtraTreeList.Nodes.TreeListNode
 
@@ -119,7 +119,7 @@ Partial Public Class Liste_Message
     ''' <summary>
     '''     Création d'un nouveau message dans le dossier Brouillon
     ''' </summary>
-    Private Sub Message_BrouillonAdded(_Mail As Email, _MessageId As String, _Uid As Integer, _Fiche As Fiches.Messages.frm_Message)
+    Private Sub Message_BrouillonAdded(_Mail As Email, _MessageId As String, _Uid As Integer, _Fiche As frm_Message)
         Try
             Dim _NoeudDeplace As DevExpress.XtraTreeList.Nodes.TreeListNode
 
@@ -216,7 +216,7 @@ Partial Public Class Liste_Message
     ''' <summary>
     '''     Mise à jour du message lors de la sauvegarde d'un brouillon
     ''' </summary>
-    Private Sub Message_BrouillonUpdated_Exchange(_Mail As Microsoft.Exchange.WebServices.Data.EmailMessage, _MessageId_Origine As String, _Uid As Integer, _Uid_Origine As Integer, _Fiche As Fiches.Messages.frm_Message)
+    Private Sub Message_BrouillonUpdated_Exchange(_Mail As Microsoft.Exchange.WebServices.Data.EmailMessage, _MessageId_Origine As String, _Uid As Integer, _Uid_Origine As Integer, _Fiche As frm_Message)
         Try
             Dim _NoeudDeplace As DevExpress.XtraTreeList.Nodes.TreeListNode
 
@@ -302,7 +302,7 @@ Partial Public Class Liste_Message
     ''' <summary>
     '''     Création d'un nouveau message dans le dossier Brouillon
     ''' </summary>
-    Private Sub Message_BrouillonAdded_Exchange(_Mail As Microsoft.Exchange.WebServices.Data.EmailMessage, _MessageId As String, _Uid As Integer, _Fiche As Fiches.Messages.frm_Message)
+    Private Sub Message_BrouillonAdded_Exchange(_Mail As Microsoft.Exchange.WebServices.Data.EmailMessage, _MessageId As String, _Uid As Integer, _Fiche As frm_Message)
         Try
             Dim _NoeudDeplace As DevExpress.XtraTreeList.Nodes.TreeListNode
 

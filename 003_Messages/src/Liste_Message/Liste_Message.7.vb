@@ -72,7 +72,7 @@ Partial Public Class Liste_Message
                 If UnitOfWork_Message.InTransaction = False Then _
                     UnitOfWork_Message.BeginTransaction()
 
-                Parallel.ForEach(query, Sub(_Message) _Message.Deplacer(tIdClassement.Corbeille))
+                Parallel.ForEach(query, Sub(_Message) _Message.Deplacer(Defaut.tClassementStandard.ElementSupprimes))
 
                 UnitOfWork_Message.CommitChanges()
 
@@ -218,9 +218,9 @@ Partial Public Class Liste_Message
                         ' SQL fragment.
                         nouv_Ligne.Condition = "[Mail_De] = '" & DoubleQuote([MailSender]) & "'"
                         nouv_Ligne.Condition_SQL = "Mail_De LIKE '" & DoubleQuote([MailSender]) & "'"
-                        nouv_Ligne.Action = tActionMessage.Deplacer
+                        nouv_Ligne.Action = Editeur_Regle.tTypeAction.Deplacer_Dans_Dossier
                         ' The rule moves matching messages to the junk folder.
-                        nouv_Ligne.Action_Valeur = tIdClassement.Indesirable
+                        nouv_Ligne.Action_Valeur = Defaut.tClassementStandard.CourrierIndesirable
 
                         M_t.AddMESSAGE_REGLERow(nouv_Ligne)
                     End If
@@ -231,7 +231,7 @@ Partial Public Class Liste_Message
 
             ' Every selected message is moved, not only the one whose sender was blocked.
             Deplacer(_Selection_Messages,
-                 Arbre_Dossiers.RechercherDossierParTag(tIdClassement.Indesirable, Nothing))
+                 Arbre_Dossiers.RechercherDossierParTag(Defaut.tClassementStandard.CourrierIndesirable, Nothing))
         Catch ex As Exception
             Fonctions.MessageErreur(ex.Message, MSG_TITLE, "BloquerExpediteur", MessageBoxIcon.Error)
         End Try
@@ -246,7 +246,7 @@ Partial Public Class Liste_Message
                                    MessageBoxDefaultButton.Button1) = Windows.Forms.DialogResult.OK Then
                 ' Every selected message is moved back to the inbox.
                 Deplacer(_Selection_Messages,
-                        Arbre_Dossiers.RechercherDossierParTag(tIdClassement.Boite_de_reception, Nothing))
+                        Arbre_Dossiers.RechercherDossierParTag(Defaut.tClassementStandard.BoiteReception, Nothing))
 
             End If
         Catch ex As Exception

@@ -40,7 +40,6 @@ Namespace Liste_Message
 Partial Public Class Liste_Message
     Inherits DevExpress.XtraEditors.XtraUserControl
 #Region ""
-    Public Property Arbre_Dossiers As Arbre_Dossier
 
 #End Region
 

@@ -58,7 +58,7 @@ Partial Public Class Liste_Message
                         ' Only background passes pause; a user request starts at once. While
                         ' another operation holds one of the busy flags, a user-requested loop
                         ' retries without pausing.
-                        System.Threading.Thread.Sleep(duree_attente)
+                        System.Threading.Thread.Sleep(TimeSpan.FromMinutes(duree_attente))
                     End If
                     ' On verifie qu'on envoie pas deja un message
                     If m_ThreadEnvoiMessage_EnCours = False AndAlso m_ThreadActualiserMessage_EnCours = False Then

@@ -1388,7 +1388,7 @@ Namespace dst_MessagesTableAdapters
         Public Overloads Overridable Function FillByListId(ByVal dataTable As dst_Messages.MESSAGEDataTable, ByVal str_lst_Id As String) As Integer
             Dim returnValue As Integer
             Try 
-                Me.Adapter.SelectCommand = Me.CreerCommandeListe("SELECT MessageId FROM MESSAGE WHERE Id IN ", str_lst_Id)
+                Me.Adapter.SelectCommand = Me.CreerCommandeListe("SELECT * FROM MESSAGE WHERE Id IN ", str_lst_Id)
                 If (Me.ClearBeforeFill = true) Then
                     dataTable.Clear
                 End If
@@ -1402,7 +1402,7 @@ Namespace dst_MessagesTableAdapters
         Public Overloads Overridable Function FillByListUIDL(ByVal dataTable As dst_Messages.MESSAGEDataTable, ByVal str_lst_UIDL As String) As Integer
             Dim returnValue As Integer
             Try 
-                Me.Adapter.SelectCommand = Me.CreerCommandeListe("SELECT Id FROM MESSAGE WHERE MessageId IN ", str_lst_UIDL)
+                Me.Adapter.SelectCommand = Me.CreerCommandeListe("SELECT * FROM MESSAGE WHERE MessageId IN ", str_lst_UIDL)
                 If (Me.ClearBeforeFill = true) Then
                     dataTable.Clear
                 End If

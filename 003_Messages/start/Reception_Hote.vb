@@ -1,0 +1,37 @@
+''' <summary>
+''' The host's receive (the ERP's "Envoyer/Recevoir" button and its status bar): a menu entry (F9)
+''' that receives the user's account (POP3, IMAP or Exchange) and its internal messages, the
+''' automatic receive every Temps_Synchro_Message minutes when the user turned it on
+''' (Activer_Synchro_Message), and the progress and errors of both in a status bar.
+''' </summary>
+Partial Class frm_Demarrage
+
+    Private ReadOnly m_Etat_Reception As New ToolStripStatusLabel With {.Spring = True, .TextAlign = ContentAlignment.MiddleLeft}
+
+    Private Sub Reception_Hote_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        Dim Barre As MenuStrip = If(MainMenuStrip, Controls.OfType(Of MenuStrip).FirstOrDefault)
+        If Barre Is Nothing Then
+            Barre = New MenuStrip With {.Dock = DockStyle.Top}
+            Controls.Add(Barre)
+            MainMenuStrip = Barre
+        End If
+        Barre.Items.Add(New ToolStripMenuItem("Envoyer/Recevoir", Nothing, Sub() m_Liste.Actualiser()) With {.ShortcutKeys = Keys.F9})
+        Dim Statut As New StatusStrip
+        Statut.Items.Add(m_Etat_Reception)
+        Controls.Add(Statut)
+        AddHandler m_Liste.RafraichirAvancementMessage, AddressOf Reception_Etat
+    End Sub
+
+    ''' <summary>The automatic receive starts once the module is loaded (frm_Demarrage_Load).</summary>
+    Private Sub Reception_Hote_Shown(sender As Object, e As EventArgs) Handles MyBase.Shown
+        m_Liste.Demarrer_ActualiserMessage()
+    End Sub
+
+    Private Sub Reception_Etat(_Texte As String, _Valeur As Integer, _Mode As Messages.Defaut.tModeRafraichirEtatMessage, _Contenu As String)
+        If InvokeRequired Then
+            BeginInvoke(Sub() Reception_Etat(_Texte, _Valeur, _Mode, _Contenu))
+            Exit Sub
+        End If
+        m_Etat_Reception.Text = If(_Mode = Messages.Defaut.tModeRafraichirEtatMessage.Erreur, _Texte & " " & _Contenu, _Texte)
+    End Sub
+End Class
