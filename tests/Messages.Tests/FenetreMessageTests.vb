@@ -136,7 +136,7 @@ Public Class FenetreMessageTests
             Assert.Empty(Fenetres())
             ' The sent copy in "Éléments envoyés", and the mail in test2's mailbox.
             Assert.True(Attendre(Function() Compter("SELECT COUNT(*) FROM [MESSAGE] WHERE [Objet] = N'" & objet & "' AND [IdClassement] = -2 AND [LoginA] = 'demo'") = 1), String.Join(" | ", banc.Erreurs))
-            Dim boite = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../.run/mail/mail/valnenia.local/test2")
+            Dim boite = Path.Combine(Path.GetDirectoryName(GetType(FenetreMessageTests).Assembly.Location), "../../../../.run/mail/mail/valnenia.local/test2")
             Dim recu = Directory.GetFiles(boite, "*", SearchOption.AllDirectories).Select(Function(x) File.ReadAllText(x)).FirstOrDefault(Function(x) x.Contains(objet))
             Assert.NotNull(recu)
             Assert.Contains("Seconde ligne", recu)

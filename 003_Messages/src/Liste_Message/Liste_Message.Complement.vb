@@ -73,14 +73,16 @@ Partial Public Class Liste_Message
         Try
             ' A preview thread started while the list closes has no window left to show in.
             If Apercu_Message Is Nothing OrElse Apercu_Message.IsDisposed OrElse Not Apercu_Message.IsHandleCreated Then Exit Sub
+            ' Copied (ToArray), not enumerated: the UI thread may be filling the next selection meanwhile
+            ' (View_SelectionChanged), and enumerating it throws "Collection was modified" here.
             Dim Selection As New List(Of Object)
             Select Case _Selection_Mode
                 Case tModeSelection.Imap, tModeSelection.Mixe
-                    If _Selection_Messages_Imap IsNot Nothing Then Selection.AddRange(_Selection_Messages_Imap)
+                    If _Selection_Messages_Imap IsNot Nothing Then Selection.AddRange(_Selection_Messages_Imap.ToArray)
                 Case tModeSelection.Exchange
-                    If _Selection_Messages_Exchange IsNot Nothing Then Selection.AddRange(_Selection_Messages_Exchange)
+                    If _Selection_Messages_Exchange IsNot Nothing Then Selection.AddRange(_Selection_Messages_Exchange.ToArray)
                 Case Else
-                    If _Selection_Messages IsNot Nothing Then Selection.AddRange(_Selection_Messages)
+                    If _Selection_Messages IsNot Nothing Then Selection.AddRange(_Selection_Messages.ToArray)
             End Select
             If Selection.Count = 1 Then
                 Apercu_Message.AfficherMessage(Selection(0))
