@@ -16,7 +16,7 @@ Namespace Global.Type_Module
       Public Event CheckedChanged As EventHandler
 
       Private WithEvents chk_Module As New CheckBox With {.Dock = DockStyle.Fill}
-      Private WithEvents num_NbUser As New NumericUpDown With {.Dock = DockStyle.Right, .Width = 60}
+      Private WithEvents num_NbUser As New NumericUpDown With {.Dock = DockStyle.Right, .Width = 60, .Maximum = 254}
       Private m_TypeApplication As ECIApp.Declarations.TypeModule
 
       Public Sub New()

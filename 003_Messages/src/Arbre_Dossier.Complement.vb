@@ -59,13 +59,6 @@ Partial Public Class Arbre_Dossier
         monTree_DossierBAL.Invalidate()
     End Sub
 
-    ''' <summary>The unread count of a folder, Nothing when it is not known.</summary>
-    Public Function NombreNonLu(ByVal _Noeud As TreeListNode) As Integer?
-        Dim n As Integer
-        If _Noeud IsNot Nothing AndAlso m_NonLus.TryGetValue(_Noeud, n) Then Return n
-        Return Nothing
-    End Function
-
     ''' <summary>Counts again the unread messages of a folder (a node, or a folder's name) and shows them.</summary>
     Public Sub RafraichirDossier(ByVal _Dossier As Object)
         Try

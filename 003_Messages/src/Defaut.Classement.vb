@@ -14,4 +14,10 @@ Partial Public Module Defaut
         CourrierIndesirable = -6
     End Enum
 
+    ''' <summary>Records why a connection (Exchange) failed, for GetLastErrorConnexion.</summary>
+    Friend Sub DefinirErreurConnexion(_Titre As String, _Contenu As String)
+        m_LastErrorConnexion.Titre = _Titre
+        m_LastErrorConnexion.Contenu = _Contenu
+    End Sub
+
 End Module

@@ -207,12 +207,6 @@ Public Module Defaut
         Return m_LastErrorConnexion
     End Function
 
-    ''' <summary>Records why a connection (Exchange) failed, for GetLastErrorConnexion.</summary>
-    Friend Sub DefinirErreurConnexion(_Titre As String, _Contenu As String)
-        m_LastErrorConnexion.Titre = _Titre
-        m_LastErrorConnexion.Contenu = _Contenu
-    End Sub
-
 #End Region
 
 #Region "Déclaration Enumération"

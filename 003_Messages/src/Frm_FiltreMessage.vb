@@ -351,12 +351,12 @@ Public Class frm_FiltreMessage
             _Ligne.Action = _Fiche.Editeur.Action
 
             Select Case _Fiche.Editeur.Action
-                ' Only the folder actions keep Action_Valeur. Every other action stores DBNull.
-                ' This list must match the one in ModifierRegle.
+                ' Only the folder, forward and importance actions keep Action_Valeur. Every other
+                ' action stores DBNull. This list must match the one in ModifierRegle.
                 Case Editeur_Regle.tTypeAction.Deplacer_Dans_Dossier, _
                      Editeur_Regle.tTypeAction.Deplacer_Copie_Dans_Dossier, _
                      Editeur_Regle.tTypeAction.Sauver_Dans_Dossier, _
-                     Editeur_Regle.tTypeAction.Sauver_Sous_Dans_Dossier
+                     Editeur_Regle.tTypeAction.Sauver_Sous_Dans_Dossier, Editeur_Regle.tTypeAction.Transferer, Editeur_Regle.tTypeAction.Mettre_Importance
                     _Ligne.Action_Valeur = _Fiche.Editeur.Action_Valeur
 
 
@@ -393,7 +393,7 @@ Public Class frm_FiltreMessage
                     Case Editeur_Regle.tTypeAction.Deplacer_Dans_Dossier, _
                          Editeur_Regle.tTypeAction.Deplacer_Copie_Dans_Dossier, _
                           Editeur_Regle.tTypeAction.Sauver_Dans_Dossier, _
-                     Editeur_Regle.tTypeAction.Sauver_Sous_Dans_Dossier
+                     Editeur_Regle.tTypeAction.Sauver_Sous_Dans_Dossier, Editeur_Regle.tTypeAction.Transferer, Editeur_Regle.tTypeAction.Mettre_Importance
                         _Ligne.Action_Valeur = _Fiche.Editeur.Action_Valeur
                     Case Else
                         _Ligne.SetAction_ValeurNull()

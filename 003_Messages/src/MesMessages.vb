@@ -386,18 +386,18 @@ Partial Public Class MesMessages : Implements IDisposable
             m_Options.Message.Affichage_NonLu_Font_Family = g_o_Registre.Lire("SOFTWARE\TALSAVAN\ValneNia5\Options\Message", "Affichage_NonLu_FontFamily", "Arial", Nothing).ToString
             ' Font styles are stored as the integer of the FontStyle flags. For example Bold
             ' (1) plus Italic (2) is 3, and "0" is Regular.
-            m_Options.Message.Affichage_NonLu_Font_Style = CInt(g_o_Registre.Lire("SOFTWARE\TALSAVAN\ValneNia5\Options\Message", "Affichage_NonLu_Font_Style ", "0", Nothing)) ' Défaut normal
-            m_Options.Message.Affichage_NonLu_Font_Taille = CSng(g_o_Registre.Lire("SOFTWARE\TALSAVAN\ValneNia5\Options\Message", "Affichage_NonLu_Font_Taille ", "8", Nothing))
+            m_Options.Message.Affichage_NonLu_Font_Style = CInt(g_o_Registre.Lire("SOFTWARE\TALSAVAN\ValneNia5\Options\Message", "Affichage_NonLu_Font_Style", "0", Nothing)) ' Défaut normal
+            m_Options.Message.Affichage_NonLu_Font_Taille = CSng(g_o_Registre.Lire("SOFTWARE\TALSAVAN\ValneNia5\Options\Message", "Affichage_NonLu_Font_Taille", "8", Nothing))
             ' Colors are stored as the signed ARGB integer; Color.Black.ToArgb is -16777216.
             ' EnregistrerParametres writes ToArgb in the same form, so FromArgb restores the
             ' same color.
-            m_Options.Message.Affichage_NonLu_Font_Color = System.Drawing.Color.FromArgb(CInt(g_o_Registre.Lire("SOFTWARE\TALSAVAN\ValneNia5\Options\Message", "Affichage_NonLu_Font_Color ", System.Drawing.Color.Black.ToArgb, Nothing)))
+            m_Options.Message.Affichage_NonLu_Font_Color = System.Drawing.Color.FromArgb(CInt(g_o_Registre.Lire("SOFTWARE\TALSAVAN\ValneNia5\Options\Message", "Affichage_NonLu_Font_Color", System.Drawing.Color.Black.ToArgb, Nothing)))
 
             m_Options.Message.Activer_AffichageLu = g_o_Registre.Lire("SOFTWARE\TALSAVAN\ValneNia5\Options\Message", "Activer_AffichageLu", "False", Nothing)
             m_Options.Message.Affichage_Lu_Font_Family = g_o_Registre.Lire("SOFTWARE\TALSAVAN\ValneNia5\Options\Message", "Affichage_Lu_Font_Family", "Arial", Nothing).ToString
-            m_Options.Message.Affichage_Lu_Font_Style = CInt(g_o_Registre.Lire("SOFTWARE\TALSAVAN\ValneNia5\Options\Message", "Affichage_Lu_Font_Style ", "0", Nothing)) ' Défaut normal
-            m_Options.Message.Affichage_Lu_Font_Taille = CSng(g_o_Registre.Lire("SOFTWARE\TALSAVAN\ValneNia5\Options\Message", "Affichage_Lu_Font_Taille ", "8", Nothing))
-            m_Options.Message.Affichage_Lu_Font_Color = System.Drawing.Color.FromArgb(CInt(g_o_Registre.Lire("SOFTWARE\TALSAVAN\ValneNia5\Options\Message", "Affichage_Lu_Font_Color ", System.Drawing.Color.Black.ToArgb, Nothing)))
+            m_Options.Message.Affichage_Lu_Font_Style = CInt(g_o_Registre.Lire("SOFTWARE\TALSAVAN\ValneNia5\Options\Message", "Affichage_Lu_Font_Style", "0", Nothing)) ' Défaut normal
+            m_Options.Message.Affichage_Lu_Font_Taille = CSng(g_o_Registre.Lire("SOFTWARE\TALSAVAN\ValneNia5\Options\Message", "Affichage_Lu_Font_Taille", "8", Nothing))
+            m_Options.Message.Affichage_Lu_Font_Color = System.Drawing.Color.FromArgb(CInt(g_o_Registre.Lire("SOFTWARE\TALSAVAN\ValneNia5\Options\Message", "Affichage_Lu_Font_Color", System.Drawing.Color.Black.ToArgb, Nothing)))
 
             ' InitialiserDictionnaire runs on its own thread and is not waited for, so the
             ' rest of the initialisation runs alongside it.
@@ -1051,15 +1051,15 @@ Partial Public Class MesMessages : Implements IDisposable
 
             End If
 
-            ' Importance maps to X-Priority: 0 gives 1 (highest), 1 gives 3 (normal) and 2
-            ' gives 5 (lowest). Any other value adds no X-Priority header.
+            ' Importance maps to X-Priority: 0 (low) gives 5 (lowest), 1 gives 3 (normal) and 2
+            ' (high) gives 1 (highest). Any other value adds no X-Priority header.
             Select Case _Message.Importance
                 Case 0
-                    Envoi.AddHeaderField("X-Priority", 1)
+                    Envoi.AddHeaderField("X-Priority", 5)
                 Case 1
                     Envoi.AddHeaderField("X-Priority", 3)
                 Case 2
-                    Envoi.AddHeaderField("X-Priority", 5)
+                    Envoi.AddHeaderField("X-Priority", 1)
             End Select
 
             If _Message.Flag = True Then

@@ -1606,7 +1606,7 @@ Public Class MyMessage
                             writer.WriteElementString("IsCompressed", CStr(True))
                             writer.WriteElementString("RelatedID", _PJ.RelatedID)
                             If _PJ.IsCompressed Then
-                                writer.WriteElementString("Data", Convert.ToBase64String(_PJ.GetData))
+                                writer.WriteElementString("Data", Convert.ToBase64String(CompressionTool.CompressBytes(_PJ.GetData)))
                             Else
                                 '' Compression 
                                 writer.WriteElementString("Data", Convert.ToBase64String(CompressionTool.CompressBytes(_PJ.GetData)))

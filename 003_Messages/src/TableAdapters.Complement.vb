@@ -173,7 +173,7 @@ Namespace dst_ContactTableAdapters
         End Sub
         ''' <summary>The last contacts the login used, the most recent first.</summary>
         Public Function FillByLogin(ByVal dataTable As dst_Contact.CONTACT_RECENTDataTable, ByVal Login As String, ByVal Nombre As Integer) As Integer
-            Return Remplir(dataTable, "SELECT TOP " & Math.Max(0, Nombre) & " * FROM CONTACT_RECENT WHERE Login = @p0 ORDER BY DateAcces DESC", Login)
+            Return Remplir(dataTable, "SELECT TOP (@p1) * FROM CONTACT_RECENT WHERE Login = @p0 ORDER BY DateAcces DESC", Login, Math.Max(0, Nombre))
         End Function
     End Class
 
@@ -188,7 +188,7 @@ Namespace dst_AffaireTableAdapters
         End Sub
         ''' <summary>The last affaires the login used, the most recent first.</summary>
         Public Function FillByLogin(ByVal dataTable As dst_Affaire.AFFAIRE_RECENTEDataTable, ByVal Login As String, ByVal Nombre As Integer) As Integer
-            Return Remplir(dataTable, "SELECT TOP " & Math.Max(0, Nombre) & " * FROM AFFAIRE_RECENTE WHERE Login = @p0 ORDER BY DateAcces DESC", Login)
+            Return Remplir(dataTable, "SELECT TOP (@p1) * FROM AFFAIRE_RECENTE WHERE Login = @p0 ORDER BY DateAcces DESC", Login, Math.Max(0, Nombre))
         End Function
     End Class
 
@@ -221,9 +221,6 @@ Namespace dst_ListeDiffusionTableAdapters
         Public Sub New()
             MyBase.New("CONTACT_LISTE_DIFFUSION_CONTACTS", Function() Global.Messages.My.MySettings.Default.VALNENIA_ConnectionString)
         End Sub
-        Public Function FillByIdListe(ByVal dataTable As dst_ListeDiffusion.CONTACT_LISTE_DIFFUSION_CONTACTSDataTable, ByVal IdListe As Integer) As Integer
-            Return Remplir(dataTable, "SELECT * FROM CONTACT_LISTE_DIFFUSION_CONTACTS WHERE IdListe = @p0", IdListe)
-        End Function
     End Class
 
 End Namespace

@@ -1,5 +1,5 @@
-' The rest of the typed DataSet dst_Contact (the code the DataSet designer generates from its schema): the tables,
-' rows and change events that the other pieces of dst_Contact do not hold.
+' The rest of the typed DataSet dst_Contact (the code the DataSet designer generates from its schema), as far as the
+' files use it: the tables, rows and change events that the other pieces of dst_Contact do not hold.
 Option Strict Off
 Option Explicit On
 
@@ -14,24 +14,6 @@ Partial Public Class dst_Contact
         Me.InitClass()
         Me.EndInit()
     End Sub
-    <Global.System.ComponentModel.Browsable(false)>  _
-    Public ReadOnly Property CONTACT() As CONTACTDataTable
-        Get
-            Return Me.tableCONTACT
-        End Get
-    End Property
-    <Global.System.ComponentModel.Browsable(false)>  _
-    Public ReadOnly Property CONTACT_INTERLOCUTEUR() As CONTACT_INTERLOCUTEURDataTable
-        Get
-            Return Me.tableCONTACT_INTERLOCUTEUR
-        End Get
-    End Property
-    <Global.System.ComponentModel.Browsable(false)>  _
-    Public ReadOnly Property CONTACT_RECENT() As CONTACT_RECENTDataTable
-        Get
-            Return Me.tableCONTACT_RECENT
-        End Get
-    End Property
     Public Overrides Function Clone() As Global.System.Data.DataSet
         Dim cln As dst_Contact = CType(MyBase.Clone,dst_Contact)
         cln.InitVars()
@@ -70,30 +52,9 @@ Partial Public Class dst_Contact
             Me.InitClass()
             Me.EndInit()
         End Sub
-        Friend Sub New(ByVal table As Global.System.Data.DataTable)
-            MyBase.New()
-            Me.TableName = table.TableName
-            If (table.CaseSensitive <> table.DataSet.CaseSensitive) Then
-                Me.CaseSensitive = table.CaseSensitive
-            End If
-            If (table.Locale.ToString <> table.DataSet.Locale.ToString) Then
-                Me.Locale = table.Locale
-            End If
-            Me.Prefix = table.Prefix
-            Me.MinimumCapacity = table.MinimumCapacity
-        End Sub
-        Protected Sub New(ByVal info As Global.System.Runtime.Serialization.SerializationInfo, ByVal context As Global.System.Runtime.Serialization.StreamingContext)
-            MyBase.New(info, context)
-            Me.InitVars()
-        End Sub
         Public ReadOnly Property IdContactColumn() As Global.System.Data.DataColumn
             Get
                 Return Me.columnIdContact
-            End Get
-        End Property
-        Public ReadOnly Property CodeContactColumn() As Global.System.Data.DataColumn
-            Get
-                Return Me.columnCodeContact
             End Get
         End Property
         Public ReadOnly Property NomColumn() As Global.System.Data.DataColumn
@@ -106,89 +67,9 @@ Partial Public Class dst_Contact
                 Return Me.columnPrenom
             End Get
         End Property
-        Public ReadOnly Property TitreColumn() As Global.System.Data.DataColumn
-            Get
-                Return Me.columnTitre
-            End Get
-        End Property
-        Public ReadOnly Property SocieteColumn() As Global.System.Data.DataColumn
-            Get
-                Return Me.columnSociete
-            End Get
-        End Property
         Public ReadOnly Property Affiche_CommeColumn() As Global.System.Data.DataColumn
             Get
                 Return Me.columnAffiche_Comme
-            End Get
-        End Property
-        Public ReadOnly Property PageWebColumn() As Global.System.Data.DataColumn
-            Get
-                Return Me.columnPageWeb
-            End Get
-        End Property
-        Public ReadOnly Property Adresse_IMColumn() As Global.System.Data.DataColumn
-            Get
-                Return Me.columnAdresse_IM
-            End Get
-        End Property
-        Public ReadOnly Property ImageColumn() As Global.System.Data.DataColumn
-            Get
-                Return Me.columnImage
-            End Get
-        End Property
-        Public ReadOnly Property NotesColumn() As Global.System.Data.DataColumn
-            Get
-                Return Me.columnNotes
-            End Get
-        End Property
-        Public ReadOnly Property Chiffre_AffaireColumn() As Global.System.Data.DataColumn
-            Get
-                Return Me.columnChiffre_Affaire
-            End Get
-        End Property
-        Public ReadOnly Property SIRENColumn() As Global.System.Data.DataColumn
-            Get
-                Return Me.columnSIREN
-            End Get
-        End Property
-        Public ReadOnly Property SIRETColumn() As Global.System.Data.DataColumn
-            Get
-                Return Me.columnSIRET
-            End Get
-        End Property
-        Public ReadOnly Property NumTVAColumn() As Global.System.Data.DataColumn
-            Get
-                Return Me.columnNumTVA
-            End Get
-        End Property
-        Public ReadOnly Property FonctionColumn() As Global.System.Data.DataColumn
-            Get
-                Return Me.columnFonction
-            End Get
-        End Property
-        Public ReadOnly Property ServiceColumn() As Global.System.Data.DataColumn
-            Get
-                Return Me.columnService
-            End Get
-        End Property
-        Public ReadOnly Property BureauColumn() As Global.System.Data.DataColumn
-            Get
-                Return Me.columnBureau
-            End Get
-        End Property
-        Public ReadOnly Property PosteColumn() As Global.System.Data.DataColumn
-            Get
-                Return Me.columnPoste
-            End Get
-        End Property
-        Public ReadOnly Property Tel_BureauColumn() As Global.System.Data.DataColumn
-            Get
-                Return Me.columnTel_Bureau
-            End Get
-        End Property
-        Public ReadOnly Property Tel_Bureau_2Column() As Global.System.Data.DataColumn
-            Get
-                Return Me.columnTel_Bureau_2
             End Get
         End Property
         Public ReadOnly Property Tel_TelecopieColumn() As Global.System.Data.DataColumn
@@ -376,16 +257,6 @@ Partial Public Class dst_Contact
                 Return Me.columnLoginCreateur
             End Get
         End Property
-        Public ReadOnly Property DateModifInfosContactspourSynchroColumn() As Global.System.Data.DataColumn
-            Get
-                Return Me.columnDateModifInfosContactspourSynchro
-            End Get
-        End Property
-        Public ReadOnly Property BlnImageModifeepourSynchroColumn() As Global.System.Data.DataColumn
-            Get
-                Return Me.columnBlnImageModifeepourSynchro
-            End Get
-        End Property
         <Global.System.ComponentModel.Browsable(false)>  _
         Public ReadOnly Property Count() As Integer
             Get
@@ -401,12 +272,6 @@ Partial Public Class dst_Contact
         Public Event CONTACTRowChanged As CONTACTRowChangeEventHandler
         Public Event CONTACTRowDeleting As CONTACTRowChangeEventHandler
         Public Event CONTACTRowDeleted As CONTACTRowChangeEventHandler
-        Public Overloads Sub AddCONTACTRow(ByVal row As CONTACTRow)
-            Me.Rows.Add(row)
-        End Sub
-        Public Function FindByIdContact(ByVal IdContact As Integer) As CONTACTRow
-            Return CType(Me.Rows.Find(New Object() {IdContact}),CONTACTRow)
-        End Function
         Public Overrides Function Clone() As Global.System.Data.DataTable
             Dim cln As CONTACTDataTable = CType(MyBase.Clone,CONTACTDataTable)
             cln.InitVars
@@ -491,24 +356,6 @@ Partial Public Class dst_Contact
                 Me(Me.tableCONTACT.IdContactColumn) = value
             End Set
         End Property
-        Public Property CodeContact() As String
-            Get
-                Try 
-                    Return CType(Me(Me.tableCONTACT.CodeContactColumn),String)
-                Catch e As Global.System.InvalidCastException
-                    Throw New Global.System.Data.StrongTypingException("La valeur pour la colonne ''CodeContact'' dans la table ''CONTACT'' est DBNull.", e)
-                End Try
-            End Get
-            Set
-                Me(Me.tableCONTACT.CodeContactColumn) = value
-            End Set
-        End Property
-        Public Function IsCodeContactNull() As Boolean
-            Return Me.IsNull(Me.tableCONTACT.CodeContactColumn)
-        End Function
-        Public Sub SetCodeContactNull()
-            Me(Me.tableCONTACT.CodeContactColumn) = Global.System.Convert.DBNull
-        End Sub
         Public Property Nom() As String
             Get
                 Try 
@@ -524,9 +371,6 @@ Partial Public Class dst_Contact
         Public Function IsNomNull() As Boolean
             Return Me.IsNull(Me.tableCONTACT.NomColumn)
         End Function
-        Public Sub SetNomNull()
-            Me(Me.tableCONTACT.NomColumn) = Global.System.Convert.DBNull
-        End Sub
         Public Property Prenom() As String
             Get
                 Try 
@@ -542,45 +386,6 @@ Partial Public Class dst_Contact
         Public Function IsPrenomNull() As Boolean
             Return Me.IsNull(Me.tableCONTACT.PrenomColumn)
         End Function
-        Public Sub SetPrenomNull()
-            Me(Me.tableCONTACT.PrenomColumn) = Global.System.Convert.DBNull
-        End Sub
-        Public Property Titre() As String
-            Get
-                Try 
-                    Return CType(Me(Me.tableCONTACT.TitreColumn),String)
-                Catch e As Global.System.InvalidCastException
-                    Throw New Global.System.Data.StrongTypingException("La valeur pour la colonne ''Titre'' dans la table ''CONTACT'' est DBNull.", e)
-                End Try
-            End Get
-            Set
-                Me(Me.tableCONTACT.TitreColumn) = value
-            End Set
-        End Property
-        Public Function IsTitreNull() As Boolean
-            Return Me.IsNull(Me.tableCONTACT.TitreColumn)
-        End Function
-        Public Sub SetTitreNull()
-            Me(Me.tableCONTACT.TitreColumn) = Global.System.Convert.DBNull
-        End Sub
-        Public Property Societe() As String
-            Get
-                Try 
-                    Return CType(Me(Me.tableCONTACT.SocieteColumn),String)
-                Catch e As Global.System.InvalidCastException
-                    Throw New Global.System.Data.StrongTypingException("La valeur pour la colonne ''Societe'' dans la table ''CONTACT'' est DBNull.", e)
-                End Try
-            End Get
-            Set
-                Me(Me.tableCONTACT.SocieteColumn) = value
-            End Set
-        End Property
-        Public Function IsSocieteNull() As Boolean
-            Return Me.IsNull(Me.tableCONTACT.SocieteColumn)
-        End Function
-        Public Sub SetSocieteNull()
-            Me(Me.tableCONTACT.SocieteColumn) = Global.System.Convert.DBNull
-        End Sub
         Public Property Affiche_Comme() As String
             Get
                 Try 
@@ -596,551 +401,27 @@ Partial Public Class dst_Contact
         Public Function IsAffiche_CommeNull() As Boolean
             Return Me.IsNull(Me.tableCONTACT.Affiche_CommeColumn)
         End Function
-        Public Sub SetAffiche_CommeNull()
-            Me(Me.tableCONTACT.Affiche_CommeColumn) = Global.System.Convert.DBNull
-        End Sub
-        Public Property PageWeb() As String
-            Get
-                Try 
-                    Return CType(Me(Me.tableCONTACT.PageWebColumn),String)
-                Catch e As Global.System.InvalidCastException
-                    Throw New Global.System.Data.StrongTypingException("La valeur pour la colonne ''PageWeb'' dans la table ''CONTACT'' est DBNull.", e)
-                End Try
-            End Get
-            Set
-                Me(Me.tableCONTACT.PageWebColumn) = value
-            End Set
-        End Property
-        Public Function IsPageWebNull() As Boolean
-            Return Me.IsNull(Me.tableCONTACT.PageWebColumn)
-        End Function
-        Public Sub SetPageWebNull()
-            Me(Me.tableCONTACT.PageWebColumn) = Global.System.Convert.DBNull
-        End Sub
-        Public Property Adresse_IM() As String
-            Get
-                Try 
-                    Return CType(Me(Me.tableCONTACT.Adresse_IMColumn),String)
-                Catch e As Global.System.InvalidCastException
-                    Throw New Global.System.Data.StrongTypingException("La valeur pour la colonne ''Adresse_IM'' dans la table ''CONTACT'' est DBNull.", e)
-                End Try
-            End Get
-            Set
-                Me(Me.tableCONTACT.Adresse_IMColumn) = value
-            End Set
-        End Property
-        Public Function IsAdresse_IMNull() As Boolean
-            Return Me.IsNull(Me.tableCONTACT.Adresse_IMColumn)
-        End Function
-        Public Sub SetAdresse_IMNull()
-            Me(Me.tableCONTACT.Adresse_IMColumn) = Global.System.Convert.DBNull
-        End Sub
-        Public Property Image() As Byte()
-            Get
-                Try 
-                    Return CType(Me(Me.tableCONTACT.ImageColumn),Byte())
-                Catch e As Global.System.InvalidCastException
-                    Throw New Global.System.Data.StrongTypingException("La valeur pour la colonne ''Image'' dans la table ''CONTACT'' est DBNull.", e)
-                End Try
-            End Get
-            Set
-                Me(Me.tableCONTACT.ImageColumn) = value
-            End Set
-        End Property
-        Public Function IsImageNull() As Boolean
-            Return Me.IsNull(Me.tableCONTACT.ImageColumn)
-        End Function
-        Public Sub SetImageNull()
-            Me(Me.tableCONTACT.ImageColumn) = Global.System.Convert.DBNull
-        End Sub
-        Public Property Notes() As String
-            Get
-                Try 
-                    Return CType(Me(Me.tableCONTACT.NotesColumn),String)
-                Catch e As Global.System.InvalidCastException
-                    Throw New Global.System.Data.StrongTypingException("La valeur pour la colonne ''Notes'' dans la table ''CONTACT'' est DBNull.", e)
-                End Try
-            End Get
-            Set
-                Me(Me.tableCONTACT.NotesColumn) = value
-            End Set
-        End Property
-        Public Function IsNotesNull() As Boolean
-            Return Me.IsNull(Me.tableCONTACT.NotesColumn)
-        End Function
-        Public Sub SetNotesNull()
-            Me(Me.tableCONTACT.NotesColumn) = Global.System.Convert.DBNull
-        End Sub
-        Public Property Chiffre_Affaire() As Decimal
-            Get
-                Try 
-                    Return CType(Me(Me.tableCONTACT.Chiffre_AffaireColumn),Decimal)
-                Catch e As Global.System.InvalidCastException
-                    Throw New Global.System.Data.StrongTypingException("La valeur pour la colonne ''Chiffre_Affaire'' dans la table ''CONTACT'' est DBNull.", e)
-                End Try
-            End Get
-            Set
-                Me(Me.tableCONTACT.Chiffre_AffaireColumn) = value
-            End Set
-        End Property
-        Public Function IsChiffre_AffaireNull() As Boolean
-            Return Me.IsNull(Me.tableCONTACT.Chiffre_AffaireColumn)
-        End Function
-        Public Sub SetChiffre_AffaireNull()
-            Me(Me.tableCONTACT.Chiffre_AffaireColumn) = Global.System.Convert.DBNull
-        End Sub
-        Public Property SIREN() As String
-            Get
-                Try 
-                    Return CType(Me(Me.tableCONTACT.SIRENColumn),String)
-                Catch e As Global.System.InvalidCastException
-                    Throw New Global.System.Data.StrongTypingException("La valeur pour la colonne ''SIREN'' dans la table ''CONTACT'' est DBNull.", e)
-                End Try
-            End Get
-            Set
-                Me(Me.tableCONTACT.SIRENColumn) = value
-            End Set
-        End Property
-        Public Function IsSIRENNull() As Boolean
-            Return Me.IsNull(Me.tableCONTACT.SIRENColumn)
-        End Function
-        Public Sub SetSIRENNull()
-            Me(Me.tableCONTACT.SIRENColumn) = Global.System.Convert.DBNull
-        End Sub
-        Public Property SIRET() As String
-            Get
-                Try 
-                    Return CType(Me(Me.tableCONTACT.SIRETColumn),String)
-                Catch e As Global.System.InvalidCastException
-                    Throw New Global.System.Data.StrongTypingException("La valeur pour la colonne ''SIRET'' dans la table ''CONTACT'' est DBNull.", e)
-                End Try
-            End Get
-            Set
-                Me(Me.tableCONTACT.SIRETColumn) = value
-            End Set
-        End Property
-        Public Function IsSIRETNull() As Boolean
-            Return Me.IsNull(Me.tableCONTACT.SIRETColumn)
-        End Function
-        Public Sub SetSIRETNull()
-            Me(Me.tableCONTACT.SIRETColumn) = Global.System.Convert.DBNull
-        End Sub
-        Public Property NumTVA() As String
-            Get
-                Try 
-                    Return CType(Me(Me.tableCONTACT.NumTVAColumn),String)
-                Catch e As Global.System.InvalidCastException
-                    Throw New Global.System.Data.StrongTypingException("La valeur pour la colonne ''NumTVA'' dans la table ''CONTACT'' est DBNull.", e)
-                End Try
-            End Get
-            Set
-                Me(Me.tableCONTACT.NumTVAColumn) = value
-            End Set
-        End Property
-        Public Function IsNumTVANull() As Boolean
-            Return Me.IsNull(Me.tableCONTACT.NumTVAColumn)
-        End Function
-        Public Sub SetNumTVANull()
-            Me(Me.tableCONTACT.NumTVAColumn) = Global.System.Convert.DBNull
-        End Sub
-        Public Property Fonction() As String
-            Get
-                Try 
-                    Return CType(Me(Me.tableCONTACT.FonctionColumn),String)
-                Catch e As Global.System.InvalidCastException
-                    Throw New Global.System.Data.StrongTypingException("La valeur pour la colonne ''Fonction'' dans la table ''CONTACT'' est DBNull.", e)
-                End Try
-            End Get
-            Set
-                Me(Me.tableCONTACT.FonctionColumn) = value
-            End Set
-        End Property
-        Public Function IsFonctionNull() As Boolean
-            Return Me.IsNull(Me.tableCONTACT.FonctionColumn)
-        End Function
-        Public Sub SetFonctionNull()
-            Me(Me.tableCONTACT.FonctionColumn) = Global.System.Convert.DBNull
-        End Sub
-        Public Property Service() As String
-            Get
-                Try 
-                    Return CType(Me(Me.tableCONTACT.ServiceColumn),String)
-                Catch e As Global.System.InvalidCastException
-                    Throw New Global.System.Data.StrongTypingException("La valeur pour la colonne ''Service'' dans la table ''CONTACT'' est DBNull.", e)
-                End Try
-            End Get
-            Set
-                Me(Me.tableCONTACT.ServiceColumn) = value
-            End Set
-        End Property
-        Public Function IsServiceNull() As Boolean
-            Return Me.IsNull(Me.tableCONTACT.ServiceColumn)
-        End Function
-        Public Sub SetServiceNull()
-            Me(Me.tableCONTACT.ServiceColumn) = Global.System.Convert.DBNull
-        End Sub
-        Public Property Bureau() As String
-            Get
-                Try 
-                    Return CType(Me(Me.tableCONTACT.BureauColumn),String)
-                Catch e As Global.System.InvalidCastException
-                    Throw New Global.System.Data.StrongTypingException("La valeur pour la colonne ''Bureau'' dans la table ''CONTACT'' est DBNull.", e)
-                End Try
-            End Get
-            Set
-                Me(Me.tableCONTACT.BureauColumn) = value
-            End Set
-        End Property
-        Public Function IsBureauNull() As Boolean
-            Return Me.IsNull(Me.tableCONTACT.BureauColumn)
-        End Function
-        Public Sub SetBureauNull()
-            Me(Me.tableCONTACT.BureauColumn) = Global.System.Convert.DBNull
-        End Sub
-        Public Property Poste() As String
-            Get
-                Try 
-                    Return CType(Me(Me.tableCONTACT.PosteColumn),String)
-                Catch e As Global.System.InvalidCastException
-                    Throw New Global.System.Data.StrongTypingException("La valeur pour la colonne ''Poste'' dans la table ''CONTACT'' est DBNull.", e)
-                End Try
-            End Get
-            Set
-                Me(Me.tableCONTACT.PosteColumn) = value
-            End Set
-        End Property
-        Public Function IsPosteNull() As Boolean
-            Return Me.IsNull(Me.tableCONTACT.PosteColumn)
-        End Function
-        Public Sub SetPosteNull()
-            Me(Me.tableCONTACT.PosteColumn) = Global.System.Convert.DBNull
-        End Sub
-        Public Property Tel_Bureau() As String
-            Get
-                Try 
-                    Return CType(Me(Me.tableCONTACT.Tel_BureauColumn),String)
-                Catch e As Global.System.InvalidCastException
-                    Throw New Global.System.Data.StrongTypingException("La valeur pour la colonne ''Tel_Bureau'' dans la table ''CONTACT'' est DBNull.", e)
-                End Try
-            End Get
-            Set
-                Me(Me.tableCONTACT.Tel_BureauColumn) = value
-            End Set
-        End Property
-        Public Function IsTel_BureauNull() As Boolean
-            Return Me.IsNull(Me.tableCONTACT.Tel_BureauColumn)
-        End Function
-        Public Sub SetTel_BureauNull()
-            Me(Me.tableCONTACT.Tel_BureauColumn) = Global.System.Convert.DBNull
-        End Sub
-        Public Property Tel_Bureau_2() As String
-            Get
-                Try 
-                    Return CType(Me(Me.tableCONTACT.Tel_Bureau_2Column),String)
-                Catch e As Global.System.InvalidCastException
-                    Throw New Global.System.Data.StrongTypingException("La valeur pour la colonne ''Tel_Bureau_2'' dans la table ''CONTACT'' est DBNull.", e)
-                End Try
-            End Get
-            Set
-                Me(Me.tableCONTACT.Tel_Bureau_2Column) = value
-            End Set
-        End Property
-        Public Function IsTel_Bureau_2Null() As Boolean
-            Return Me.IsNull(Me.tableCONTACT.Tel_Bureau_2Column)
-        End Function
-        Public Sub SetTel_Bureau_2Null()
-            Me(Me.tableCONTACT.Tel_Bureau_2Column) = Global.System.Convert.DBNull
-        End Sub
-        Public Function IsTel_TelecopieNull() As Boolean
-            Return Me.IsNull(Me.tableCONTACT.Tel_TelecopieColumn)
-        End Function
-        Public Sub SetTel_TelecopieNull()
-            Me(Me.tableCONTACT.Tel_TelecopieColumn) = Global.System.Convert.DBNull
-        End Sub
-        Public Function IsTel_Telecopie_2Null() As Boolean
-            Return Me.IsNull(Me.tableCONTACT.Tel_Telecopie_2Column)
-        End Function
-        Public Sub SetTel_Telecopie_2Null()
-            Me(Me.tableCONTACT.Tel_Telecopie_2Column) = Global.System.Convert.DBNull
-        End Sub
-        Public Function IsTel_DomicileNull() As Boolean
-            Return Me.IsNull(Me.tableCONTACT.Tel_DomicileColumn)
-        End Function
-        Public Sub SetTel_DomicileNull()
-            Me(Me.tableCONTACT.Tel_DomicileColumn) = Global.System.Convert.DBNull
-        End Sub
-        Public Function IsTel_Domicile_2Null() As Boolean
-            Return Me.IsNull(Me.tableCONTACT.Tel_Domicile_2Column)
-        End Function
-        Public Sub SetTel_Domicile_2Null()
-            Me(Me.tableCONTACT.Tel_Domicile_2Column) = Global.System.Convert.DBNull
-        End Sub
-        Public Function IsTel_MobileNull() As Boolean
-            Return Me.IsNull(Me.tableCONTACT.Tel_MobileColumn)
-        End Function
-        Public Sub SetTel_MobileNull()
-            Me(Me.tableCONTACT.Tel_MobileColumn) = Global.System.Convert.DBNull
-        End Sub
-        Public Function IsTel_Mobile_2Null() As Boolean
-            Return Me.IsNull(Me.tableCONTACT.Tel_Mobile_2Column)
-        End Function
-        Public Sub SetTel_Mobile_2Null()
-            Me(Me.tableCONTACT.Tel_Mobile_2Column) = Global.System.Convert.DBNull
-        End Sub
-        Public Function IsTel_PrincipalNull() As Boolean
-            Return Me.IsNull(Me.tableCONTACT.Tel_PrincipalColumn)
-        End Function
-        Public Sub SetTel_PrincipalNull()
-            Me(Me.tableCONTACT.Tel_PrincipalColumn) = Global.System.Convert.DBNull
-        End Sub
-        Public Function IsTypeTel_1Null() As Boolean
-            Return Me.IsNull(Me.tableCONTACT.TypeTel_1Column)
-        End Function
-        Public Sub SetTypeTel_1Null()
-            Me(Me.tableCONTACT.TypeTel_1Column) = Global.System.Convert.DBNull
-        End Sub
-        Public Function IsTypeTel_2Null() As Boolean
-            Return Me.IsNull(Me.tableCONTACT.TypeTel_2Column)
-        End Function
-        Public Sub SetTypeTel_2Null()
-            Me(Me.tableCONTACT.TypeTel_2Column) = Global.System.Convert.DBNull
-        End Sub
-        Public Function IsTypeTel_3Null() As Boolean
-            Return Me.IsNull(Me.tableCONTACT.TypeTel_3Column)
-        End Function
-        Public Sub SetTypeTel_3Null()
-            Me(Me.tableCONTACT.TypeTel_3Column) = Global.System.Convert.DBNull
-        End Sub
-        Public Function IsTypeTel_4Null() As Boolean
-            Return Me.IsNull(Me.tableCONTACT.TypeTel_4Column)
-        End Function
-        Public Sub SetTypeTel_4Null()
-            Me(Me.tableCONTACT.TypeTel_4Column) = Global.System.Convert.DBNull
-        End Sub
-        Public Function IsTypeAdresseNull() As Boolean
-            Return Me.IsNull(Me.tableCONTACT.TypeAdresseColumn)
-        End Function
-        Public Sub SetTypeAdresseNull()
-            Me(Me.tableCONTACT.TypeAdresseColumn) = Global.System.Convert.DBNull
-        End Sub
-        Public Function IsTypeMailNull() As Boolean
-            Return Me.IsNull(Me.tableCONTACT.TypeMailColumn)
-        End Function
-        Public Sub SetTypeMailNull()
-            Me(Me.tableCONTACT.TypeMailColumn) = Global.System.Convert.DBNull
-        End Sub
         Public Function IsMail_1Null() As Boolean
             Return Me.IsNull(Me.tableCONTACT.Mail_1Column)
         End Function
-        Public Sub SetMail_1Null()
-            Me(Me.tableCONTACT.Mail_1Column) = Global.System.Convert.DBNull
-        End Sub
         Public Function IsMail_2Null() As Boolean
             Return Me.IsNull(Me.tableCONTACT.Mail_2Column)
         End Function
-        Public Sub SetMail_2Null()
-            Me(Me.tableCONTACT.Mail_2Column) = Global.System.Convert.DBNull
-        End Sub
         Public Function IsMail_3Null() As Boolean
             Return Me.IsNull(Me.tableCONTACT.Mail_3Column)
         End Function
-        Public Sub SetMail_3Null()
-            Me(Me.tableCONTACT.Mail_3Column) = Global.System.Convert.DBNull
-        End Sub
-        Public Function IsRue_BureauNull() As Boolean
-            Return Me.IsNull(Me.tableCONTACT.Rue_BureauColumn)
-        End Function
-        Public Sub SetRue_BureauNull()
-            Me(Me.tableCONTACT.Rue_BureauColumn) = Global.System.Convert.DBNull
-        End Sub
-        Public Function IsRue_DomicileNull() As Boolean
-            Return Me.IsNull(Me.tableCONTACT.Rue_DomicileColumn)
-        End Function
-        Public Sub SetRue_DomicileNull()
-            Me(Me.tableCONTACT.Rue_DomicileColumn) = Global.System.Convert.DBNull
-        End Sub
-        Public Function IsRue_AutreNull() As Boolean
-            Return Me.IsNull(Me.tableCONTACT.Rue_AutreColumn)
-        End Function
-        Public Sub SetRue_AutreNull()
-            Me(Me.tableCONTACT.Rue_AutreColumn) = Global.System.Convert.DBNull
-        End Sub
-        Public Function IsCP_BureauNull() As Boolean
-            Return Me.IsNull(Me.tableCONTACT.CP_BureauColumn)
-        End Function
-        Public Sub SetCP_BureauNull()
-            Me(Me.tableCONTACT.CP_BureauColumn) = Global.System.Convert.DBNull
-        End Sub
-        Public Function IsCP_DomicileNull() As Boolean
-            Return Me.IsNull(Me.tableCONTACT.CP_DomicileColumn)
-        End Function
-        Public Sub SetCP_DomicileNull()
-            Me(Me.tableCONTACT.CP_DomicileColumn) = Global.System.Convert.DBNull
-        End Sub
-        Public Function IsCP_AutreNull() As Boolean
-            Return Me.IsNull(Me.tableCONTACT.CP_AutreColumn)
-        End Function
-        Public Sub SetCP_AutreNull()
-            Me(Me.tableCONTACT.CP_AutreColumn) = Global.System.Convert.DBNull
-        End Sub
-        Public Function IsVille_BureauNull() As Boolean
-            Return Me.IsNull(Me.tableCONTACT.Ville_BureauColumn)
-        End Function
-        Public Sub SetVille_BureauNull()
-            Me(Me.tableCONTACT.Ville_BureauColumn) = Global.System.Convert.DBNull
-        End Sub
-        Public Function IsVille_DomicileNull() As Boolean
-            Return Me.IsNull(Me.tableCONTACT.Ville_DomicileColumn)
-        End Function
-        Public Sub SetVille_DomicileNull()
-            Me(Me.tableCONTACT.Ville_DomicileColumn) = Global.System.Convert.DBNull
-        End Sub
-        Public Function IsVille_AutreNull() As Boolean
-            Return Me.IsNull(Me.tableCONTACT.Ville_AutreColumn)
-        End Function
-        Public Sub SetVille_AutreNull()
-            Me(Me.tableCONTACT.Ville_AutreColumn) = Global.System.Convert.DBNull
-        End Sub
-        Public Function IsType_AdressePostaleNull() As Boolean
-            Return Me.IsNull(Me.tableCONTACT.Type_AdressePostaleColumn)
-        End Function
-        Public Sub SetType_AdressePostaleNull()
-            Me(Me.tableCONTACT.Type_AdressePostaleColumn) = Global.System.Convert.DBNull
-        End Sub
-        Public Function IsDept_BureauNull() As Boolean
-            Return Me.IsNull(Me.tableCONTACT.Dept_BureauColumn)
-        End Function
-        Public Sub SetDept_BureauNull()
-            Me(Me.tableCONTACT.Dept_BureauColumn) = Global.System.Convert.DBNull
-        End Sub
-        Public Function IsDept_DomicileNull() As Boolean
-            Return Me.IsNull(Me.tableCONTACT.Dept_DomicileColumn)
-        End Function
-        Public Sub SetDept_DomicileNull()
-            Me(Me.tableCONTACT.Dept_DomicileColumn) = Global.System.Convert.DBNull
-        End Sub
-        Public Function IsDept_AutreNull() As Boolean
-            Return Me.IsNull(Me.tableCONTACT.Dept_AutreColumn)
-        End Function
-        Public Sub SetDept_AutreNull()
-            Me(Me.tableCONTACT.Dept_AutreColumn) = Global.System.Convert.DBNull
-        End Sub
         Public Function IsArchiveNull() As Boolean
             Return Me.IsNull(Me.tableCONTACT.ArchiveColumn)
         End Function
-        Public Sub SetArchiveNull()
-            Me(Me.tableCONTACT.ArchiveColumn) = Global.System.Convert.DBNull
-        End Sub
-        Public Function IsDateModifNull() As Boolean
-            Return Me.IsNull(Me.tableCONTACT.DateModifColumn)
-        End Function
-        Public Sub SetDateModifNull()
-            Me(Me.tableCONTACT.DateModifColumn) = Global.System.Convert.DBNull
-        End Sub
-        Public Function IsOutlookIdNull() As Boolean
-            Return Me.IsNull(Me.tableCONTACT.OutlookIdColumn)
-        End Function
-        Public Sub SetOutlookIdNull()
-            Me(Me.tableCONTACT.OutlookIdColumn) = Global.System.Convert.DBNull
-        End Sub
-        Public Function IsModificationOutlookNull() As Boolean
-            Return Me.IsNull(Me.tableCONTACT.ModificationOutlookColumn)
-        End Function
-        Public Sub SetModificationOutlookNull()
-            Me(Me.tableCONTACT.ModificationOutlookColumn) = Global.System.Convert.DBNull
-        End Sub
-        Public Function IsCategoriesNull() As Boolean
-            Return Me.IsNull(Me.tableCONTACT.CategoriesColumn)
-        End Function
-        Public Sub SetCategoriesNull()
-            Me(Me.tableCONTACT.CategoriesColumn) = Global.System.Convert.DBNull
-        End Sub
-        Public Function IsNomDossierContactNull() As Boolean
-            Return Me.IsNull(Me.tableCONTACT.NomDossierContactColumn)
-        End Function
-        Public Sub SetNomDossierContactNull()
-            Me(Me.tableCONTACT.NomDossierContactColumn) = Global.System.Convert.DBNull
-        End Sub
-        Public Function IsContactPriveNull() As Boolean
-            Return Me.IsNull(Me.tableCONTACT.ContactPriveColumn)
-        End Function
-        Public Sub SetContactPriveNull()
-            Me(Me.tableCONTACT.ContactPriveColumn) = Global.System.Convert.DBNull
-        End Sub
-        Public Function IsLoginCreateurNull() As Boolean
-            Return Me.IsNull(Me.tableCONTACT.LoginCreateurColumn)
-        End Function
-        Public Sub SetLoginCreateurNull()
-            Me(Me.tableCONTACT.LoginCreateurColumn) = Global.System.Convert.DBNull
-        End Sub
-        Public Property DateModifInfosContactspourSynchro() As Date
-            Get
-                Try 
-                    Return CType(Me(Me.tableCONTACT.DateModifInfosContactspourSynchroColumn),Date)
-                Catch e As Global.System.InvalidCastException
-                    Throw New Global.System.Data.StrongTypingException("La valeur pour la colonne ''DateModifInfosContactspourSynchro'' dans la table ''CONTACT'' est DBNull.", e)
-                End Try
-            End Get
-            Set
-                Me(Me.tableCONTACT.DateModifInfosContactspourSynchroColumn) = value
-            End Set
-        End Property
-        Public Function IsDateModifInfosContactspourSynchroNull() As Boolean
-            Return Me.IsNull(Me.tableCONTACT.DateModifInfosContactspourSynchroColumn)
-        End Function
-        Public Sub SetDateModifInfosContactspourSynchroNull()
-            Me(Me.tableCONTACT.DateModifInfosContactspourSynchroColumn) = Global.System.Convert.DBNull
-        End Sub
-        Public Property BlnImageModifeepourSynchro() As Boolean
-            Get
-                Try 
-                    Return CType(Me(Me.tableCONTACT.BlnImageModifeepourSynchroColumn),Boolean)
-                Catch e As Global.System.InvalidCastException
-                    Throw New Global.System.Data.StrongTypingException("La valeur pour la colonne ''BlnImageModifeepourSynchro'' dans la table ''CONTACT'' est DBNull.", e)
-                End Try
-            End Get
-            Set
-                Me(Me.tableCONTACT.BlnImageModifeepourSynchroColumn) = value
-            End Set
-        End Property
-        Public Function IsBlnImageModifeepourSynchroNull() As Boolean
-            Return Me.IsNull(Me.tableCONTACT.BlnImageModifeepourSynchroColumn)
-        End Function
-        Public Sub SetBlnImageModifeepourSynchroNull()
-            Me(Me.tableCONTACT.BlnImageModifeepourSynchroColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     Public Class CONTACTRowChangeEvent
         Inherits Global.System.EventArgs
-        Private eventRow As CONTACTRow
-        Private eventAction As Global.System.Data.DataRowAction
         Public Sub New(ByVal row As CONTACTRow, ByVal action As Global.System.Data.DataRowAction)
             MyBase.New
-            Me.eventRow = row
-            Me.eventAction = action
         End Sub
-        Public ReadOnly Property Row() As CONTACTRow
-            Get
-                Return Me.eventRow
-            End Get
-        End Property
-        Public ReadOnly Property Action() As Global.System.Data.DataRowAction
-            Get
-                Return Me.eventAction
-            End Get
-        End Property
     End Class
     Public Delegate Sub CONTACTRowChangeEventHandler(ByVal sender As Object, ByVal e As CONTACTRowChangeEvent)
     Partial Public Class CONTACT_INTERLOCUTEURDataTable
-        Public Event CONTACT_INTERLOCUTEURRowChanged As CONTACT_INTERLOCUTEURRowChangeEventHandler
-        Public Event CONTACT_INTERLOCUTEURRowDeleting As CONTACT_INTERLOCUTEURRowChangeEventHandler
-        Public Event CONTACT_INTERLOCUTEURRowDeleted As CONTACT_INTERLOCUTEURRowChangeEventHandler
-        Public Overloads Sub AddCONTACT_INTERLOCUTEURRow(ByVal row As CONTACT_INTERLOCUTEURRow)
-            Me.Rows.Add(row)
-        End Sub
-        Public Function FindByIdInterlocuteur(ByVal IdInterlocuteur As Integer) As CONTACT_INTERLOCUTEURRow
-            Return CType(Me.Rows.Find(New Object() {IdInterlocuteur}),CONTACT_INTERLOCUTEURRow)
-        End Function
         Public Overrides Function Clone() As Global.System.Data.DataTable
             Dim cln As CONTACT_INTERLOCUTEURDataTable = CType(MyBase.Clone,CONTACT_INTERLOCUTEURDataTable)
             cln.InitVars
@@ -1188,34 +469,12 @@ Partial Public Class dst_Contact
             Me.columnIdInterlocuteur.Unique = true
             Me.columnIdContact.AllowDBNull = false
         End Sub
-        Public Function NewCONTACT_INTERLOCUTEURRow() As CONTACT_INTERLOCUTEURRow
-            Return CType(Me.NewRow,CONTACT_INTERLOCUTEURRow)
-        End Function
         Protected Overrides Function NewRowFromBuilder(ByVal builder As Global.System.Data.DataRowBuilder) As Global.System.Data.DataRow
             Return New CONTACT_INTERLOCUTEURRow(builder)
         End Function
         Protected Overrides Function GetRowType() As Global.System.Type
             Return GetType(CONTACT_INTERLOCUTEURRow)
         End Function
-        Protected Overrides Sub OnRowChanged(ByVal e As Global.System.Data.DataRowChangeEventArgs)
-            MyBase.OnRowChanged(e)
-            RaiseEvent CONTACT_INTERLOCUTEURRowChanged(Me, New CONTACT_INTERLOCUTEURRowChangeEvent(CType(e.Row,CONTACT_INTERLOCUTEURRow), e.Action))
-        End Sub
-        Protected Overrides Sub OnRowChanging(ByVal e As Global.System.Data.DataRowChangeEventArgs)
-            MyBase.OnRowChanging(e)
-            RaiseEvent CONTACT_INTERLOCUTEURRowChanging(Me, New CONTACT_INTERLOCUTEURRowChangeEvent(CType(e.Row,CONTACT_INTERLOCUTEURRow), e.Action))
-        End Sub
-        Protected Overrides Sub OnRowDeleted(ByVal e As Global.System.Data.DataRowChangeEventArgs)
-            MyBase.OnRowDeleted(e)
-            RaiseEvent CONTACT_INTERLOCUTEURRowDeleted(Me, New CONTACT_INTERLOCUTEURRowChangeEvent(CType(e.Row,CONTACT_INTERLOCUTEURRow), e.Action))
-        End Sub
-        Protected Overrides Sub OnRowDeleting(ByVal e As Global.System.Data.DataRowChangeEventArgs)
-            MyBase.OnRowDeleting(e)
-            RaiseEvent CONTACT_INTERLOCUTEURRowDeleting(Me, New CONTACT_INTERLOCUTEURRowChangeEvent(CType(e.Row,CONTACT_INTERLOCUTEURRow), e.Action))
-        End Sub
-        Public Sub RemoveCONTACT_INTERLOCUTEURRow(ByVal row As CONTACT_INTERLOCUTEURRow)
-            Me.Rows.Remove(row)
-        End Sub
     End Class
     Partial Public Class CONTACT_INTERLOCUTEURRow
         Inherits Global.System.Data.DataRow
@@ -1224,14 +483,6 @@ Partial Public Class dst_Contact
             MyBase.New(rb)
             Me.tableCONTACT_INTERLOCUTEUR = CType(Me.Table,CONTACT_INTERLOCUTEURDataTable)
         End Sub
-        Public Property IdInterlocuteur() As Integer
-            Get
-                Return CType(Me(Me.tableCONTACT_INTERLOCUTEUR.IdInterlocuteurColumn),Integer)
-            End Get
-            Set
-                Me(Me.tableCONTACT_INTERLOCUTEUR.IdInterlocuteurColumn) = value
-            End Set
-        End Property
         Public Property Libelle() As String
             Get
                 Try 
@@ -1247,45 +498,6 @@ Partial Public Class dst_Contact
         Public Function IsLibelleNull() As Boolean
             Return Me.IsNull(Me.tableCONTACT_INTERLOCUTEUR.LibelleColumn)
         End Function
-        Public Sub SetLibelleNull()
-            Me(Me.tableCONTACT_INTERLOCUTEUR.LibelleColumn) = Global.System.Convert.DBNull
-        End Sub
-        Public Property Commentaire() As String
-            Get
-                Try 
-                    Return CType(Me(Me.tableCONTACT_INTERLOCUTEUR.CommentaireColumn),String)
-                Catch e As Global.System.InvalidCastException
-                    Throw New Global.System.Data.StrongTypingException("La valeur pour la colonne ''Commentaire'' dans la table ''CONTACT_INTERLOCUTEUR'' est DBNull.", e)
-                End Try
-            End Get
-            Set
-                Me(Me.tableCONTACT_INTERLOCUTEUR.CommentaireColumn) = value
-            End Set
-        End Property
-        Public Function IsCommentaireNull() As Boolean
-            Return Me.IsNull(Me.tableCONTACT_INTERLOCUTEUR.CommentaireColumn)
-        End Function
-        Public Sub SetCommentaireNull()
-            Me(Me.tableCONTACT_INTERLOCUTEUR.CommentaireColumn) = Global.System.Convert.DBNull
-        End Sub
-        Public Property Telephone() As String
-            Get
-                Try 
-                    Return CType(Me(Me.tableCONTACT_INTERLOCUTEUR.TelephoneColumn),String)
-                Catch e As Global.System.InvalidCastException
-                    Throw New Global.System.Data.StrongTypingException("La valeur pour la colonne ''Telephone'' dans la table ''CONTACT_INTERLOCUTEUR'' est DBNull.", e)
-                End Try
-            End Get
-            Set
-                Me(Me.tableCONTACT_INTERLOCUTEUR.TelephoneColumn) = value
-            End Set
-        End Property
-        Public Function IsTelephoneNull() As Boolean
-            Return Me.IsNull(Me.tableCONTACT_INTERLOCUTEUR.TelephoneColumn)
-        End Function
-        Public Sub SetTelephoneNull()
-            Me(Me.tableCONTACT_INTERLOCUTEUR.TelephoneColumn) = Global.System.Convert.DBNull
-        End Sub
         Public Property Mail() As String
             Get
                 Try 
@@ -1301,9 +513,6 @@ Partial Public Class dst_Contact
         Public Function IsMailNull() As Boolean
             Return Me.IsNull(Me.tableCONTACT_INTERLOCUTEUR.MailColumn)
         End Function
-        Public Sub SetMailNull()
-            Me(Me.tableCONTACT_INTERLOCUTEUR.MailColumn) = Global.System.Convert.DBNull
-        End Sub
         Public Property IdContact() As Integer
             Get
                 Return CType(Me(Me.tableCONTACT_INTERLOCUTEUR.IdContactColumn),Integer)
@@ -1312,80 +521,9 @@ Partial Public Class dst_Contact
                 Me(Me.tableCONTACT_INTERLOCUTEUR.IdContactColumn) = value
             End Set
         End Property
-        Public Property TelMobile() As String
-            Get
-                Try 
-                    Return CType(Me(Me.tableCONTACT_INTERLOCUTEUR.TelMobileColumn),String)
-                Catch e As Global.System.InvalidCastException
-                    Throw New Global.System.Data.StrongTypingException("La valeur pour la colonne ''TelMobile'' dans la table ''CONTACT_INTERLOCUTEUR'' est DBNull.", e)
-                End Try
-            End Get
-            Set
-                Me(Me.tableCONTACT_INTERLOCUTEUR.TelMobileColumn) = value
-            End Set
-        End Property
-        Public Function IsTelMobileNull() As Boolean
-            Return Me.IsNull(Me.tableCONTACT_INTERLOCUTEUR.TelMobileColumn)
-        End Function
-        Public Sub SetTelMobileNull()
-            Me(Me.tableCONTACT_INTERLOCUTEUR.TelMobileColumn) = Global.System.Convert.DBNull
-        End Sub
-        Public Property IdFonction() As Integer
-            Get
-                Try 
-                    Return CType(Me(Me.tableCONTACT_INTERLOCUTEUR.IdFonctionColumn),Integer)
-                Catch e As Global.System.InvalidCastException
-                    Throw New Global.System.Data.StrongTypingException("La valeur pour la colonne ''IdFonction'' dans la table ''CONTACT_INTERLOCUTEUR'' est DBNull.", e)
-                End Try
-            End Get
-            Set
-                Me(Me.tableCONTACT_INTERLOCUTEUR.IdFonctionColumn) = value
-            End Set
-        End Property
-        Public Function IsIdFonctionNull() As Boolean
-            Return Me.IsNull(Me.tableCONTACT_INTERLOCUTEUR.IdFonctionColumn)
-        End Function
-        Public Sub SetIdFonctionNull()
-            Me(Me.tableCONTACT_INTERLOCUTEUR.IdFonctionColumn) = Global.System.Convert.DBNull
-        End Sub
-        Public Property Titre_Interlocuteur() As String
-            Get
-                Try 
-                    Return CType(Me(Me.tableCONTACT_INTERLOCUTEUR.Titre_InterlocuteurColumn),String)
-                Catch e As Global.System.InvalidCastException
-                    Throw New Global.System.Data.StrongTypingException("La valeur pour la colonne ''Titre_Interlocuteur'' dans la table ''CONTACT_INTERLOCUTEUR'' est DBNull.", e)
-                End Try
-            End Get
-            Set
-                Me(Me.tableCONTACT_INTERLOCUTEUR.Titre_InterlocuteurColumn) = value
-            End Set
-        End Property
-        Public Function IsTitre_InterlocuteurNull() As Boolean
-            Return Me.IsNull(Me.tableCONTACT_INTERLOCUTEUR.Titre_InterlocuteurColumn)
-        End Function
-        Public Sub SetTitre_InterlocuteurNull()
-            Me(Me.tableCONTACT_INTERLOCUTEUR.Titre_InterlocuteurColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     Public Class CONTACT_INTERLOCUTEURRowChangeEvent
         Inherits Global.System.EventArgs
-        Private eventRow As CONTACT_INTERLOCUTEURRow
-        Private eventAction As Global.System.Data.DataRowAction
-        Public Sub New(ByVal row As CONTACT_INTERLOCUTEURRow, ByVal action As Global.System.Data.DataRowAction)
-            MyBase.New
-            Me.eventRow = row
-            Me.eventAction = action
-        End Sub
-        Public ReadOnly Property Row() As CONTACT_INTERLOCUTEURRow
-            Get
-                Return Me.eventRow
-            End Get
-        End Property
-        Public ReadOnly Property Action() As Global.System.Data.DataRowAction
-            Get
-                Return Me.eventAction
-            End Get
-        End Property
     End Class
     Public Delegate Sub CONTACT_INTERLOCUTEURRowChangeEventHandler(ByVal sender As Object, ByVal e As CONTACT_INTERLOCUTEURRowChangeEvent)
     Partial Public Class CONTACT_RECENTDataTable
@@ -1401,40 +539,9 @@ Partial Public Class dst_Contact
             Me.InitClass()
             Me.EndInit()
         End Sub
-        Friend Sub New(ByVal table As Global.System.Data.DataTable)
-            MyBase.New()
-            Me.TableName = table.TableName
-            If (table.CaseSensitive <> table.DataSet.CaseSensitive) Then
-                Me.CaseSensitive = table.CaseSensitive
-            End If
-            If (table.Locale.ToString <> table.DataSet.Locale.ToString) Then
-                Me.Locale = table.Locale
-            End If
-            Me.Prefix = table.Prefix
-            Me.MinimumCapacity = table.MinimumCapacity
-        End Sub
-        Protected Sub New(ByVal info As Global.System.Runtime.Serialization.SerializationInfo, ByVal context As Global.System.Runtime.Serialization.StreamingContext)
-            MyBase.New(info, context)
-            Me.InitVars()
-        End Sub
-        Public ReadOnly Property IdColumn() As Global.System.Data.DataColumn
-            Get
-                Return Me.columnId
-            End Get
-        End Property
-        Public ReadOnly Property LoginColumn() As Global.System.Data.DataColumn
-            Get
-                Return Me.columnLogin
-            End Get
-        End Property
         Public ReadOnly Property IdContactColumn() As Global.System.Data.DataColumn
             Get
                 Return Me.columnIdContact
-            End Get
-        End Property
-        Public ReadOnly Property DateAccesColumn() As Global.System.Data.DataColumn
-            Get
-                Return Me.columnDateAcces
             End Get
         End Property
         <Global.System.ComponentModel.Browsable(false)>  _
@@ -1448,13 +555,6 @@ Partial Public Class dst_Contact
                 Return CType(Me.Rows(index),CONTACT_RECENTRow)
             End Get
         End Property
-        Public Event CONTACT_RECENTRowChanging As CONTACT_RECENTRowChangeEventHandler
-        Public Event CONTACT_RECENTRowChanged As CONTACT_RECENTRowChangeEventHandler
-        Public Event CONTACT_RECENTRowDeleting As CONTACT_RECENTRowChangeEventHandler
-        Public Event CONTACT_RECENTRowDeleted As CONTACT_RECENTRowChangeEventHandler
-        Public Overloads Sub AddCONTACT_RECENTRow(ByVal row As CONTACT_RECENTRow)
-            Me.Rows.Add(row)
-        End Sub
         Public Function FindById(ByVal Id As Integer) As CONTACT_RECENTRow
             Return CType(Me.Rows.Find(New Object() {Id}),CONTACT_RECENTRow)
         End Function
@@ -1491,34 +591,12 @@ Partial Public Class dst_Contact
             Me.columnLogin.AllowDBNull = false
             Me.columnIdContact.AllowDBNull = false
         End Sub
-        Public Function NewCONTACT_RECENTRow() As CONTACT_RECENTRow
-            Return CType(Me.NewRow,CONTACT_RECENTRow)
-        End Function
         Protected Overrides Function NewRowFromBuilder(ByVal builder As Global.System.Data.DataRowBuilder) As Global.System.Data.DataRow
             Return New CONTACT_RECENTRow(builder)
         End Function
         Protected Overrides Function GetRowType() As Global.System.Type
             Return GetType(CONTACT_RECENTRow)
         End Function
-        Protected Overrides Sub OnRowChanged(ByVal e As Global.System.Data.DataRowChangeEventArgs)
-            MyBase.OnRowChanged(e)
-            RaiseEvent CONTACT_RECENTRowChanged(Me, New CONTACT_RECENTRowChangeEvent(CType(e.Row,CONTACT_RECENTRow), e.Action))
-        End Sub
-        Protected Overrides Sub OnRowChanging(ByVal e As Global.System.Data.DataRowChangeEventArgs)
-            MyBase.OnRowChanging(e)
-            RaiseEvent CONTACT_RECENTRowChanging(Me, New CONTACT_RECENTRowChangeEvent(CType(e.Row,CONTACT_RECENTRow), e.Action))
-        End Sub
-        Protected Overrides Sub OnRowDeleted(ByVal e As Global.System.Data.DataRowChangeEventArgs)
-            MyBase.OnRowDeleted(e)
-            RaiseEvent CONTACT_RECENTRowDeleted(Me, New CONTACT_RECENTRowChangeEvent(CType(e.Row,CONTACT_RECENTRow), e.Action))
-        End Sub
-        Protected Overrides Sub OnRowDeleting(ByVal e As Global.System.Data.DataRowChangeEventArgs)
-            MyBase.OnRowDeleting(e)
-            RaiseEvent CONTACT_RECENTRowDeleting(Me, New CONTACT_RECENTRowChangeEvent(CType(e.Row,CONTACT_RECENTRow), e.Action))
-        End Sub
-        Public Sub RemoveCONTACT_RECENTRow(ByVal row As CONTACT_RECENTRow)
-            Me.Rows.Remove(row)
-        End Sub
     End Class
     Partial Public Class CONTACT_RECENTRow
         Inherits Global.System.Data.DataRow
@@ -1527,22 +605,6 @@ Partial Public Class dst_Contact
             MyBase.New(rb)
             Me.tableCONTACT_RECENT = CType(Me.Table,CONTACT_RECENTDataTable)
         End Sub
-        Public Property Id() As Integer
-            Get
-                Return CType(Me(Me.tableCONTACT_RECENT.IdColumn),Integer)
-            End Get
-            Set
-                Me(Me.tableCONTACT_RECENT.IdColumn) = value
-            End Set
-        End Property
-        Public Property Login() As String
-            Get
-                Return CType(Me(Me.tableCONTACT_RECENT.LoginColumn),String)
-            End Get
-            Set
-                Me(Me.tableCONTACT_RECENT.LoginColumn) = value
-            End Set
-        End Property
         Public Property IdContact() As Integer
             Get
                 Return CType(Me(Me.tableCONTACT_RECENT.IdContactColumn),Integer)
@@ -1551,44 +613,5 @@ Partial Public Class dst_Contact
                 Me(Me.tableCONTACT_RECENT.IdContactColumn) = value
             End Set
         End Property
-        Public Property DateAcces() As Date
-            Get
-                Try 
-                    Return CType(Me(Me.tableCONTACT_RECENT.DateAccesColumn),Date)
-                Catch e As Global.System.InvalidCastException
-                    Throw New Global.System.Data.StrongTypingException("La valeur pour la colonne ''DateAcces'' dans la table ''CONTACT_RECENT'' est DBNull.", e)
-                End Try
-            End Get
-            Set
-                Me(Me.tableCONTACT_RECENT.DateAccesColumn) = value
-            End Set
-        End Property
-        Public Function IsDateAccesNull() As Boolean
-            Return Me.IsNull(Me.tableCONTACT_RECENT.DateAccesColumn)
-        End Function
-        Public Sub SetDateAccesNull()
-            Me(Me.tableCONTACT_RECENT.DateAccesColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
-    Public Class CONTACT_RECENTRowChangeEvent
-        Inherits Global.System.EventArgs
-        Private eventRow As CONTACT_RECENTRow
-        Private eventAction As Global.System.Data.DataRowAction
-        Public Sub New(ByVal row As CONTACT_RECENTRow, ByVal action As Global.System.Data.DataRowAction)
-            MyBase.New
-            Me.eventRow = row
-            Me.eventAction = action
-        End Sub
-        Public ReadOnly Property Row() As CONTACT_RECENTRow
-            Get
-                Return Me.eventRow
-            End Get
-        End Property
-        Public ReadOnly Property Action() As Global.System.Data.DataRowAction
-            Get
-                Return Me.eventAction
-            End Get
-        End Property
-    End Class
-    Public Delegate Sub CONTACT_RECENTRowChangeEventHandler(ByVal sender As Object, ByVal e As CONTACT_RECENTRowChangeEvent)
 End Class

@@ -1,55 +1,10 @@
-' The rest of the typed DataSet dst_ListeDiffusion (the code the DataSet designer generates from its schema): the tables,
-' rows and change events that the other pieces of dst_ListeDiffusion do not hold.
+' The rest of the typed DataSet dst_ListeDiffusion (the code the DataSet designer generates from its schema), as far as the
+' files use it: the tables, rows and change events that the other pieces of dst_ListeDiffusion do not hold.
 Option Strict Off
 Option Explicit On
 
-<Global.System.Serializable(), Global.System.ComponentModel.DesignerCategoryAttribute("code"), Global.System.Xml.Serialization.XmlRootAttribute("dst_ListeDiffusion")>  _
 Partial Public Class dst_ListeDiffusion
     Inherits Global.System.Data.DataSet
-    Private tableCONTACT_LISTE_DIFFUSION As CONTACT_LISTE_DIFFUSIONDataTable
-    Private tableCONTACT_LISTE_DIFFUSION_CONTACTS As CONTACT_LISTE_DIFFUSION_CONTACTSDataTable
-    Public Sub New()
-        MyBase.New()
-        Me.BeginInit()
-        Me.InitClass()
-        Me.EndInit()
-    End Sub
-    <Global.System.ComponentModel.Browsable(false)>  _
-    Public ReadOnly Property CONTACT_LISTE_DIFFUSION() As CONTACT_LISTE_DIFFUSIONDataTable
-        Get
-            Return Me.tableCONTACT_LISTE_DIFFUSION
-        End Get
-    End Property
-    <Global.System.ComponentModel.Browsable(false)>  _
-    Public ReadOnly Property CONTACT_LISTE_DIFFUSION_CONTACTS() As CONTACT_LISTE_DIFFUSION_CONTACTSDataTable
-        Get
-            Return Me.tableCONTACT_LISTE_DIFFUSION_CONTACTS
-        End Get
-    End Property
-    Public Overrides Function Clone() As Global.System.Data.DataSet
-        Dim cln As dst_ListeDiffusion = CType(MyBase.Clone,dst_ListeDiffusion)
-        cln.InitVars()
-        Return cln
-    End Function
-    Friend Sub InitVars()
-        Me.tableCONTACT_LISTE_DIFFUSION = CType(MyBase.Tables("CONTACT_LISTE_DIFFUSION"),CONTACT_LISTE_DIFFUSIONDataTable)
-        If (Not (Me.tableCONTACT_LISTE_DIFFUSION) Is Nothing) Then
-            Me.tableCONTACT_LISTE_DIFFUSION.InitVars()
-        End If
-        Me.tableCONTACT_LISTE_DIFFUSION_CONTACTS = CType(MyBase.Tables("CONTACT_LISTE_DIFFUSION_CONTACTS"),CONTACT_LISTE_DIFFUSION_CONTACTSDataTable)
-        If (Not (Me.tableCONTACT_LISTE_DIFFUSION_CONTACTS) Is Nothing) Then
-            Me.tableCONTACT_LISTE_DIFFUSION_CONTACTS.InitVars()
-        End If
-    End Sub
-    Private Sub InitClass()
-        Me.DataSetName = "dst_ListeDiffusion"
-        Me.Prefix = ""
-        Me.EnforceConstraints = true
-        Me.tableCONTACT_LISTE_DIFFUSION = New CONTACT_LISTE_DIFFUSIONDataTable()
-        MyBase.Tables.Add(Me.tableCONTACT_LISTE_DIFFUSION)
-        Me.tableCONTACT_LISTE_DIFFUSION_CONTACTS = New CONTACT_LISTE_DIFFUSION_CONTACTSDataTable()
-        MyBase.Tables.Add(Me.tableCONTACT_LISTE_DIFFUSION_CONTACTS)
-    End Sub
     Partial Public Class CONTACT_LISTE_DIFFUSIONDataTable
         Inherits Global.System.Data.TypedTableBase(Of CONTACT_LISTE_DIFFUSIONRow)
         Private columnId As Global.System.Data.DataColumn
@@ -62,22 +17,6 @@ Partial Public Class dst_ListeDiffusion
             Me.BeginInit()
             Me.InitClass()
             Me.EndInit()
-        End Sub
-        Friend Sub New(ByVal table As Global.System.Data.DataTable)
-            MyBase.New()
-            Me.TableName = table.TableName
-            If (table.CaseSensitive <> table.DataSet.CaseSensitive) Then
-                Me.CaseSensitive = table.CaseSensitive
-            End If
-            If (table.Locale.ToString <> table.DataSet.Locale.ToString) Then
-                Me.Locale = table.Locale
-            End If
-            Me.Prefix = table.Prefix
-            Me.MinimumCapacity = table.MinimumCapacity
-        End Sub
-        Protected Sub New(ByVal info As Global.System.Runtime.Serialization.SerializationInfo, ByVal context As Global.System.Runtime.Serialization.StreamingContext)
-            MyBase.New(info, context)
-            Me.InitVars()
         End Sub
         Public ReadOnly Property IdColumn() As Global.System.Data.DataColumn
             Get
@@ -110,10 +49,6 @@ Partial Public Class dst_ListeDiffusion
                 Return CType(Me.Rows(index),CONTACT_LISTE_DIFFUSIONRow)
             End Get
         End Property
-        Public Event CONTACT_LISTE_DIFFUSIONRowChanging As CONTACT_LISTE_DIFFUSIONRowChangeEventHandler
-        Public Event CONTACT_LISTE_DIFFUSIONRowChanged As CONTACT_LISTE_DIFFUSIONRowChangeEventHandler
-        Public Event CONTACT_LISTE_DIFFUSIONRowDeleting As CONTACT_LISTE_DIFFUSIONRowChangeEventHandler
-        Public Event CONTACT_LISTE_DIFFUSIONRowDeleted As CONTACT_LISTE_DIFFUSIONRowChangeEventHandler
         Public Overloads Sub AddCONTACT_LISTE_DIFFUSIONRow(ByVal row As CONTACT_LISTE_DIFFUSIONRow)
             Me.Rows.Add(row)
         End Sub
@@ -160,25 +95,6 @@ Partial Public Class dst_ListeDiffusion
         Protected Overrides Function GetRowType() As Global.System.Type
             Return GetType(CONTACT_LISTE_DIFFUSIONRow)
         End Function
-        Protected Overrides Sub OnRowChanged(ByVal e As Global.System.Data.DataRowChangeEventArgs)
-            MyBase.OnRowChanged(e)
-            RaiseEvent CONTACT_LISTE_DIFFUSIONRowChanged(Me, New CONTACT_LISTE_DIFFUSIONRowChangeEvent(CType(e.Row,CONTACT_LISTE_DIFFUSIONRow), e.Action))
-        End Sub
-        Protected Overrides Sub OnRowChanging(ByVal e As Global.System.Data.DataRowChangeEventArgs)
-            MyBase.OnRowChanging(e)
-            RaiseEvent CONTACT_LISTE_DIFFUSIONRowChanging(Me, New CONTACT_LISTE_DIFFUSIONRowChangeEvent(CType(e.Row,CONTACT_LISTE_DIFFUSIONRow), e.Action))
-        End Sub
-        Protected Overrides Sub OnRowDeleted(ByVal e As Global.System.Data.DataRowChangeEventArgs)
-            MyBase.OnRowDeleted(e)
-            RaiseEvent CONTACT_LISTE_DIFFUSIONRowDeleted(Me, New CONTACT_LISTE_DIFFUSIONRowChangeEvent(CType(e.Row,CONTACT_LISTE_DIFFUSIONRow), e.Action))
-        End Sub
-        Protected Overrides Sub OnRowDeleting(ByVal e As Global.System.Data.DataRowChangeEventArgs)
-            MyBase.OnRowDeleting(e)
-            RaiseEvent CONTACT_LISTE_DIFFUSIONRowDeleting(Me, New CONTACT_LISTE_DIFFUSIONRowChangeEvent(CType(e.Row,CONTACT_LISTE_DIFFUSIONRow), e.Action))
-        End Sub
-        Public Sub RemoveCONTACT_LISTE_DIFFUSIONRow(ByVal row As CONTACT_LISTE_DIFFUSIONRow)
-            Me.Rows.Remove(row)
-        End Sub
     End Class
     Partial Public Class CONTACT_LISTE_DIFFUSIONRow
         Inherits Global.System.Data.DataRow
@@ -210,9 +126,6 @@ Partial Public Class dst_ListeDiffusion
         Public Function IsLibelleNull() As Boolean
             Return Me.IsNull(Me.tableCONTACT_LISTE_DIFFUSION.LibelleColumn)
         End Function
-        Public Sub SetLibelleNull()
-            Me(Me.tableCONTACT_LISTE_DIFFUSION.LibelleColumn) = Global.System.Convert.DBNull
-        End Sub
         Public Property estPrive() As Boolean
             Get
                 Try 
@@ -225,12 +138,6 @@ Partial Public Class dst_ListeDiffusion
                 Me(Me.tableCONTACT_LISTE_DIFFUSION.estPriveColumn) = value
             End Set
         End Property
-        Public Function IsestPriveNull() As Boolean
-            Return Me.IsNull(Me.tableCONTACT_LISTE_DIFFUSION.estPriveColumn)
-        End Function
-        Public Sub SetestPriveNull()
-            Me(Me.tableCONTACT_LISTE_DIFFUSION.estPriveColumn) = Global.System.Convert.DBNull
-        End Sub
         Public Property Login() As String
             Get
                 Try 
@@ -243,34 +150,7 @@ Partial Public Class dst_ListeDiffusion
                 Me(Me.tableCONTACT_LISTE_DIFFUSION.LoginColumn) = value
             End Set
         End Property
-        Public Function IsLoginNull() As Boolean
-            Return Me.IsNull(Me.tableCONTACT_LISTE_DIFFUSION.LoginColumn)
-        End Function
-        Public Sub SetLoginNull()
-            Me(Me.tableCONTACT_LISTE_DIFFUSION.LoginColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
-    Public Class CONTACT_LISTE_DIFFUSIONRowChangeEvent
-        Inherits Global.System.EventArgs
-        Private eventRow As CONTACT_LISTE_DIFFUSIONRow
-        Private eventAction As Global.System.Data.DataRowAction
-        Public Sub New(ByVal row As CONTACT_LISTE_DIFFUSIONRow, ByVal action As Global.System.Data.DataRowAction)
-            MyBase.New
-            Me.eventRow = row
-            Me.eventAction = action
-        End Sub
-        Public ReadOnly Property Row() As CONTACT_LISTE_DIFFUSIONRow
-            Get
-                Return Me.eventRow
-            End Get
-        End Property
-        Public ReadOnly Property Action() As Global.System.Data.DataRowAction
-            Get
-                Return Me.eventAction
-            End Get
-        End Property
-    End Class
-    Public Delegate Sub CONTACT_LISTE_DIFFUSIONRowChangeEventHandler(ByVal sender As Object, ByVal e As CONTACT_LISTE_DIFFUSIONRowChangeEvent)
     Partial Public Class CONTACT_LISTE_DIFFUSION_CONTACTSDataTable
         Inherits Global.System.Data.TypedTableBase(Of CONTACT_LISTE_DIFFUSION_CONTACTSRow)
         Private columnId As Global.System.Data.DataColumn
@@ -285,27 +165,6 @@ Partial Public Class dst_ListeDiffusion
             Me.InitClass()
             Me.EndInit()
         End Sub
-        Friend Sub New(ByVal table As Global.System.Data.DataTable)
-            MyBase.New()
-            Me.TableName = table.TableName
-            If (table.CaseSensitive <> table.DataSet.CaseSensitive) Then
-                Me.CaseSensitive = table.CaseSensitive
-            End If
-            If (table.Locale.ToString <> table.DataSet.Locale.ToString) Then
-                Me.Locale = table.Locale
-            End If
-            Me.Prefix = table.Prefix
-            Me.MinimumCapacity = table.MinimumCapacity
-        End Sub
-        Protected Sub New(ByVal info As Global.System.Runtime.Serialization.SerializationInfo, ByVal context As Global.System.Runtime.Serialization.StreamingContext)
-            MyBase.New(info, context)
-            Me.InitVars()
-        End Sub
-        Public ReadOnly Property IdColumn() As Global.System.Data.DataColumn
-            Get
-                Return Me.columnId
-            End Get
-        End Property
         Public ReadOnly Property IdListeColumn() As Global.System.Data.DataColumn
             Get
                 Return Me.columnIdListe
@@ -337,10 +196,6 @@ Partial Public Class dst_ListeDiffusion
                 Return CType(Me.Rows(index),CONTACT_LISTE_DIFFUSION_CONTACTSRow)
             End Get
         End Property
-        Public Event CONTACT_LISTE_DIFFUSION_CONTACTSRowChanging As CONTACT_LISTE_DIFFUSION_CONTACTSRowChangeEventHandler
-        Public Event CONTACT_LISTE_DIFFUSION_CONTACTSRowChanged As CONTACT_LISTE_DIFFUSION_CONTACTSRowChangeEventHandler
-        Public Event CONTACT_LISTE_DIFFUSION_CONTACTSRowDeleting As CONTACT_LISTE_DIFFUSION_CONTACTSRowChangeEventHandler
-        Public Event CONTACT_LISTE_DIFFUSION_CONTACTSRowDeleted As CONTACT_LISTE_DIFFUSION_CONTACTSRowChangeEventHandler
         Public Overloads Sub AddCONTACT_LISTE_DIFFUSION_CONTACTSRow(ByVal row As CONTACT_LISTE_DIFFUSION_CONTACTSRow)
             Me.Rows.Add(row)
         End Sub
@@ -391,25 +246,6 @@ Partial Public Class dst_ListeDiffusion
         Protected Overrides Function GetRowType() As Global.System.Type
             Return GetType(CONTACT_LISTE_DIFFUSION_CONTACTSRow)
         End Function
-        Protected Overrides Sub OnRowChanged(ByVal e As Global.System.Data.DataRowChangeEventArgs)
-            MyBase.OnRowChanged(e)
-            RaiseEvent CONTACT_LISTE_DIFFUSION_CONTACTSRowChanged(Me, New CONTACT_LISTE_DIFFUSION_CONTACTSRowChangeEvent(CType(e.Row,CONTACT_LISTE_DIFFUSION_CONTACTSRow), e.Action))
-        End Sub
-        Protected Overrides Sub OnRowChanging(ByVal e As Global.System.Data.DataRowChangeEventArgs)
-            MyBase.OnRowChanging(e)
-            RaiseEvent CONTACT_LISTE_DIFFUSION_CONTACTSRowChanging(Me, New CONTACT_LISTE_DIFFUSION_CONTACTSRowChangeEvent(CType(e.Row,CONTACT_LISTE_DIFFUSION_CONTACTSRow), e.Action))
-        End Sub
-        Protected Overrides Sub OnRowDeleted(ByVal e As Global.System.Data.DataRowChangeEventArgs)
-            MyBase.OnRowDeleted(e)
-            RaiseEvent CONTACT_LISTE_DIFFUSION_CONTACTSRowDeleted(Me, New CONTACT_LISTE_DIFFUSION_CONTACTSRowChangeEvent(CType(e.Row,CONTACT_LISTE_DIFFUSION_CONTACTSRow), e.Action))
-        End Sub
-        Protected Overrides Sub OnRowDeleting(ByVal e As Global.System.Data.DataRowChangeEventArgs)
-            MyBase.OnRowDeleting(e)
-            RaiseEvent CONTACT_LISTE_DIFFUSION_CONTACTSRowDeleting(Me, New CONTACT_LISTE_DIFFUSION_CONTACTSRowChangeEvent(CType(e.Row,CONTACT_LISTE_DIFFUSION_CONTACTSRow), e.Action))
-        End Sub
-        Public Sub RemoveCONTACT_LISTE_DIFFUSION_CONTACTSRow(ByVal row As CONTACT_LISTE_DIFFUSION_CONTACTSRow)
-            Me.Rows.Remove(row)
-        End Sub
     End Class
     Partial Public Class CONTACT_LISTE_DIFFUSION_CONTACTSRow
         Inherits Global.System.Data.DataRow
@@ -418,14 +254,6 @@ Partial Public Class dst_ListeDiffusion
             MyBase.New(rb)
             Me.tableCONTACT_LISTE_DIFFUSION_CONTACTS = CType(Me.Table,CONTACT_LISTE_DIFFUSION_CONTACTSDataTable)
         End Sub
-        Public Property Id() As Integer
-            Get
-                Return CType(Me(Me.tableCONTACT_LISTE_DIFFUSION_CONTACTS.IdColumn),Integer)
-            End Get
-            Set
-                Me(Me.tableCONTACT_LISTE_DIFFUSION_CONTACTS.IdColumn) = value
-            End Set
-        End Property
         Public Property IdListe() As Integer
             Get
                 Return CType(Me(Me.tableCONTACT_LISTE_DIFFUSION_CONTACTS.IdListeColumn),Integer)
@@ -446,12 +274,6 @@ Partial Public Class dst_ListeDiffusion
                 Me(Me.tableCONTACT_LISTE_DIFFUSION_CONTACTS.TypeColumn) = value
             End Set
         End Property
-        Public Function IsTypeNull() As Boolean
-            Return Me.IsNull(Me.tableCONTACT_LISTE_DIFFUSION_CONTACTS.TypeColumn)
-        End Function
-        Public Sub SetTypeNull()
-            Me(Me.tableCONTACT_LISTE_DIFFUSION_CONTACTS.TypeColumn) = Global.System.Convert.DBNull
-        End Sub
         Public Property Libelle() As String
             Get
                 Try 
@@ -464,12 +286,6 @@ Partial Public Class dst_ListeDiffusion
                 Me(Me.tableCONTACT_LISTE_DIFFUSION_CONTACTS.LibelleColumn) = value
             End Set
         End Property
-        Public Function IsLibelleNull() As Boolean
-            Return Me.IsNull(Me.tableCONTACT_LISTE_DIFFUSION_CONTACTS.LibelleColumn)
-        End Function
-        Public Sub SetLibelleNull()
-            Me(Me.tableCONTACT_LISTE_DIFFUSION_CONTACTS.LibelleColumn) = Global.System.Convert.DBNull
-        End Sub
         Public Property Adresse() As String
             Get
                 Try 
@@ -482,32 +298,5 @@ Partial Public Class dst_ListeDiffusion
                 Me(Me.tableCONTACT_LISTE_DIFFUSION_CONTACTS.AdresseColumn) = value
             End Set
         End Property
-        Public Function IsAdresseNull() As Boolean
-            Return Me.IsNull(Me.tableCONTACT_LISTE_DIFFUSION_CONTACTS.AdresseColumn)
-        End Function
-        Public Sub SetAdresseNull()
-            Me(Me.tableCONTACT_LISTE_DIFFUSION_CONTACTS.AdresseColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
-    Public Class CONTACT_LISTE_DIFFUSION_CONTACTSRowChangeEvent
-        Inherits Global.System.EventArgs
-        Private eventRow As CONTACT_LISTE_DIFFUSION_CONTACTSRow
-        Private eventAction As Global.System.Data.DataRowAction
-        Public Sub New(ByVal row As CONTACT_LISTE_DIFFUSION_CONTACTSRow, ByVal action As Global.System.Data.DataRowAction)
-            MyBase.New
-            Me.eventRow = row
-            Me.eventAction = action
-        End Sub
-        Public ReadOnly Property Row() As CONTACT_LISTE_DIFFUSION_CONTACTSRow
-            Get
-                Return Me.eventRow
-            End Get
-        End Property
-        Public ReadOnly Property Action() As Global.System.Data.DataRowAction
-            Get
-                Return Me.eventAction
-            End Get
-        End Property
-    End Class
-    Public Delegate Sub CONTACT_LISTE_DIFFUSION_CONTACTSRowChangeEventHandler(ByVal sender As Object, ByVal e As CONTACT_LISTE_DIFFUSION_CONTACTSRowChangeEvent)
 End Class

@@ -1,5 +1,5 @@
-' The rest of the typed DataSet dst_Messages (the code the DataSet designer generates from its schema): the tables,
-' rows and change events that the other pieces of dst_Messages do not hold.
+' The rest of the typed DataSet dst_Messages (the code the DataSet designer generates from its schema), as far as the
+' files use it: the tables, rows and change events that the other pieces of dst_Messages do not hold.
 Option Strict Off
 Option Explicit On
 
@@ -17,42 +17,6 @@ Partial Public Class dst_Messages
         Me.InitClass()
         Me.EndInit()
     End Sub
-    <Global.System.ComponentModel.Browsable(false)>  _
-    Public ReadOnly Property MESSAGE() As MESSAGEDataTable
-        Get
-            Return Me.tableMESSAGE
-        End Get
-    End Property
-    <Global.System.ComponentModel.Browsable(false)>  _
-    Public ReadOnly Property MESSAGE_CLASSEMENT() As MESSAGE_CLASSEMENTDataTable
-        Get
-            Return Me.tableMESSAGE_CLASSEMENT
-        End Get
-    End Property
-    <Global.System.ComponentModel.Browsable(false)>  _
-    Public ReadOnly Property MESSAGE_REGLE() As MESSAGE_REGLEDataTable
-        Get
-            Return Me.tableMESSAGE_REGLE
-        End Get
-    End Property
-    <Global.System.ComponentModel.Browsable(false)>  _
-    Public ReadOnly Property FICHIER() As FICHIERDataTable
-        Get
-            Return Me.tableFICHIER
-        End Get
-    End Property
-    <Global.System.ComponentModel.Browsable(false)>  _
-    Public ReadOnly Property MESSAGE_UIDL() As MESSAGE_UIDLDataTable
-        Get
-            Return Me.tableMESSAGE_UIDL
-        End Get
-    End Property
-    <Global.System.ComponentModel.Browsable(false)>  _
-    Public ReadOnly Property MESSAGE_CALENDRIER() As MESSAGE_CALENDRIERDataTable
-        Get
-            Return Me.tableMESSAGE_CALENDRIER
-        End Get
-    End Property
     Public Overrides Function Clone() As Global.System.Data.DataSet
         Dim cln As dst_Messages = CType(MyBase.Clone,dst_Messages)
         cln.InitVars()
@@ -108,22 +72,6 @@ Partial Public Class dst_Messages
             Me.BeginInit()
             Me.InitClass()
             Me.EndInit()
-        End Sub
-        Friend Sub New(ByVal table As Global.System.Data.DataTable)
-            MyBase.New()
-            Me.TableName = table.TableName
-            If (table.CaseSensitive <> table.DataSet.CaseSensitive) Then
-                Me.CaseSensitive = table.CaseSensitive
-            End If
-            If (table.Locale.ToString <> table.DataSet.Locale.ToString) Then
-                Me.Locale = table.Locale
-            End If
-            Me.Prefix = table.Prefix
-            Me.MinimumCapacity = table.MinimumCapacity
-        End Sub
-        Protected Sub New(ByVal info As Global.System.Runtime.Serialization.SerializationInfo, ByVal context As Global.System.Runtime.Serialization.StreamingContext)
-            MyBase.New(info, context)
-            Me.InitVars()
         End Sub
         Public ReadOnly Property IdColumn() As Global.System.Data.DataColumn
             Get
@@ -290,16 +238,6 @@ Partial Public Class dst_Messages
                 Return Me.columnClassement
             End Get
         End Property
-        Public ReadOnly Property DateReponseColumn() As Global.System.Data.DataColumn
-            Get
-                Return Me.columnDateReponse
-            End Get
-        End Property
-        Public ReadOnly Property IdCalendrierColumn() As Global.System.Data.DataColumn
-            Get
-                Return Me.columnIdCalendrier
-            End Get
-        End Property
         Public ReadOnly Property CalendrierRecuColumn() As Global.System.Data.DataColumn
             Get
                 Return Me.columnCalendrierRecu
@@ -364,9 +302,6 @@ Partial Public Class dst_Messages
         Public Function IsAccuseReceptionNull() As Boolean
             Return Me.IsNull(Me.tableMESSAGE.AccuseReceptionColumn)
         End Function
-        Public Sub SetAccuseReceptionNull()
-            Me(Me.tableMESSAGE.AccuseReceptionColumn) = Global.System.Convert.DBNull
-        End Sub
         Public Property Flag() As Integer
             Get
                 Return CType(Me(Me.tableMESSAGE.FlagColumn),Integer)
@@ -390,9 +325,6 @@ Partial Public Class dst_Messages
         Public Function IsDateReceptionNull() As Boolean
             Return Me.IsNull(Me.tableMESSAGE.DateReceptionColumn)
         End Function
-        Public Sub SetDateReceptionNull()
-            Me(Me.tableMESSAGE.DateReceptionColumn) = Global.System.Convert.DBNull
-        End Sub
         Public Property Objet() As String
             Get
                 Try 
@@ -408,9 +340,6 @@ Partial Public Class dst_Messages
         Public Function IsObjetNull() As Boolean
             Return Me.IsNull(Me.tableMESSAGE.ObjetColumn)
         End Function
-        Public Sub SetObjetNull()
-            Me(Me.tableMESSAGE.ObjetColumn) = Global.System.Convert.DBNull
-        End Sub
         Public Property Message() As String
             Get
                 Try 
@@ -426,9 +355,6 @@ Partial Public Class dst_Messages
         Public Function IsMessageNull() As Boolean
             Return Me.IsNull(Me.tableMESSAGE.MessageColumn)
         End Function
-        Public Sub SetMessageNull()
-            Me(Me.tableMESSAGE.MessageColumn) = Global.System.Convert.DBNull
-        End Sub
         Public Property Importance() As Integer
             Get
                 Try 
@@ -444,9 +370,6 @@ Partial Public Class dst_Messages
         Public Function IsImportanceNull() As Boolean
             Return Me.IsNull(Me.tableMESSAGE.ImportanceColumn)
         End Function
-        Public Sub SetImportanceNull()
-            Me(Me.tableMESSAGE.ImportanceColumn) = Global.System.Convert.DBNull
-        End Sub
         Public Property PieceJointe() As Boolean
             Get
                 Try 
@@ -462,9 +385,6 @@ Partial Public Class dst_Messages
         Public Function IsPieceJointeNull() As Boolean
             Return Me.IsNull(Me.tableMESSAGE.PieceJointeColumn)
         End Function
-        Public Sub SetPieceJointeNull()
-            Me(Me.tableMESSAGE.PieceJointeColumn) = Global.System.Convert.DBNull
-        End Sub
         Public Property IdAffaire() As Integer
             Get
                 Try 
@@ -524,9 +444,6 @@ Partial Public Class dst_Messages
         Public Function IsLoginDeNull() As Boolean
             Return Me.IsNull(Me.tableMESSAGE.LoginDeColumn)
         End Function
-        Public Sub SetLoginDeNull()
-            Me(Me.tableMESSAGE.LoginDeColumn) = Global.System.Convert.DBNull
-        End Sub
         Public Property MessageInterne() As Boolean
             Get
                 Try 
@@ -542,9 +459,6 @@ Partial Public Class dst_Messages
         Public Function IsMessageInterneNull() As Boolean
             Return Me.IsNull(Me.tableMESSAGE.MessageInterneColumn)
         End Function
-        Public Sub SetMessageInterneNull()
-            Me(Me.tableMESSAGE.MessageInterneColumn) = Global.System.Convert.DBNull
-        End Sub
         Public Property ContenuCharge() As Boolean
             Get
                 Try 
@@ -560,9 +474,6 @@ Partial Public Class dst_Messages
         Public Function IsContenuChargeNull() As Boolean
             Return Me.IsNull(Me.tableMESSAGE.ContenuChargeColumn)
         End Function
-        Public Sub SetContenuChargeNull()
-            Me(Me.tableMESSAGE.ContenuChargeColumn) = Global.System.Convert.DBNull
-        End Sub
         Public Property ListeDestinataire() As String
             Get
                 Try 
@@ -578,9 +489,6 @@ Partial Public Class dst_Messages
         Public Function IsListeDestinataireNull() As Boolean
             Return Me.IsNull(Me.tableMESSAGE.ListeDestinataireColumn)
         End Function
-        Public Sub SetListeDestinataireNull()
-            Me(Me.tableMESSAGE.ListeDestinataireColumn) = Global.System.Convert.DBNull
-        End Sub
         Public Property Mail_De() As String
             Get
                 Try 
@@ -596,9 +504,6 @@ Partial Public Class dst_Messages
         Public Function IsMail_DeNull() As Boolean
             Return Me.IsNull(Me.tableMESSAGE.Mail_DeColumn)
         End Function
-        Public Sub SetMail_DeNull()
-            Me(Me.tableMESSAGE.Mail_DeColumn) = Global.System.Convert.DBNull
-        End Sub
         Public Property MessageID() As String
             Get
                 Try 
@@ -614,9 +519,6 @@ Partial Public Class dst_Messages
         Public Function IsMessageIDNull() As Boolean
             Return Me.IsNull(Me.tableMESSAGE.MessageIDColumn)
         End Function
-        Public Sub SetMessageIDNull()
-            Me(Me.tableMESSAGE.MessageIDColumn) = Global.System.Convert.DBNull
-        End Sub
         Public Property Uidl() As String
             Get
                 Try 
@@ -632,9 +534,6 @@ Partial Public Class dst_Messages
         Public Function IsUidlNull() As Boolean
             Return Me.IsNull(Me.tableMESSAGE.UidlColumn)
         End Function
-        Public Sub SetUidlNull()
-            Me(Me.tableMESSAGE.UidlColumn) = Global.System.Convert.DBNull
-        End Sub
         Public Property RelatedContent() As Boolean
             Get
                 Try 
@@ -650,9 +549,6 @@ Partial Public Class dst_Messages
         Public Function IsRelatedContentNull() As Boolean
             Return Me.IsNull(Me.tableMESSAGE.RelatedContentColumn)
         End Function
-        Public Sub SetRelatedContentNull()
-            Me(Me.tableMESSAGE.RelatedContentColumn) = Global.System.Convert.DBNull
-        End Sub
         Public Property MailEnvoi() As Boolean
             Get
                 Try 
@@ -668,9 +564,6 @@ Partial Public Class dst_Messages
         Public Function IsMailEnvoiNull() As Boolean
             Return Me.IsNull(Me.tableMESSAGE.MailEnvoiColumn)
         End Function
-        Public Sub SetMailEnvoiNull()
-            Me(Me.tableMESSAGE.MailEnvoiColumn) = Global.System.Convert.DBNull
-        End Sub
         Public Property IdClassement() As Integer
             Get
                 Try 
@@ -686,9 +579,6 @@ Partial Public Class dst_Messages
         Public Function IsIdClassementNull() As Boolean
             Return Me.IsNull(Me.tableMESSAGE.IdClassementColumn)
         End Function
-        Public Sub SetIdClassementNull()
-            Me(Me.tableMESSAGE.IdClassementColumn) = Global.System.Convert.DBNull
-        End Sub
         Public Property ListeDestinataireCc() As String
             Get
                 Try 
@@ -704,9 +594,6 @@ Partial Public Class dst_Messages
         Public Function IsListeDestinataireCcNull() As Boolean
             Return Me.IsNull(Me.tableMESSAGE.ListeDestinataireCcColumn)
         End Function
-        Public Sub SetListeDestinataireCcNull()
-            Me(Me.tableMESSAGE.ListeDestinataireCcColumn) = Global.System.Convert.DBNull
-        End Sub
         Public Property ListeDestinataireCci() As String
             Get
                 Try 
@@ -722,9 +609,6 @@ Partial Public Class dst_Messages
         Public Function IsListeDestinataireCciNull() As Boolean
             Return Me.IsNull(Me.tableMESSAGE.ListeDestinataireCciColumn)
         End Function
-        Public Sub SetListeDestinataireCciNull()
-            Me(Me.tableMESSAGE.ListeDestinataireCciColumn) = Global.System.Convert.DBNull
-        End Sub
         Public Property LoginDePlus() As String
             Get
                 Try 
@@ -740,9 +624,6 @@ Partial Public Class dst_Messages
         Public Function IsLoginDePlusNull() As Boolean
             Return Me.IsNull(Me.tableMESSAGE.LoginDePlusColumn)
         End Function
-        Public Sub SetLoginDePlusNull()
-            Me(Me.tableMESSAGE.LoginDePlusColumn) = Global.System.Convert.DBNull
-        End Sub
         Public Property Brouillon() As Boolean
             Get
                 Try 
@@ -758,9 +639,6 @@ Partial Public Class dst_Messages
         Public Function IsBrouillonNull() As Boolean
             Return Me.IsNull(Me.tableMESSAGE.BrouillonColumn)
         End Function
-        Public Sub SetBrouillonNull()
-            Me(Me.tableMESSAGE.BrouillonColumn) = Global.System.Convert.DBNull
-        End Sub
         Public Property Compte() As String
             Get
                 Try 
@@ -776,9 +654,6 @@ Partial Public Class dst_Messages
         Public Function IsCompteNull() As Boolean
             Return Me.IsNull(Me.tableMESSAGE.CompteColumn)
         End Function
-        Public Sub SetCompteNull()
-            Me(Me.tableMESSAGE.CompteColumn) = Global.System.Convert.DBNull
-        End Sub
         Public Property Imap() As Boolean
             Get
                 Try 
@@ -794,9 +669,6 @@ Partial Public Class dst_Messages
         Public Function IsImapNull() As Boolean
             Return Me.IsNull(Me.tableMESSAGE.ImapColumn)
         End Function
-        Public Sub SetImapNull()
-            Me(Me.tableMESSAGE.ImapColumn) = Global.System.Convert.DBNull
-        End Sub
         Public Property AccuseLecture() As Boolean
             Get
                 Try 
@@ -812,9 +684,6 @@ Partial Public Class dst_Messages
         Public Function IsAccuseLectureNull() As Boolean
             Return Me.IsNull(Me.tableMESSAGE.AccuseLectureColumn)
         End Function
-        Public Sub SetAccuseLectureNull()
-            Me(Me.tableMESSAGE.AccuseLectureColumn) = Global.System.Convert.DBNull
-        End Sub
         Public Property EstLu() As Boolean
             Get
                 Try 
@@ -830,9 +699,6 @@ Partial Public Class dst_Messages
         Public Function IsEstLuNull() As Boolean
             Return Me.IsNull(Me.tableMESSAGE.EstLuColumn)
         End Function
-        Public Sub SetEstLuNull()
-            Me(Me.tableMESSAGE.EstLuColumn) = Global.System.Convert.DBNull
-        End Sub
         Public Property TypeBody() As Integer
             Get
                 Try 
@@ -848,9 +714,6 @@ Partial Public Class dst_Messages
         Public Function IsTypeBodyNull() As Boolean
             Return Me.IsNull(Me.tableMESSAGE.TypeBodyColumn)
         End Function
-        Public Sub SetTypeBodyNull()
-            Me(Me.tableMESSAGE.TypeBodyColumn) = Global.System.Convert.DBNull
-        End Sub
         Public Property Classement() As String
             Get
                 Try 
@@ -863,48 +726,6 @@ Partial Public Class dst_Messages
                 Me(Me.tableMESSAGE.ClassementColumn) = value
             End Set
         End Property
-        Public Function IsClassementNull() As Boolean
-            Return Me.IsNull(Me.tableMESSAGE.ClassementColumn)
-        End Function
-        Public Sub SetClassementNull()
-            Me(Me.tableMESSAGE.ClassementColumn) = Global.System.Convert.DBNull
-        End Sub
-        Public Property DateReponse() As Date
-            Get
-                Try 
-                    Return CType(Me(Me.tableMESSAGE.DateReponseColumn),Date)
-                Catch e As Global.System.InvalidCastException
-                    Throw New Global.System.Data.StrongTypingException("La valeur pour la colonne ''DateReponse'' dans la table ''MESSAGE'' est DBNull.", e)
-                End Try
-            End Get
-            Set
-                Me(Me.tableMESSAGE.DateReponseColumn) = value
-            End Set
-        End Property
-        Public Function IsDateReponseNull() As Boolean
-            Return Me.IsNull(Me.tableMESSAGE.DateReponseColumn)
-        End Function
-        Public Sub SetDateReponseNull()
-            Me(Me.tableMESSAGE.DateReponseColumn) = Global.System.Convert.DBNull
-        End Sub
-        Public Property IdCalendrier() As Integer
-            Get
-                Try 
-                    Return CType(Me(Me.tableMESSAGE.IdCalendrierColumn),Integer)
-                Catch e As Global.System.InvalidCastException
-                    Throw New Global.System.Data.StrongTypingException("La valeur pour la colonne ''IdCalendrier'' dans la table ''MESSAGE'' est DBNull.", e)
-                End Try
-            End Get
-            Set
-                Me(Me.tableMESSAGE.IdCalendrierColumn) = value
-            End Set
-        End Property
-        Public Function IsIdCalendrierNull() As Boolean
-            Return Me.IsNull(Me.tableMESSAGE.IdCalendrierColumn)
-        End Function
-        Public Sub SetIdCalendrierNull()
-            Me(Me.tableMESSAGE.IdCalendrierColumn) = Global.System.Convert.DBNull
-        End Sub
         Public Property CalendrierRecu() As String
             Get
                 Try 
@@ -917,39 +738,15 @@ Partial Public Class dst_Messages
                 Me(Me.tableMESSAGE.CalendrierRecuColumn) = value
             End Set
         End Property
-        Public Function IsCalendrierRecuNull() As Boolean
-            Return Me.IsNull(Me.tableMESSAGE.CalendrierRecuColumn)
-        End Function
-        Public Sub SetCalendrierRecuNull()
-            Me(Me.tableMESSAGE.CalendrierRecuColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     Public Class MESSAGERowChangeEvent
         Inherits Global.System.EventArgs
-        Private eventRow As MESSAGERow
-        Private eventAction As Global.System.Data.DataRowAction
         Public Sub New(ByVal row As MESSAGERow, ByVal action As Global.System.Data.DataRowAction)
             MyBase.New
-            Me.eventRow = row
-            Me.eventAction = action
         End Sub
-        Public ReadOnly Property Row() As MESSAGERow
-            Get
-                Return Me.eventRow
-            End Get
-        End Property
-        Public ReadOnly Property Action() As Global.System.Data.DataRowAction
-            Get
-                Return Me.eventAction
-            End Get
-        End Property
     End Class
     Public Delegate Sub MESSAGERowChangeEventHandler(ByVal sender As Object, ByVal e As MESSAGERowChangeEvent)
     Partial Public Class MESSAGE_CLASSEMENTDataTable
-        Public Event MESSAGE_CLASSEMENTRowChanging As MESSAGE_CLASSEMENTRowChangeEventHandler
-        Public Event MESSAGE_CLASSEMENTRowChanged As MESSAGE_CLASSEMENTRowChangeEventHandler
-        Public Event MESSAGE_CLASSEMENTRowDeleting As MESSAGE_CLASSEMENTRowChangeEventHandler
-        Public Event MESSAGE_CLASSEMENTRowDeleted As MESSAGE_CLASSEMENTRowChangeEventHandler
         Public Overloads Sub AddMESSAGE_CLASSEMENTRow(ByVal row As MESSAGE_CLASSEMENTRow)
             Me.Rows.Add(row)
         End Sub
@@ -1008,25 +805,6 @@ Partial Public Class dst_Messages
         Protected Overrides Function GetRowType() As Global.System.Type
             Return GetType(MESSAGE_CLASSEMENTRow)
         End Function
-        Protected Overrides Sub OnRowChanged(ByVal e As Global.System.Data.DataRowChangeEventArgs)
-            MyBase.OnRowChanged(e)
-            RaiseEvent MESSAGE_CLASSEMENTRowChanged(Me, New MESSAGE_CLASSEMENTRowChangeEvent(CType(e.Row,MESSAGE_CLASSEMENTRow), e.Action))
-        End Sub
-        Protected Overrides Sub OnRowChanging(ByVal e As Global.System.Data.DataRowChangeEventArgs)
-            MyBase.OnRowChanging(e)
-            RaiseEvent MESSAGE_CLASSEMENTRowChanging(Me, New MESSAGE_CLASSEMENTRowChangeEvent(CType(e.Row,MESSAGE_CLASSEMENTRow), e.Action))
-        End Sub
-        Protected Overrides Sub OnRowDeleted(ByVal e As Global.System.Data.DataRowChangeEventArgs)
-            MyBase.OnRowDeleted(e)
-            RaiseEvent MESSAGE_CLASSEMENTRowDeleted(Me, New MESSAGE_CLASSEMENTRowChangeEvent(CType(e.Row,MESSAGE_CLASSEMENTRow), e.Action))
-        End Sub
-        Protected Overrides Sub OnRowDeleting(ByVal e As Global.System.Data.DataRowChangeEventArgs)
-            MyBase.OnRowDeleting(e)
-            RaiseEvent MESSAGE_CLASSEMENTRowDeleting(Me, New MESSAGE_CLASSEMENTRowChangeEvent(CType(e.Row,MESSAGE_CLASSEMENTRow), e.Action))
-        End Sub
-        Public Sub RemoveMESSAGE_CLASSEMENTRow(ByVal row As MESSAGE_CLASSEMENTRow)
-            Me.Rows.Remove(row)
-        End Sub
     End Class
     Partial Public Class MESSAGE_CLASSEMENTRow
         Inherits Global.System.Data.DataRow
@@ -1079,12 +857,6 @@ Partial Public Class dst_Messages
                 Me(Me.tableMESSAGE_CLASSEMENT.CompteColumn) = value
             End Set
         End Property
-        Public Function IsCompteNull() As Boolean
-            Return Me.IsNull(Me.tableMESSAGE_CLASSEMENT.CompteColumn)
-        End Function
-        Public Sub SetCompteNull()
-            Me(Me.tableMESSAGE_CLASSEMENT.CompteColumn) = Global.System.Convert.DBNull
-        End Sub
         Public Property Imap() As Boolean
             Get
                 Try 
@@ -1097,12 +869,6 @@ Partial Public Class dst_Messages
                 Me(Me.tableMESSAGE_CLASSEMENT.ImapColumn) = value
             End Set
         End Property
-        Public Function IsImapNull() As Boolean
-            Return Me.IsNull(Me.tableMESSAGE_CLASSEMENT.ImapColumn)
-        End Function
-        Public Sub SetImapNull()
-            Me(Me.tableMESSAGE_CLASSEMENT.ImapColumn) = Global.System.Convert.DBNull
-        End Sub
         Public Property Ordre() As Integer
             Get
                 Try 
@@ -1118,31 +884,7 @@ Partial Public Class dst_Messages
         Public Function IsOrdreNull() As Boolean
             Return Me.IsNull(Me.tableMESSAGE_CLASSEMENT.OrdreColumn)
         End Function
-        Public Sub SetOrdreNull()
-            Me(Me.tableMESSAGE_CLASSEMENT.OrdreColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
-    Public Class MESSAGE_CLASSEMENTRowChangeEvent
-        Inherits Global.System.EventArgs
-        Private eventRow As MESSAGE_CLASSEMENTRow
-        Private eventAction As Global.System.Data.DataRowAction
-        Public Sub New(ByVal row As MESSAGE_CLASSEMENTRow, ByVal action As Global.System.Data.DataRowAction)
-            MyBase.New
-            Me.eventRow = row
-            Me.eventAction = action
-        End Sub
-        Public ReadOnly Property Row() As MESSAGE_CLASSEMENTRow
-            Get
-                Return Me.eventRow
-            End Get
-        End Property
-        Public ReadOnly Property Action() As Global.System.Data.DataRowAction
-            Get
-                Return Me.eventAction
-            End Get
-        End Property
-    End Class
-    Public Delegate Sub MESSAGE_CLASSEMENTRowChangeEventHandler(ByVal sender As Object, ByVal e As MESSAGE_CLASSEMENTRowChangeEvent)
     Partial Public Class MESSAGE_REGLEDataTable
         Inherits Global.System.Data.TypedTableBase(Of MESSAGE_REGLERow)
         Private columnId As Global.System.Data.DataColumn
@@ -1161,22 +903,6 @@ Partial Public Class dst_Messages
             Me.BeginInit()
             Me.InitClass()
             Me.EndInit()
-        End Sub
-        Friend Sub New(ByVal table As Global.System.Data.DataTable)
-            MyBase.New()
-            Me.TableName = table.TableName
-            If (table.CaseSensitive <> table.DataSet.CaseSensitive) Then
-                Me.CaseSensitive = table.CaseSensitive
-            End If
-            If (table.Locale.ToString <> table.DataSet.Locale.ToString) Then
-                Me.Locale = table.Locale
-            End If
-            Me.Prefix = table.Prefix
-            Me.MinimumCapacity = table.MinimumCapacity
-        End Sub
-        Protected Sub New(ByVal info As Global.System.Runtime.Serialization.SerializationInfo, ByVal context As Global.System.Runtime.Serialization.StreamingContext)
-            MyBase.New(info, context)
-            Me.InitVars()
         End Sub
         Public ReadOnly Property IdColumn() As Global.System.Data.DataColumn
             Get
@@ -1239,10 +965,6 @@ Partial Public Class dst_Messages
                 Return CType(Me.Rows(index),MESSAGE_REGLERow)
             End Get
         End Property
-        Public Event MESSAGE_REGLERowChanging As MESSAGE_REGLERowChangeEventHandler
-        Public Event MESSAGE_REGLERowChanged As MESSAGE_REGLERowChangeEventHandler
-        Public Event MESSAGE_REGLERowDeleting As MESSAGE_REGLERowChangeEventHandler
-        Public Event MESSAGE_REGLERowDeleted As MESSAGE_REGLERowChangeEventHandler
         Public Overloads Sub AddMESSAGE_REGLERow(ByVal row As MESSAGE_REGLERow)
             Me.Rows.Add(row)
         End Sub
@@ -1311,25 +1033,6 @@ Partial Public Class dst_Messages
         Protected Overrides Function GetRowType() As Global.System.Type
             Return GetType(MESSAGE_REGLERow)
         End Function
-        Protected Overrides Sub OnRowChanged(ByVal e As Global.System.Data.DataRowChangeEventArgs)
-            MyBase.OnRowChanged(e)
-            RaiseEvent MESSAGE_REGLERowChanged(Me, New MESSAGE_REGLERowChangeEvent(CType(e.Row,MESSAGE_REGLERow), e.Action))
-        End Sub
-        Protected Overrides Sub OnRowChanging(ByVal e As Global.System.Data.DataRowChangeEventArgs)
-            MyBase.OnRowChanging(e)
-            RaiseEvent MESSAGE_REGLERowChanging(Me, New MESSAGE_REGLERowChangeEvent(CType(e.Row,MESSAGE_REGLERow), e.Action))
-        End Sub
-        Protected Overrides Sub OnRowDeleted(ByVal e As Global.System.Data.DataRowChangeEventArgs)
-            MyBase.OnRowDeleted(e)
-            RaiseEvent MESSAGE_REGLERowDeleted(Me, New MESSAGE_REGLERowChangeEvent(CType(e.Row,MESSAGE_REGLERow), e.Action))
-        End Sub
-        Protected Overrides Sub OnRowDeleting(ByVal e As Global.System.Data.DataRowChangeEventArgs)
-            MyBase.OnRowDeleting(e)
-            RaiseEvent MESSAGE_REGLERowDeleting(Me, New MESSAGE_REGLERowChangeEvent(CType(e.Row,MESSAGE_REGLERow), e.Action))
-        End Sub
-        Public Sub RemoveMESSAGE_REGLERow(ByVal row As MESSAGE_REGLERow)
-            Me.Rows.Remove(row)
-        End Sub
     End Class
     Partial Public Class MESSAGE_REGLERow
         Inherits Global.System.Data.DataRow
@@ -1390,12 +1093,6 @@ Partial Public Class dst_Messages
                 Me(Me.tableMESSAGE_REGLE.ConditionColumn) = value
             End Set
         End Property
-        Public Function IsConditionNull() As Boolean
-            Return Me.IsNull(Me.tableMESSAGE_REGLE.ConditionColumn)
-        End Function
-        Public Sub SetConditionNull()
-            Me(Me.tableMESSAGE_REGLE.ConditionColumn) = Global.System.Convert.DBNull
-        End Sub
         Public Property Condition_SQL() As String
             Get
                 Try 
@@ -1408,12 +1105,6 @@ Partial Public Class dst_Messages
                 Me(Me.tableMESSAGE_REGLE.Condition_SQLColumn) = value
             End Set
         End Property
-        Public Function IsCondition_SQLNull() As Boolean
-            Return Me.IsNull(Me.tableMESSAGE_REGLE.Condition_SQLColumn)
-        End Function
-        Public Sub SetCondition_SQLNull()
-            Me(Me.tableMESSAGE_REGLE.Condition_SQLColumn) = Global.System.Convert.DBNull
-        End Sub
         Public Property Action() As Integer
             Get
                 Try 
@@ -1426,12 +1117,6 @@ Partial Public Class dst_Messages
                 Me(Me.tableMESSAGE_REGLE.ActionColumn) = value
             End Set
         End Property
-        Public Function IsActionNull() As Boolean
-            Return Me.IsNull(Me.tableMESSAGE_REGLE.ActionColumn)
-        End Function
-        Public Sub SetActionNull()
-            Me(Me.tableMESSAGE_REGLE.ActionColumn) = Global.System.Convert.DBNull
-        End Sub
         Public Property Action_Valeur() As String
             Get
                 Try 
@@ -1462,34 +1147,7 @@ Partial Public Class dst_Messages
                 Me(Me.tableMESSAGE_REGLE.OrdreColumn) = value
             End Set
         End Property
-        Public Function IsOrdreNull() As Boolean
-            Return Me.IsNull(Me.tableMESSAGE_REGLE.OrdreColumn)
-        End Function
-        Public Sub SetOrdreNull()
-            Me(Me.tableMESSAGE_REGLE.OrdreColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
-    Public Class MESSAGE_REGLERowChangeEvent
-        Inherits Global.System.EventArgs
-        Private eventRow As MESSAGE_REGLERow
-        Private eventAction As Global.System.Data.DataRowAction
-        Public Sub New(ByVal row As MESSAGE_REGLERow, ByVal action As Global.System.Data.DataRowAction)
-            MyBase.New
-            Me.eventRow = row
-            Me.eventAction = action
-        End Sub
-        Public ReadOnly Property Row() As MESSAGE_REGLERow
-            Get
-                Return Me.eventRow
-            End Get
-        End Property
-        Public ReadOnly Property Action() As Global.System.Data.DataRowAction
-            Get
-                Return Me.eventAction
-            End Get
-        End Property
-    End Class
-    Public Delegate Sub MESSAGE_REGLERowChangeEventHandler(ByVal sender As Object, ByVal e As MESSAGE_REGLERowChangeEvent)
     Partial Public Class FICHIERDataTable
         Inherits Global.System.Data.TypedTableBase(Of FICHIERRow)
         Private columnId As Global.System.Data.DataColumn
@@ -1506,22 +1164,6 @@ Partial Public Class dst_Messages
             Me.BeginInit()
             Me.InitClass()
             Me.EndInit()
-        End Sub
-        Friend Sub New(ByVal table As Global.System.Data.DataTable)
-            MyBase.New()
-            Me.TableName = table.TableName
-            If (table.CaseSensitive <> table.DataSet.CaseSensitive) Then
-                Me.CaseSensitive = table.CaseSensitive
-            End If
-            If (table.Locale.ToString <> table.DataSet.Locale.ToString) Then
-                Me.Locale = table.Locale
-            End If
-            Me.Prefix = table.Prefix
-            Me.MinimumCapacity = table.MinimumCapacity
-        End Sub
-        Protected Sub New(ByVal info As Global.System.Runtime.Serialization.SerializationInfo, ByVal context As Global.System.Runtime.Serialization.StreamingContext)
-            MyBase.New(info, context)
-            Me.InitVars()
         End Sub
         Public ReadOnly Property IdColumn() As Global.System.Data.DataColumn
             Get
@@ -1574,10 +1216,6 @@ Partial Public Class dst_Messages
                 Return CType(Me.Rows(index),FICHIERRow)
             End Get
         End Property
-        Public Event FICHIERRowChanging As FICHIERRowChangeEventHandler
-        Public Event FICHIERRowChanged As FICHIERRowChangeEventHandler
-        Public Event FICHIERRowDeleting As FICHIERRowChangeEventHandler
-        Public Event FICHIERRowDeleted As FICHIERRowChangeEventHandler
         Public Overloads Sub AddFICHIERRow(ByVal row As FICHIERRow)
             Me.Rows.Add(row)
         End Sub
@@ -1637,25 +1275,6 @@ Partial Public Class dst_Messages
         Protected Overrides Function GetRowType() As Global.System.Type
             Return GetType(FICHIERRow)
         End Function
-        Protected Overrides Sub OnRowChanged(ByVal e As Global.System.Data.DataRowChangeEventArgs)
-            MyBase.OnRowChanged(e)
-            RaiseEvent FICHIERRowChanged(Me, New FICHIERRowChangeEvent(CType(e.Row,FICHIERRow), e.Action))
-        End Sub
-        Protected Overrides Sub OnRowChanging(ByVal e As Global.System.Data.DataRowChangeEventArgs)
-            MyBase.OnRowChanging(e)
-            RaiseEvent FICHIERRowChanging(Me, New FICHIERRowChangeEvent(CType(e.Row,FICHIERRow), e.Action))
-        End Sub
-        Protected Overrides Sub OnRowDeleted(ByVal e As Global.System.Data.DataRowChangeEventArgs)
-            MyBase.OnRowDeleted(e)
-            RaiseEvent FICHIERRowDeleted(Me, New FICHIERRowChangeEvent(CType(e.Row,FICHIERRow), e.Action))
-        End Sub
-        Protected Overrides Sub OnRowDeleting(ByVal e As Global.System.Data.DataRowChangeEventArgs)
-            MyBase.OnRowDeleting(e)
-            RaiseEvent FICHIERRowDeleting(Me, New FICHIERRowChangeEvent(CType(e.Row,FICHIERRow), e.Action))
-        End Sub
-        Public Sub RemoveFICHIERRow(ByVal row As FICHIERRow)
-            Me.Rows.Remove(row)
-        End Sub
     End Class
     Partial Public Class FICHIERRow
         Inherits Global.System.Data.DataRow
@@ -1692,12 +1311,6 @@ Partial Public Class dst_Messages
                 Me(Me.tableFICHIER.LibelleColumn) = value
             End Set
         End Property
-        Public Function IsLibelleNull() As Boolean
-            Return Me.IsNull(Me.tableFICHIER.LibelleColumn)
-        End Function
-        Public Sub SetLibelleNull()
-            Me(Me.tableFICHIER.LibelleColumn) = Global.System.Convert.DBNull
-        End Sub
         Public Property Extension() As String
             Get
                 Try 
@@ -1710,12 +1323,6 @@ Partial Public Class dst_Messages
                 Me(Me.tableFICHIER.ExtensionColumn) = value
             End Set
         End Property
-        Public Function IsExtensionNull() As Boolean
-            Return Me.IsNull(Me.tableFICHIER.ExtensionColumn)
-        End Function
-        Public Sub SetExtensionNull()
-            Me(Me.tableFICHIER.ExtensionColumn) = Global.System.Convert.DBNull
-        End Sub
         Public Property Data() As Byte()
             Get
                 Try 
@@ -1728,12 +1335,6 @@ Partial Public Class dst_Messages
                 Me(Me.tableFICHIER.DataColumn) = value
             End Set
         End Property
-        Public Function IsDataNull() As Boolean
-            Return Me.IsNull(Me.tableFICHIER.DataColumn)
-        End Function
-        Public Sub SetDataNull()
-            Me(Me.tableFICHIER.DataColumn) = Global.System.Convert.DBNull
-        End Sub
         Public Property IsCompressed() As Boolean
             Get
                 Try 
@@ -1749,9 +1350,6 @@ Partial Public Class dst_Messages
         Public Function IsIsCompressedNull() As Boolean
             Return Me.IsNull(Me.tableFICHIER.IsCompressedColumn)
         End Function
-        Public Sub SetIsCompressedNull()
-            Me(Me.tableFICHIER.IsCompressedColumn) = Global.System.Convert.DBNull
-        End Sub
         Public Property TypePJ() As Boolean
             Get
                 Try 
@@ -1764,12 +1362,6 @@ Partial Public Class dst_Messages
                 Me(Me.tableFICHIER.TypePJColumn) = value
             End Set
         End Property
-        Public Function IsTypePJNull() As Boolean
-            Return Me.IsNull(Me.tableFICHIER.TypePJColumn)
-        End Function
-        Public Sub SetTypePJNull()
-            Me(Me.tableFICHIER.TypePJColumn) = Global.System.Convert.DBNull
-        End Sub
         Public Property RelatedID() As String
             Get
                 Try 
@@ -1785,31 +1377,7 @@ Partial Public Class dst_Messages
         Public Function IsRelatedIDNull() As Boolean
             Return Me.IsNull(Me.tableFICHIER.RelatedIDColumn)
         End Function
-        Public Sub SetRelatedIDNull()
-            Me(Me.tableFICHIER.RelatedIDColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
-    Public Class FICHIERRowChangeEvent
-        Inherits Global.System.EventArgs
-        Private eventRow As FICHIERRow
-        Private eventAction As Global.System.Data.DataRowAction
-        Public Sub New(ByVal row As FICHIERRow, ByVal action As Global.System.Data.DataRowAction)
-            MyBase.New
-            Me.eventRow = row
-            Me.eventAction = action
-        End Sub
-        Public ReadOnly Property Row() As FICHIERRow
-            Get
-                Return Me.eventRow
-            End Get
-        End Property
-        Public ReadOnly Property Action() As Global.System.Data.DataRowAction
-            Get
-                Return Me.eventAction
-            End Get
-        End Property
-    End Class
-    Public Delegate Sub FICHIERRowChangeEventHandler(ByVal sender As Object, ByVal e As FICHIERRowChangeEvent)
     Partial Public Class MESSAGE_UIDLDataTable
         Inherits Global.System.Data.TypedTableBase(Of MESSAGE_UIDLRow)
         Private columnId As Global.System.Data.DataColumn
@@ -1823,27 +1391,6 @@ Partial Public Class dst_Messages
             Me.InitClass()
             Me.EndInit()
         End Sub
-        Friend Sub New(ByVal table As Global.System.Data.DataTable)
-            MyBase.New()
-            Me.TableName = table.TableName
-            If (table.CaseSensitive <> table.DataSet.CaseSensitive) Then
-                Me.CaseSensitive = table.CaseSensitive
-            End If
-            If (table.Locale.ToString <> table.DataSet.Locale.ToString) Then
-                Me.Locale = table.Locale
-            End If
-            Me.Prefix = table.Prefix
-            Me.MinimumCapacity = table.MinimumCapacity
-        End Sub
-        Protected Sub New(ByVal info As Global.System.Runtime.Serialization.SerializationInfo, ByVal context As Global.System.Runtime.Serialization.StreamingContext)
-            MyBase.New(info, context)
-            Me.InitVars()
-        End Sub
-        Public ReadOnly Property IdColumn() As Global.System.Data.DataColumn
-            Get
-                Return Me.columnId
-            End Get
-        End Property
         Public ReadOnly Property UidlColumn() As Global.System.Data.DataColumn
             Get
                 Return Me.columnUidl
@@ -1870,10 +1417,6 @@ Partial Public Class dst_Messages
                 Return CType(Me.Rows(index),MESSAGE_UIDLRow)
             End Get
         End Property
-        Public Event MESSAGE_UIDLRowChanging As MESSAGE_UIDLRowChangeEventHandler
-        Public Event MESSAGE_UIDLRowChanged As MESSAGE_UIDLRowChangeEventHandler
-        Public Event MESSAGE_UIDLRowDeleting As MESSAGE_UIDLRowChangeEventHandler
-        Public Event MESSAGE_UIDLRowDeleted As MESSAGE_UIDLRowChangeEventHandler
         Public Overloads Sub AddMESSAGE_UIDLRow(ByVal row As MESSAGE_UIDLRow)
             Me.Rows.Add(row)
         End Sub
@@ -1921,25 +1464,6 @@ Partial Public Class dst_Messages
         Protected Overrides Function GetRowType() As Global.System.Type
             Return GetType(MESSAGE_UIDLRow)
         End Function
-        Protected Overrides Sub OnRowChanged(ByVal e As Global.System.Data.DataRowChangeEventArgs)
-            MyBase.OnRowChanged(e)
-            RaiseEvent MESSAGE_UIDLRowChanged(Me, New MESSAGE_UIDLRowChangeEvent(CType(e.Row,MESSAGE_UIDLRow), e.Action))
-        End Sub
-        Protected Overrides Sub OnRowChanging(ByVal e As Global.System.Data.DataRowChangeEventArgs)
-            MyBase.OnRowChanging(e)
-            RaiseEvent MESSAGE_UIDLRowChanging(Me, New MESSAGE_UIDLRowChangeEvent(CType(e.Row,MESSAGE_UIDLRow), e.Action))
-        End Sub
-        Protected Overrides Sub OnRowDeleted(ByVal e As Global.System.Data.DataRowChangeEventArgs)
-            MyBase.OnRowDeleted(e)
-            RaiseEvent MESSAGE_UIDLRowDeleted(Me, New MESSAGE_UIDLRowChangeEvent(CType(e.Row,MESSAGE_UIDLRow), e.Action))
-        End Sub
-        Protected Overrides Sub OnRowDeleting(ByVal e As Global.System.Data.DataRowChangeEventArgs)
-            MyBase.OnRowDeleting(e)
-            RaiseEvent MESSAGE_UIDLRowDeleting(Me, New MESSAGE_UIDLRowChangeEvent(CType(e.Row,MESSAGE_UIDLRow), e.Action))
-        End Sub
-        Public Sub RemoveMESSAGE_UIDLRow(ByVal row As MESSAGE_UIDLRow)
-            Me.Rows.Remove(row)
-        End Sub
     End Class
     Partial Public Class MESSAGE_UIDLRow
         Inherits Global.System.Data.DataRow
@@ -1948,14 +1472,6 @@ Partial Public Class dst_Messages
             MyBase.New(rb)
             Me.tableMESSAGE_UIDL = CType(Me.Table,MESSAGE_UIDLDataTable)
         End Sub
-        Public Property Id() As Integer
-            Get
-                Return CType(Me(Me.tableMESSAGE_UIDL.IdColumn),Integer)
-            End Get
-            Set
-                Me(Me.tableMESSAGE_UIDL.IdColumn) = value
-            End Set
-        End Property
         Public Property Uidl() As String
             Get
                 Return CType(Me(Me.tableMESSAGE_UIDL.UidlColumn),String)
@@ -1976,12 +1492,6 @@ Partial Public Class dst_Messages
                 Me(Me.tableMESSAGE_UIDL.CompteColumn) = value
             End Set
         End Property
-        Public Function IsCompteNull() As Boolean
-            Return Me.IsNull(Me.tableMESSAGE_UIDL.CompteColumn)
-        End Function
-        Public Sub SetCompteNull()
-            Me(Me.tableMESSAGE_UIDL.CompteColumn) = Global.System.Convert.DBNull
-        End Sub
         Public Property Login() As String
             Get
                 Try 
@@ -1994,34 +1504,7 @@ Partial Public Class dst_Messages
                 Me(Me.tableMESSAGE_UIDL.LoginColumn) = value
             End Set
         End Property
-        Public Function IsLoginNull() As Boolean
-            Return Me.IsNull(Me.tableMESSAGE_UIDL.LoginColumn)
-        End Function
-        Public Sub SetLoginNull()
-            Me(Me.tableMESSAGE_UIDL.LoginColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
-    Public Class MESSAGE_UIDLRowChangeEvent
-        Inherits Global.System.EventArgs
-        Private eventRow As MESSAGE_UIDLRow
-        Private eventAction As Global.System.Data.DataRowAction
-        Public Sub New(ByVal row As MESSAGE_UIDLRow, ByVal action As Global.System.Data.DataRowAction)
-            MyBase.New
-            Me.eventRow = row
-            Me.eventAction = action
-        End Sub
-        Public ReadOnly Property Row() As MESSAGE_UIDLRow
-            Get
-                Return Me.eventRow
-            End Get
-        End Property
-        Public ReadOnly Property Action() As Global.System.Data.DataRowAction
-            Get
-                Return Me.eventAction
-            End Get
-        End Property
-    End Class
-    Public Delegate Sub MESSAGE_UIDLRowChangeEventHandler(ByVal sender As Object, ByVal e As MESSAGE_UIDLRowChangeEvent)
     Partial Public Class MESSAGE_CALENDRIERDataTable
         Inherits Global.System.Data.TypedTableBase(Of MESSAGE_CALENDRIERRow)
         Private columnId As Global.System.Data.DataColumn
@@ -2034,27 +1517,6 @@ Partial Public Class dst_Messages
             Me.InitClass()
             Me.EndInit()
         End Sub
-        Friend Sub New(ByVal table As Global.System.Data.DataTable)
-            MyBase.New()
-            Me.TableName = table.TableName
-            If (table.CaseSensitive <> table.DataSet.CaseSensitive) Then
-                Me.CaseSensitive = table.CaseSensitive
-            End If
-            If (table.Locale.ToString <> table.DataSet.Locale.ToString) Then
-                Me.Locale = table.Locale
-            End If
-            Me.Prefix = table.Prefix
-            Me.MinimumCapacity = table.MinimumCapacity
-        End Sub
-        Protected Sub New(ByVal info As Global.System.Runtime.Serialization.SerializationInfo, ByVal context As Global.System.Runtime.Serialization.StreamingContext)
-            MyBase.New(info, context)
-            Me.InitVars()
-        End Sub
-        Public ReadOnly Property IdColumn() As Global.System.Data.DataColumn
-            Get
-                Return Me.columnId
-            End Get
-        End Property
         Public ReadOnly Property Id_CalendrierColumn() As Global.System.Data.DataColumn
             Get
                 Return Me.columnId_Calendrier
@@ -2076,10 +1538,6 @@ Partial Public Class dst_Messages
                 Return CType(Me.Rows(index),MESSAGE_CALENDRIERRow)
             End Get
         End Property
-        Public Event MESSAGE_CALENDRIERRowChanging As MESSAGE_CALENDRIERRowChangeEventHandler
-        Public Event MESSAGE_CALENDRIERRowChanged As MESSAGE_CALENDRIERRowChangeEventHandler
-        Public Event MESSAGE_CALENDRIERRowDeleting As MESSAGE_CALENDRIERRowChangeEventHandler
-        Public Event MESSAGE_CALENDRIERRowDeleted As MESSAGE_CALENDRIERRowChangeEventHandler
         Public Overloads Sub AddMESSAGE_CALENDRIERRow(ByVal row As MESSAGE_CALENDRIERRow)
             Me.Rows.Add(row)
         End Sub
@@ -2124,25 +1582,6 @@ Partial Public Class dst_Messages
         Protected Overrides Function GetRowType() As Global.System.Type
             Return GetType(MESSAGE_CALENDRIERRow)
         End Function
-        Protected Overrides Sub OnRowChanged(ByVal e As Global.System.Data.DataRowChangeEventArgs)
-            MyBase.OnRowChanged(e)
-            RaiseEvent MESSAGE_CALENDRIERRowChanged(Me, New MESSAGE_CALENDRIERRowChangeEvent(CType(e.Row,MESSAGE_CALENDRIERRow), e.Action))
-        End Sub
-        Protected Overrides Sub OnRowChanging(ByVal e As Global.System.Data.DataRowChangeEventArgs)
-            MyBase.OnRowChanging(e)
-            RaiseEvent MESSAGE_CALENDRIERRowChanging(Me, New MESSAGE_CALENDRIERRowChangeEvent(CType(e.Row,MESSAGE_CALENDRIERRow), e.Action))
-        End Sub
-        Protected Overrides Sub OnRowDeleted(ByVal e As Global.System.Data.DataRowChangeEventArgs)
-            MyBase.OnRowDeleted(e)
-            RaiseEvent MESSAGE_CALENDRIERRowDeleted(Me, New MESSAGE_CALENDRIERRowChangeEvent(CType(e.Row,MESSAGE_CALENDRIERRow), e.Action))
-        End Sub
-        Protected Overrides Sub OnRowDeleting(ByVal e As Global.System.Data.DataRowChangeEventArgs)
-            MyBase.OnRowDeleting(e)
-            RaiseEvent MESSAGE_CALENDRIERRowDeleting(Me, New MESSAGE_CALENDRIERRowChangeEvent(CType(e.Row,MESSAGE_CALENDRIERRow), e.Action))
-        End Sub
-        Public Sub RemoveMESSAGE_CALENDRIERRow(ByVal row As MESSAGE_CALENDRIERRow)
-            Me.Rows.Remove(row)
-        End Sub
     End Class
     Partial Public Class MESSAGE_CALENDRIERRow
         Inherits Global.System.Data.DataRow
@@ -2151,14 +1590,6 @@ Partial Public Class dst_Messages
             MyBase.New(rb)
             Me.tableMESSAGE_CALENDRIER = CType(Me.Table,MESSAGE_CALENDRIERDataTable)
         End Sub
-        Public Property Id() As Integer
-            Get
-                Return CType(Me(Me.tableMESSAGE_CALENDRIER.IdColumn),Integer)
-            End Get
-            Set
-                Me(Me.tableMESSAGE_CALENDRIER.IdColumn) = value
-            End Set
-        End Property
         Public Property Id_Calendrier() As Integer
             Get
                 Return CType(Me(Me.tableMESSAGE_CALENDRIER.Id_CalendrierColumn),Integer)
@@ -2179,32 +1610,5 @@ Partial Public Class dst_Messages
                 Me(Me.tableMESSAGE_CALENDRIER.UidColumn) = value
             End Set
         End Property
-        Public Function IsUidNull() As Boolean
-            Return Me.IsNull(Me.tableMESSAGE_CALENDRIER.UidColumn)
-        End Function
-        Public Sub SetUidNull()
-            Me(Me.tableMESSAGE_CALENDRIER.UidColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
-    Public Class MESSAGE_CALENDRIERRowChangeEvent
-        Inherits Global.System.EventArgs
-        Private eventRow As MESSAGE_CALENDRIERRow
-        Private eventAction As Global.System.Data.DataRowAction
-        Public Sub New(ByVal row As MESSAGE_CALENDRIERRow, ByVal action As Global.System.Data.DataRowAction)
-            MyBase.New
-            Me.eventRow = row
-            Me.eventAction = action
-        End Sub
-        Public ReadOnly Property Row() As MESSAGE_CALENDRIERRow
-            Get
-                Return Me.eventRow
-            End Get
-        End Property
-        Public ReadOnly Property Action() As Global.System.Data.DataRowAction
-            Get
-                Return Me.eventAction
-            End Get
-        End Property
-    End Class
-    Public Delegate Sub MESSAGE_CALENDRIERRowChangeEventHandler(ByVal sender As Object, ByVal e As MESSAGE_CALENDRIERRowChangeEvent)
 End Class

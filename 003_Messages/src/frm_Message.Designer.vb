@@ -32,11 +32,11 @@ Partial Class frm_Message
         Me.lbl_De = New DevExpress.XtraEditors.LabelControl()
         Me.txt_De = New DevExpress.XtraEditors.TextEdit()
         Me.lbl_A = New DevExpress.XtraEditors.LabelControl()
-        Me.txt_A = New DevExpress.XtraEditors.TextEdit()
+        Me.txt_A = New Messages.ChampAdresseDestinataire()
         Me.lbl_Cc = New DevExpress.XtraEditors.LabelControl()
-        Me.txt_Cc = New DevExpress.XtraEditors.TextEdit()
+        Me.txt_Cc = New Messages.ChampAdresseDestinataire()
         Me.lbl_Cci = New DevExpress.XtraEditors.LabelControl()
-        Me.txt_Cci = New DevExpress.XtraEditors.TextEdit()
+        Me.txt_Cci = New Messages.ChampAdresseDestinataire()
         Me.lbl_Objet = New DevExpress.XtraEditors.LabelControl()
         Me.txt_Objet = New DevExpress.XtraEditors.TextEdit()
         Me.lbl_PJ = New DevExpress.XtraEditors.LabelControl()
@@ -151,11 +151,11 @@ Partial Class frm_Message
     Private WithEvents lbl_De As DevExpress.XtraEditors.LabelControl
     Private WithEvents txt_De As DevExpress.XtraEditors.TextEdit
     Private WithEvents lbl_A As DevExpress.XtraEditors.LabelControl
-    Friend WithEvents txt_A As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txt_A As Messages.ChampAdresseDestinataire
     Private WithEvents lbl_Cc As DevExpress.XtraEditors.LabelControl
-    Friend WithEvents txt_Cc As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txt_Cc As Messages.ChampAdresseDestinataire
     Private WithEvents lbl_Cci As DevExpress.XtraEditors.LabelControl
-    Friend WithEvents txt_Cci As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txt_Cci As Messages.ChampAdresseDestinataire
     Private WithEvents lbl_Objet As DevExpress.XtraEditors.LabelControl
     Friend WithEvents txt_Objet As DevExpress.XtraEditors.TextEdit
     Private WithEvents lbl_PJ As DevExpress.XtraEditors.LabelControl

@@ -3,7 +3,8 @@ Imports System.IO
 ''' <summary>
 ''' The message window: a new message, a reply, a transfer, or an open message. Sending stores the
 ''' message for each recipient who is a user (an internal message in his inbox) and hands the
-''' others to MesMessages.Envoyer (SMTP and the sent copy).
+''' others to MesMessages.Envoyer (SMTP and the sent copy); a distribution list counts as its members.
+''' The address fields are ChampAdresseDestinataire (suggestions, lists, the picker).
 ''' </summary>
 Public Class frm_Message
 
@@ -112,6 +113,11 @@ Public Class frm_Message
 
     Public Sub New(ByVal _Mode As tModeOuverture, ByVal _Message As MyMessage, ByVal _Messages As MesMessages)
         InitializeComponent()
+        ' A draft opened goes on being written; the list knows its window by the draft's id.
+        If _Mode = tModeOuverture.Ouvrir AndAlso _Message IsNot Nothing AndAlso _Message.Brouillon Then
+            _Mode = tModeOuverture.AfficherMessage
+            MessageId = _Message.MessageId
+        End If
         m_Mode = _Mode
         m_Messages = _Messages
         If _Mode = tModeOuverture.AfficherMessage Then
@@ -131,18 +137,23 @@ Public Class frm_Message
             If Connnexion_SQL.Utilisateur IsNot Nothing Then
                 txt_De.Text = (Connnexion_SQL.Utilisateur.Prenom & " " & Connnexion_SQL.Utilisateur.Nom).Trim & " <" & Connnexion_SQL.Utilisateur.Mail & ">"
             End If
+            For Each Champ As ChampAdresseDestinataire In {txt_A, txt_Cc, txt_Cci}
+                Champ.Users = If(Users, New List(Of cls_Utilisateur))
+                Champ.Connexion_SQL = Connnexion_SQL
+                Champ.UniquementInterne = UniquementInterne
+            Next
             Select Case m_Mode
                 Case tModeOuverture.Nouveau
-                    txt_A.Text = m_AdresseInitiale
+                    txt_A.AjouterDestinataires(Adresses(m_AdresseInitiale))
                 Case tModeOuverture.AfficherMessage
-                    txt_A.Text = m_Message.Destinataire
-                    txt_Cc.Text = m_Message.DestinataireCc
-                    txt_Cci.Text = m_Message.DestinataireCci
+                    txt_A.AjouterDestinataires(Adresses(m_Message.Destinataire))
+                    txt_Cc.AjouterDestinataires(Adresses(m_Message.DestinataireCc))
+                    txt_Cci.AjouterDestinataires(Adresses(m_Message.DestinataireCci))
                     txt_Objet.Text = m_Message.Objet
                     txt_Message.Text = TexteDuMessage(m_Message)
                 Case tModeOuverture.Repondre
-                    txt_A.Text = m_Origine.Expediteur_Mail
-                    If RepondreATous Then txt_Cc.Text = JoindreAdresses(m_Origine.Destinataire, m_Origine.DestinataireCc)
+                    txt_A.AjouterDestinataires(Adresses(m_Origine.Expediteur_Mail))
+                    If RepondreATous Then txt_Cc.AjouterDestinataires(Adresses(JoindreAdresses(m_Origine.Destinataire, m_Origine.DestinataireCc)))
                     txt_Objet.Text = "RE : " & m_Origine.Objet
                     txt_Message.Text = vbLf & vbLf & Citation(m_Origine)
                 Case tModeOuverture.Transferer
@@ -151,15 +162,16 @@ Public Class frm_Message
                     ReprendrePiecesJointes(m_Origine)
                 Case tModeOuverture.Ouvrir
                     txt_De.Text = m_Origine.Expediteur
-                    txt_A.Text = m_Origine.Destinataire
-                    txt_Cc.Text = m_Origine.DestinataireCc
-                    txt_Cci.Text = m_Origine.DestinataireCci
+                    txt_A.AjouterDestinataires(Adresses(m_Origine.Destinataire))
+                    txt_Cc.AjouterDestinataires(Adresses(m_Origine.DestinataireCc))
+                    txt_Cci.AjouterDestinataires(Adresses(m_Origine.DestinataireCci))
                     txt_Objet.Text = m_Origine.Objet
                     txt_Message.Text = TexteDuMessage(m_Origine)
                     If m_Origine.PossedePJ Then lst_PJ.Items.AddRange(m_Origine.Recuperer_PJ.Select(Function(PJ) PJ.NomComplet).ToArray)
-                    For Each c As Control In New Control() {txt_A, txt_Cc, txt_Cci, txt_Objet}
-                        CType(c, TextBox).ReadOnly = True
+                    For Each c As Control In New Control() {txt_A, txt_Cc, txt_Cci}
+                        c.Enabled = False
                     Next
+                    txt_Objet.ReadOnly = True
                     txt_Message.ReadOnly = True
             End Select
             If m_Mode = tModeOuverture.Nouveau OrElse m_Mode = tModeOuverture.Repondre OrElse m_Mode = tModeOuverture.Transferer Then txt_Message.Text = AvecEnteteEtSignature(txt_Message.Text)
@@ -172,8 +184,8 @@ Public Class frm_Message
             btn_Transferer.Visible = Lecture
             btn_Supprimer.Visible = Lecture
             btn_Imprimer.Visible = Lecture
-            Dim AfficherCc As Boolean = Options.Message.AfficherChampsCc OrElse txt_Cc.Text <> "" OrElse ForcerAfficherCc = Defaut.tValeur_Afficher.Oui
-            Dim AfficherCci As Boolean = Options.Message.AfficherChampsCci OrElse txt_Cci.Text <> "" OrElse ForcerAfficherCci = Defaut.tValeur_Afficher.Oui
+            Dim AfficherCc As Boolean = Options.Message.AfficherChampsCc OrElse txt_Cc.PossedeDestinataire OrElse ForcerAfficherCc = Defaut.tValeur_Afficher.Oui
+            Dim AfficherCci As Boolean = Options.Message.AfficherChampsCci OrElse txt_Cci.PossedeDestinataire OrElse ForcerAfficherCci = Defaut.tValeur_Afficher.Oui
             If ForcerAfficherCc = Defaut.tValeur_Afficher.Non Then AfficherCc = False
             If ForcerAfficherCci = Defaut.tValeur_Afficher.Non Then AfficherCci = False
             lbl_Cc.Visible = AfficherCc : txt_Cc.Visible = AfficherCc
@@ -224,6 +236,51 @@ Public Class frm_Message
         Return (From a In If(_Texte, "").Split(";"c, ","c) Let t = a.Trim Where t <> "" Select t).ToList
     End Function
 
+    ''' <summary>The recipients of an address field (the text still typed in it first taken), each distribution list replaced by its members.</summary>
+    Private Function Adresses(_Champ As ChampAdresseDestinataire) As List(Of String)
+        _Champ.Valider()
+        Dim Resultat As New List(Of String)
+        For Each Ligne As DataRow In _Champ.Destinataires.Rows
+            If CInt(Ligne("TypeDestinataire")) = ChampAdresseDestinataire.tTypeContact.Liste Then Resultat.AddRange(Membres(CStr(Ligne("Adresse")), New List(Of String))) Else Resultat.Add(CStr(Ligne("Adresse")))
+        Next
+        Return Resultat
+    End Function
+
+    ''' <summary>The members of the user's distribution list of that name: users by login, contacts by address, lists by their own members.</summary>
+    Private Function Membres(_Liste As String, _Vues As List(Of String)) As List(Of String)
+        Dim Resultat As New List(Of String)
+        If _Vues.Contains(_Liste.ToLower) Then Return Resultat
+        _Vues.Add(_Liste.ToLower)
+        Using Listes As New dst_ListeDiffusion.CONTACT_LISTE_DIFFUSIONDataTable, Contenu As New dst_ListeDiffusion.CONTACT_LISTE_DIFFUSION_CONTACTSDataTable
+            Using Adaptateur As New dst_ListeDiffusionTableAdapters.CONTACT_LISTE_DIFFUSIONTableAdapter With {.Connection = Connnexion_SQL.Connection}
+                Adaptateur.FillByLibelle(Listes, Connnexion_SQL.Utilisateur.Login, _Liste)
+            End Using
+            Using Adaptateur As New dst_ListeDiffusionTableAdapters.CONTACT_LISTE_DIFFUSION_CONTACTSTableAdapter With {.Connection = Connnexion_SQL.Connection}
+                Adaptateur.Fill(Contenu)
+            End Using
+            For Each Liste As dst_ListeDiffusion.CONTACT_LISTE_DIFFUSIONRow In Listes
+                For Each Membre As dst_ListeDiffusion.CONTACT_LISTE_DIFFUSION_CONTACTSRow In Contenu.Select("IdListe = " & Liste.Id)
+                    Select Case Membre.Type
+                        Case frm_ListeDistribution.enu_TypeContactListe.Contact : Resultat.Add(Membre.Adresse)
+                        Case frm_ListeDistribution.enu_TypeContactListe.Utilisateur : Resultat.Add(Membre.Libelle)
+                        Case frm_ListeDistribution.enu_TypeContactListe.Liste : Resultat.AddRange(Membres(Membre.Libelle, _Vues))
+                    End Select
+                Next
+            Next
+        End Using
+        Return Resultat
+    End Function
+
+    ''' <summary>Enter or Tab in an address field takes the suggestion chosen in its list.</summary>
+    Protected Overrides Function ProcessCmdKey(ByRef msg As System.Windows.Forms.Message, keyData As Keys) As Boolean
+        If keyData = Keys.Enter OrElse keyData = Keys.Tab Then
+            For Each Champ As ChampAdresseDestinataire In {txt_A, txt_Cc, txt_Cci}
+                If Champ.PossedeFocus AndAlso Champ.ValiderSelection Then Return True
+            Next
+        End If
+        Return MyBase.ProcessCmdKey(msg, keyData)
+    End Function
+
     Public Sub RafraichirBoutonReproduireMeF()
         btn_ReproduireMiseEnForme.Checked = g_bln_ReproduireMiseEnForme
     End Sub
@@ -247,13 +304,13 @@ Public Class frm_Message
     Private Function Composer() As MyMessage
         Dim Nouveau As MyMessage = If(m_Message, New MyMessage())
         If m_Message Is Nothing Then
-            For Each a As String In Adresses(txt_A.Text)
+            For Each a As String In Adresses(txt_A)
                 Nouveau.Ajouter_Destinataire(a, MyMessage.tTypeDestinataire.A)
             Next
-            For Each a As String In Adresses(txt_Cc.Text)
+            For Each a As String In Adresses(txt_Cc)
                 Nouveau.Ajouter_Destinataire(a, MyMessage.tTypeDestinataire.Cc)
             Next
-            For Each a As String In Adresses(txt_Cci.Text)
+            For Each a As String In Adresses(txt_Cci)
                 Nouveau.Ajouter_Destinataire(a, MyMessage.tTypeDestinataire.Cci)
             Next
             For Each PJ As String In m_PJ
@@ -284,7 +341,6 @@ Public Class frm_Message
         Using Table As New dst_Messages.MESSAGEDataTable
             Dim Ligne As dst_Messages.MESSAGERow = Table.NewMESSAGERow
             Ligne.DateAjout = Now
-            Ligne.DateReception = Now
             Ligne.MessageLu = MyMessage.tEtatMessage.MessageNonLu
             Ligne.Flag = 0
             Ligne.Objet = If(_Message.Objet, "")
@@ -320,7 +376,7 @@ Public Class frm_Message
     Public Sub Envoyer()
         Try
             Dim Nouveau As MyMessage = Composer()
-            Dim Tous As List(Of String) = Adresses(txt_A.Text).Concat(Adresses(txt_Cc.Text)).Concat(Adresses(txt_Cci.Text)).ToList
+            Dim Tous As List(Of String) = Adresses(txt_A).Concat(Adresses(txt_Cc)).Concat(Adresses(txt_Cci)).Distinct(StringComparer.OrdinalIgnoreCase).ToList
             If Tous.Count = 0 Then
                 DevExpress.XtraEditors.XtraMessageBox.Show("Indiquez au moins un destinataire.", MSG_TITLE, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Exit Sub
@@ -337,6 +393,10 @@ Public Class frm_Message
             Dim Envoi As MesMessages = If(m_Messages, If(g_Liste_Message IsNot Nothing, g_Liste_Message.Messages, Nothing))
             If _ListeExterne.Count > 0 AndAlso Not UniquementInterne Then
                 If Envoi Is Nothing Then Throw New InvalidOperationException("Aucune messagerie n'est ouverte pour l'envoi.")
+                ' SMTP carries the outside addresses only: the users have their internal message.
+                Nouveau.ListeDestinataire = String.Join(";", Adresses(Nouveau.Destinataire).Intersect(_ListeExterne))
+                Nouveau.ListeDestinataireCc = String.Join(";", Adresses(Nouveau.DestinataireCc).Intersect(_ListeExterne))
+                Nouveau.ListeDestinataireCci = String.Join(";", Adresses(Nouveau.DestinataireCci).Intersect(_ListeExterne))
                 RaiseEvent ThreadEnvoyer(True)
                 Envoi.Envoyer(Nouveau)
                 RaiseEvent ThreadEnvoyer(False)
@@ -345,6 +405,8 @@ Public Class frm_Message
             End If
             NouveauMessageEnvoye = Nouveau
             m_Envoye = True
+            ' A draft once sent leaves "Brouillons": the list deletes it.
+            If m_Message IsNot Nothing AndAlso m_Message.Brouillon Then RaiseEvent BrouillonSupprime(Me)
             MarquerOrigine()
             RaiseEvent MessageEnvoye(Me, _ListeExterne.Count = 0 OrElse UniquementInterne)
             RaiseEvent Ajouter_Message_Journal(Me)
@@ -403,6 +465,19 @@ Public Class frm_Message
 
     Private Sub btn_Enregistrer_Click(sender As Object, e As EventArgs) Handles btn_Enregistrer.Click
         EnregistrerBrouillon()
+    End Sub
+
+    ''' <summary>A click on "À :", "Cc :" or "Cci :" opens the recipients' picker (frm_Selection_Mail) on the three fields.</summary>
+    Private Sub Choisir_Destinataires(sender As Object, e As EventArgs) Handles lbl_A.Click, lbl_Cc.Click, lbl_Cci.Click
+        Using Choix As New frm_Selection_Mail(CType(Array.IndexOf({lbl_A, lbl_Cc, lbl_Cci}, sender), frm_Selection_Mail.tDestinataireDefaut), UniquementInterne)
+            Choix.Options = Options
+            Choix.Connexion_SQL = Connnexion_SQL
+            Choix.Users = Users
+            Choix.Contacts_Valnenia = Contacts_Valnenia
+            Choix.A = txt_A.Destinataires : Choix.Cc = txt_Cc.Destinataires : Choix.Cci = txt_Cci.Destinataires
+            If Choix.ShowDialog(Me) <> DialogResult.OK Then Exit Sub
+            txt_A.Destinataires = Choix.A : txt_Cc.Destinataires = Choix.Cc : txt_Cci.Destinataires = Choix.Cci
+        End Using
     End Sub
 
     Private Sub btn_Joindre_Click(sender As Object, e As EventArgs) Handles btn_Joindre.Click

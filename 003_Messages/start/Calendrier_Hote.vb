@@ -1,7 +1,7 @@
 ''' <summary>
 ''' The host's calendar, as the ERP keeps it (table RENDEZVOUS of its base): places an accepted
-''' invitation in it and links the two (MesMessages.CreerCalendrier), deletes a cancelled meeting,
-''' shows a day's meetings.
+''' invitation in it and links the two (MesMessages.CreerCalendrier), deletes a cancelled meeting and
+''' its link, shows a day's meetings.
 ''' </summary>
 Friend Class Calendrier_Hote
     Private ReadOnly m_Messages As Messages.MesMessages
@@ -37,6 +37,11 @@ Friend Class Calendrier_Hote
     Private Sub Supprimer(_IdCalendrier As Integer)
         Using c = Commande("DELETE FROM RENDEZVOUS WHERE Id = @p0", _IdCalendrier)
             c.ExecuteNonQuery()
+        End Using
+        ' Its link to the invitation (MESSAGE_CALENDRIER) goes with it, so that the invitation no longer offers the deletion.
+        Using Liens As New Messages.dst_MessagesTableAdapters.MESSAGE_CALENDRIERTableAdapter, Table = Liens.GetData()
+            Table.Where(Function(x) x.Id_Calendrier = _IdCalendrier).ToList.ForEach(Sub(x) x.Delete())
+            Liens.Update(Table)
         End Using
     End Sub
 

@@ -20,11 +20,25 @@ Partial Class frm_Demarrage
         Statut.Items.Add(m_Etat_Reception)
         Controls.Add(Statut)
         AddHandler m_Liste.RafraichirAvancementMessage, AddressOf Reception_Etat
+        Joindre_Reception(m_Arbre, m_Liste)
     End Sub
 
-    ''' <summary>The automatic receive starts once the module is loaded (frm_Demarrage_Load).</summary>
-    Private Sub Reception_Hote_Shown(sender As Object, e As EventArgs) Handles MyBase.Shown
-        m_Liste.Demarrer_ActualiserMessage()
+    ''' <summary>
+    ''' The host's joins of the receive: the automatic receive starts once the tree has focused a folder (the receive
+    ''' reads into the folder shown); SynchroniserDossiers ends a receive: an Exchange one (which stores nothing new itself)
+    ''' loads the folder shown again from the server.
+    ''' </summary>
+    Public Shared Sub Joindre_Reception(_Arbre As Messages.Arbre_Dossier, _Liste As Messages.Liste_Message.Liste_Message)
+        Dim Depart As DevExpress.XtraTreeList.NodeEventHandler = Nothing
+        Depart = Sub(s, e)
+                     If e.Node Is Nothing Then Exit Sub
+                     RemoveHandler _Arbre.Arbre.AfterFocusNode, Depart
+                     _Liste.Demarrer_ActualiserMessage()
+                 End Sub
+        AddHandler _Arbre.Arbre.AfterFocusNode, Depart
+        AddHandler _Liste.SynchroniserDossiers, Sub()
+                                                    If _Liste.Messages.Connexion_Valnenia.Utilisateur.TypeMail = Messages.cls_Utilisateur.TtypeMail.Exchange Then _Liste.BeginInvoke(Sub() _Liste.SelectionnerMails(_Arbre.Arbre.FocusedNode))
+                                                End Sub
     End Sub
 
     Private Sub Reception_Etat(_Texte As String, _Valeur As Integer, _Mode As Messages.Defaut.tModeRafraichirEtatMessage, _Contenu As String)

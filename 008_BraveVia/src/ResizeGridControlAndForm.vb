@@ -1,4 +1,5 @@
 Imports DevExpress.XtraGrid
+Imports DevExpress.XtraGrid.Views.Grid
 
 Module FonctionsGrille
 
@@ -7,11 +8,11 @@ Module FonctionsGrille
     ''' shrinks its form by the same amount, so that the rest of the window keeps its size.
     ''' </summary>
     Public Sub ResizeGridControlAndForm(ByVal grid As GridControl)
-        Dim affichage As DataGridView = grid.DataGridView
+        Dim vue As GridView = TryCast(grid.MainView, GridView)
         Dim fenetre As Form = grid.FindForm
-        If affichage Is Nothing OrElse fenetre Is Nothing Then Exit Sub
-        Dim hauteur As Integer = If(affichage.ColumnHeadersVisible, affichage.ColumnHeadersHeight, 0) +
-                                 affichage.Rows.GetRowsHeight(DataGridViewElementStates.Visible) + (grid.Height - affichage.ClientSize.Height) + 2
+        If vue Is Nothing OrElse fenetre Is Nothing Then Exit Sub
+        Dim hauteur As Integer = If(vue.OptionsView.ShowColumnHeaders, vue.ColumnPanelRowHeight, 0) +
+                                 vue.RowCount * vue.RowHeight + (grid.Height - grid.ClientSize.Height) + 2
         Dim ecart As Integer = hauteur - grid.Height
         If ecart = 0 Then Exit Sub
         fenetre.Height = Math.Max(fenetre.MinimumSize.Height, fenetre.Height + ecart)

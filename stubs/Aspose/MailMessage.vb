@@ -12,9 +12,7 @@ Namespace Aspose.Email.Mail
     End Enum
 
     Public Enum MailMessageSaveType
-        EmlFormat = 0
         OutlookMessageFormat = 1
-        MHtmlFromat = 2
     End Enum
 
     Public Class MailMessage

@@ -38,7 +38,6 @@ Namespace Chilkat
         ''' <summary>The IMAP flags of a fetched message ("\Seen", "$Label"...).</summary>
         Friend ReadOnly Flags As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase)
         Friend ImapUid As Integer = -1
-        Friend ImapSize As Integer
 
         ' ---- addresses ----
 
@@ -205,9 +204,9 @@ Namespace Chilkat
             Return m_Alternatives(index).Value
         End Function
 
-        ''' <summary>The content type of an alternative, in upper case as the callers compare it ("TEXT/HTML").</summary>
+        ''' <summary>The content type of an alternative, as the message has it ("text/calendar").</summary>
         Public Function GetAlternativeContentType(index As Integer) As String
-            Return m_Alternatives(index).Key.Split(";"c)(0).Trim.ToUpperInvariant()
+            Return m_Alternatives(index).Key.Split(";"c)(0).Trim
         End Function
 
         ' ---- attachments ----
@@ -322,32 +321,6 @@ Namespace Chilkat
             End Try
         End Function
 
-        Public Function LoadEml(path As String) As Boolean
-            Try
-                Load(MimeMessage.Load(path))
-                Return True
-            Catch ex As Exception
-                Return False
-            End Try
-        End Function
-
-        Public Function GetMime() As String
-            Using ms As New MemoryStream()
-                ToMime().WriteTo(ms)
-                Return System.Text.Encoding.UTF8.GetString(ms.ToArray())
-            End Using
-        End Function
-
-        Public Function Clone() As Email
-            Dim e = FromMime(ToMime())
-            e.ImapUid = ImapUid
-            e.Uidl = Uidl
-            For Each f In Flags
-                e.Flags.Add(f)
-            Next
-            Return e
-        End Function
-
         ''' <summary>The message as MIME: alternatives, related items, attachments and attached messages.</summary>
         Friend Function ToMime() As MimeMessage
             Dim m As New MimeMessage()
@@ -444,7 +417,7 @@ Namespace Chilkat
                 Next
             ElseIf TypeOf entity Is TextPart AndAlso Not entity.IsAttachment Then
                 Dim tp = DirectCast(entity, TextPart)
-                Dim key = tp.ContentType.MimeType.ToLowerInvariant()
+                Dim key = tp.ContentType.MimeType
                 Dim method = tp.ContentType.Parameters("method")
                 If method IsNot Nothing Then key &= "; method=" & method
                 m_Alternatives.Add(New KeyValuePair(Of String, String)(key, tp.Text))

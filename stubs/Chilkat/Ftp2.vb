@@ -20,11 +20,16 @@ Namespace Chilkat
 
         Public Function UnlockComponent(ByVal unlockCode As String) As Boolean
             _LastErrorText = "UnlockComponent: no licence for this component."
+            m_Verrouille = True
             Return False
         End Function
 
+        ' Set once UnlockComponent refused: the component then does no work.
+        Private m_Verrouille As Boolean
+
         ''' <summary>Logs in and checks the root folder can be listed.</summary>
         Public Function Connect() As Boolean
+            If m_Verrouille Then Return False
             m_dir = "/"
             _IsConnected = Run(WebRequestMethods.Ftp.ListDirectory, "/")
             Return _IsConnected

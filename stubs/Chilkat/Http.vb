@@ -36,11 +36,16 @@ Namespace Chilkat
 
         Public Function UnlockComponent(ByVal unlockCode As String) As Boolean
             _LastErrorText = "UnlockComponent: no licence for this component."
+            m_Verrouille = True
             Return False
         End Function
 
+        ' Set once UnlockComponent refused: the component then does no work.
+        Private m_Verrouille As Boolean
+
         ''' <summary>Downloads url into the file localPath; False (LastErrorText says why) on failure or abort.</summary>
         Public Function Download(ByVal url As String, ByVal localPath As String) As Boolean
+            If m_Verrouille Then Return False
             Try
                 Dim request As HttpWebRequest = CType(WebRequest.Create(url), HttpWebRequest)
                 If ProxyDomain <> "" Then

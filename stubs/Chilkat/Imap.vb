@@ -1,6 +1,7 @@
 ' Stand-in for Chilkat.Imap and its result objects (the Chilkat IMAP client, not served): the members 003_Messages
 ' calls, handing the protocol on to MailKit's ImapClient. UnlockComponent is a licence check: it always refuses,
-' LastErrorText telling there is no licence; the other members work. Errors are caught into LastErrorText.
+' LastErrorText telling there is no licence; a session that was refused does no work afterwards. Errors are caught
+' into LastErrorText.
 Imports MailKit
 Imports MailKit.Net.Imap
 Imports MailKit.Search
@@ -32,15 +33,6 @@ Namespace Chilkat
         Public Function GetId(index As Integer) As Integer
             Return Ids(index)
         End Function
-        Public Sub InsertId(id As Integer)
-            If Not Ids.Contains(id) Then Ids.Add(id)
-        End Sub
-        Public Function ContainsId(id As Integer) As Boolean
-            Return Ids.Contains(id)
-        End Function
-        Public Function ToCommaSeparatedStr() As String
-            Return String.Join(",", Ids)
-        End Function
     End Class
 
     Public Class EmailBundle
@@ -57,10 +49,6 @@ Namespace Chilkat
         End Property
         Public Function GetEmail(index As Integer) As Email
             Return Emails(index)
-        End Function
-        Public Function AddEmail(e As Email) As Boolean
-            Emails.Add(e)
-            Return True
         End Function
         Public Function GetUidls() As StringArray
             Dim s As New StringArray
@@ -114,13 +102,17 @@ Namespace Chilkat
         ''' <summary>The licence check: there is no licence.</summary>
         Public Function UnlockComponent(code As String) As Boolean
             LastErrorText = "UnlockComponent: no Chilkat licence is available; the component stays locked."
+            m_Verrouille = True
             Return False
         End Function
 
         Private ReadOnly m_Verrou As New Object
+        ' Set once UnlockComponent refused: the session then does no work, LastErrorText saying it is locked.
+        Private m_Verrouille As Boolean
 
         ''' <summary>Runs one command; the commands of several threads on one session run one at a time.</summary>
         Private Function Run(Of T)(f As Func(Of T), failed As T) As T
+            If m_Verrouille Then Return failed
             SyncLock m_Verrou
                 Try
                     LastErrorText = ""
@@ -203,14 +195,6 @@ Namespace Chilkat
                        End Function, False)
         End Function
 
-        Public Function ExamineMailbox(mailbox As String) As Boolean
-            Return Run(Function()
-                           m_Folder = m_Client.GetFolder(mailbox)
-                           m_Folder.Open(FolderAccess.ReadOnly)
-                           Return True
-                       End Function, False)
-        End Function
-
         Public ReadOnly Property SelectedMailbox As String
             Get
                 Return If(m_Folder Is Nothing, "", m_Folder.FullName)
@@ -285,7 +269,6 @@ Namespace Chilkat
             If s IsNot Nothing Then
                 e.ImapUid = CInt(s.UniqueId.Id)
                 e.Uidl = e.ImapUid.ToString()
-                e.ImapSize = If(s.Size, 0)
                 If s.Flags.HasValue Then
                     For Each f In FlagNames(s.Flags.Value)
                         e.Flags.Add(f)
@@ -480,14 +463,6 @@ Namespace Chilkat
                            End If
                            Return s
                        End Function, Nothing)
-        End Function
-
-        ''' <summary>Appends a message to a mailbox (seen if AppendSeen).</summary>
-        Public Function AppendMail(mailbox As String, email As Email) As Boolean
-            Return Run(Function()
-                           m_Client.GetFolder(mailbox).Append(email.ToMime(), If(AppendSeen, MessageFlags.Seen, MessageFlags.None))
-                           Return True
-                       End Function, False)
         End Function
 
         Public Function GetMailNumAttach(email As Email) As Integer

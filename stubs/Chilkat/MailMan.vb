@@ -1,7 +1,7 @@
 ' Stand-in for Chilkat.MailMan, Chilkat.Zip and Chilkat.Compression (Chilkat components, not served): the members
 ' 003_Messages calls. MailMan hands SMTP and POP3 on to MailKit; Zip reads archives with System.IO.Compression;
 ' Compression deflates bytes. UnlockComponent is a licence check: it always refuses, LastErrorText telling there
-' is no licence; the other members work.
+' is no licence; an object that was refused does no work afterwards (its calls fail, LastErrorText says it is locked).
 Imports System.IO
 Imports System.IO.Compression
 Imports MailKit.Net.Pop3
@@ -37,12 +37,17 @@ Namespace Chilkat
         Public Property LastErrorText As String = ""
         Public Event OnPercentDone(sender As Object, args As PercentDoneEventArgs)
 
+        ' Set once UnlockComponent refused: the component then does no work, LastErrorText saying it is locked.
+        Private m_Verrouille As Boolean
+
         Public Function UnlockComponent(code As String) As Boolean
             LastErrorText = "UnlockComponent: no Chilkat licence is available; the component stays locked."
+            m_Verrouille = True
             Return False
         End Function
 
         Private Function Run(Of T)(f As Func(Of T), failed As T) As T
+            If m_Verrouille Then Return failed
             Try
                 LastErrorText = ""
                 Return f()
@@ -76,10 +81,6 @@ Namespace Chilkat
                            OpenSmtp()
                            Return True
                        End Function, False)
-        End Function
-
-        Public Function VerifySmtpLogin() As Boolean
-            Return VerifySmtpConnection()
         End Function
 
         Public Function SendEmail(email As Email) As Boolean
@@ -211,12 +212,15 @@ Namespace Chilkat
         Private m_Encrypted As Boolean
         Public Property LastErrorText As String = ""
 
+        Private m_Verrouille As Boolean
         Public Function UnlockComponent(code As String) As Boolean
             LastErrorText = "UnlockComponent: no Chilkat licence is available; the component stays locked."
+            m_Verrouille = True
             Return False
         End Function
 
         Private Function Open(s As Stream) As Boolean
+            If m_Verrouille Then Return False
             Try
                 m_Archive = New ZipArchive(s, ZipArchiveMode.Read)
                 ' Bit 0 of an entry's general purpose flag marks encryption; read from the local headers.
@@ -232,6 +236,7 @@ Namespace Chilkat
         End Function
 
         Public Function OpenZip(path As String) As Boolean
+            If m_Verrouille Then Return False
             If Not File.Exists(path) Then
                 LastErrorText = "File not found: " & path
                 Return False
@@ -268,15 +273,17 @@ Namespace Chilkat
 
     ''' <summary>Deflate compression of bytes.</summary>
     Public Class Compression
-        Public Property Algorithm As String = "deflate"
         Public Property LastErrorText As String = ""
 
+        Private m_Verrouille As Boolean
         Public Function UnlockComponent(code As String) As Boolean
             LastErrorText = "UnlockComponent: no Chilkat licence is available; the component stays locked."
+            m_Verrouille = True
             Return False
         End Function
 
         Public Function CompressBytes(data As Byte()) As Byte()
+            If m_Verrouille Then Return Nothing
             Using ms As New MemoryStream()
                 Using d As New DeflateStream(ms, CompressionMode.Compress, True)
                     d.Write(data, 0, data.Length)
@@ -286,6 +293,7 @@ Namespace Chilkat
         End Function
 
         Public Function DecompressBytes(data As Byte()) As Byte()
+            If m_Verrouille Then Return Nothing
             Using input As New MemoryStream(data), d As New DeflateStream(input, CompressionMode.Decompress), output As New MemoryStream()
                 d.CopyTo(output)
                 Return output.ToArray()

@@ -1,6 +1,6 @@
 ' Stand-in for DDay.iCal (an iCalendar library, not served): the calendar, event, attendee, recurrence and alarm
 ' objects that 003_Messages uses, with a serializer that reads and writes the iCalendar text format (RFC 5545:
-' folded lines, parameters, escaped text, UTC and local date-times, RRULE).
+' folded lines, parameters, escaped text, UTC, TZID and local date-times, RRULE).
 Imports System.Globalization
 Imports System.IO
 Imports System.Text
@@ -173,7 +173,6 @@ Namespace DDay.iCal
 
     Public Class Trigger
         Public Property DateTime As iCalDateTime
-        Public Property Duration As TimeSpan?
     End Class
 
     Public Class Alarm
@@ -205,7 +204,6 @@ Namespace DDay.iCal
         Public ReadOnly Property Resources As New List(Of String)
         Public ReadOnly Property Alarms As New List(Of Alarm)
         Public ReadOnly Property Properties As New List(Of CalendarProperty)
-        Friend HasStatus As Boolean
 
         Public Property Name As String = "VEVENT"
 
@@ -226,13 +224,6 @@ Namespace DDay.iCal
                 DTEnd = value
             End Set
         End Property
-
-        Public ReadOnly Property Duration As TimeSpan
-            Get
-                If DTStart Is Nothing OrElse DTEnd Is Nothing Then Return TimeSpan.Zero
-                Return DTEnd.Value - DTStart.Value
-            End Get
-        End Property
     End Class
 
     ''' <summary>A calendar (VCALENDAR): its method and events.</summary>
@@ -242,16 +233,6 @@ Namespace DDay.iCal
         Public Property ProductID As String = "-//Messages//Messages//FR"
         Public ReadOnly Property Events As New List(Of [Event])
         Public ReadOnly Property Properties As New List(Of CalendarProperty)
-
-        Public Shared Function LoadFromStream(reader As TextReader) As iCalendarCollection
-            Return CType(New Serialization.iCalendar.iCalendarSerializer().Deserialize(reader), iCalendarCollection)
-        End Function
-
-        Public Shared Function LoadFromFile(path As String) As iCalendarCollection
-            Using r As New StreamReader(path)
-                Return LoadFromStream(r)
-            End Using
-        End Function
     End Class
 
     Public Class iCalendarCollection
@@ -327,10 +308,6 @@ Namespace DDay.iCal.Serialization.iCalendar
             w("END:VCALENDAR")
             Return sb.ToString
         End Function
-
-        Public Sub Serialize(calendar As DDay.iCal.iCalendar, path As String)
-            File.WriteAllText(path, SerializeToString(calendar), New UTF8Encoding(False))
-        End Sub
 
         Private Shared Sub Fold(sb As StringBuilder, line As String)
             Dim first = True
@@ -516,6 +493,9 @@ Namespace DDay.iCal.Serialization.iCalendar
             Dim utc = v.EndsWith("Z")
             Dim d = Date.ParseExact(v.TrimEnd("Z"c), "yyyyMMdd'T'HHmmss", CultureInfo.InvariantCulture)
             If utc Then Return New DDay.iCal.iCalDateTime(Date.SpecifyKind(d, DateTimeKind.Utc).ToLocalTime)
+            ' A time with TZID is that zone's local time (the machine's zone of that id): kept as this machine's local time.
+            Dim zone = If(l.Params.ContainsKey("TZID"), TimeZoneInfo.GetSystemTimeZones.FirstOrDefault(Function(z) z.Id = l.Params("TZID").TrimStart("/"c)), Nothing)
+            If zone IsNot Nothing Then Return New DDay.iCal.iCalDateTime(TimeZoneInfo.ConvertTime(d, zone, TimeZoneInfo.Local))
             Dim r As New DDay.iCal.iCalDateTime(d)
             If l.Params.ContainsKey("TZID") Then r.TZID = l.Params("TZID")
             Return r

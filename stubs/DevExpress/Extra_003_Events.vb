@@ -1,6 +1,5 @@
 ' Stand-in additions for DevExpress WinForms (not served), the events 003_Messages handles on controls of the core
 ' stand-in: the split container's splitter move, a popup menu's opening, a check button item's down state.
-Imports System.Windows.Forms
 
 Namespace DevExpress.XtraEditors
     Partial Public Class SplitContainerControl
@@ -19,7 +18,7 @@ End Namespace
 
 Namespace DevExpress.XtraBars
     Partial Public Class PopupMenu
-        ''' <summary>Raised when the menu opens (after BeforePopup).</summary>
+        ''' <summary>Raised when the menu opens.</summary>
         Public Event Popup As EventHandler
 
         Friend Sub RaisePopup()

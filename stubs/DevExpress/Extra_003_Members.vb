@@ -2,7 +2,6 @@
 ' stand-in: layout and appearance options keep their values; the view-info and painting helpers measure and draw
 ' with GDI+ (a memo's text height, a group row's background); grid columns filter through their FilterInfo
 ' (a criteria string), hit infos carry their point, tool tips hold their items.
-Imports System.Windows.Forms
 Imports DevExpress.Utils
 Imports DevExpress.Utils.Drawing
 
@@ -15,10 +14,6 @@ Namespace DevExpress.Utils
     End Class
 
     Partial Public Class ToolTipTitleItem
-        Inherits ToolTipItem
-    End Class
-
-    Partial Public Class ToolTipSeparatorItem
         Inherits ToolTipItem
     End Class
 
@@ -389,10 +384,8 @@ End Namespace
 
 Namespace DevExpress.XtraLayout
     Public Enum TextAlignModeItem
-        UseParentOptions = 0
         AutoSize = 1
         CustomSize = 2
-        AutoSizeInLayoutControl = 3
     End Enum
 
     Partial Public Class LayoutControlItem
@@ -426,11 +419,9 @@ Namespace DevExpress.XtraGrid
         Public Sub New()
         End Sub
         Public Sub New(summaryType As DevExpress.Data.SummaryItemType, fieldName As String, displayFormat As String)
-            Me.SummaryType = summaryType
             Me.FieldName = fieldName
             Me.DisplayFormat = displayFormat
         End Sub
-        Public Property SummaryType As DevExpress.Data.SummaryItemType
         Public Property FieldName As String = ""
         Public Property DisplayFormat As String = ""
     End Class
@@ -464,7 +455,6 @@ Namespace DevExpress.Data
         Min = 1
         Max = 2
         Count = 3
-        Average = 4
         Custom = 5
         None = 6
     End Enum
@@ -474,9 +464,7 @@ Namespace DevExpress.XtraGrid.Columns
     Public Enum FilterPopupMode
         [Default] = 0
         List = 1
-        CheckedList = 2
         [Date] = 3
-        DateSmart = 4
         DateAlt = 5
         Excel = 6
     End Enum
@@ -583,7 +571,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
 
     Partial Public Class GridOptionsDetail
         Public Property EnableMasterViewMode As Boolean = True
-        Public Property ShowDetailTabs As Boolean = True
     End Class
 
     Partial Public Class GridOptionsPrint

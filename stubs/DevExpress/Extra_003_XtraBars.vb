@@ -1,14 +1,12 @@
 ' Stand-in for DevExpress.XtraBars (DevExpress WinForms, not served), the members 003_Messages calls:
 ' bar items raise ItemClick, popup menus show as context menus, bars show as tool strips in their dock control,
-' popup containers drop down under the mouse. Ribbon pages and groups show their items as tool strip buttons.
-Imports System.Windows.Forms
+' popup containers show at a point in a window that leaves the keyboard where it is. Ribbon pages and groups show their items as tool strip buttons.
 
 Namespace DevExpress.XtraBars
 
     Public Enum BarItemPaintStyle
         [Standard] = 0
         Caption = 1
-        CaptionInMenu = 2
         CaptionGlyph = 3
     End Enum
 
@@ -37,7 +35,6 @@ Namespace DevExpress.XtraBars
     Public Enum BarItemVisibility
         Always = 0
         Never = 1
-        OnlyInCustomizing = 2
         OnlyInRuntime = 3
     End Enum
 
@@ -94,7 +91,6 @@ Namespace DevExpress.XtraBars
         Public Property PaintStyle As BarItemPaintStyle
         Public Property Alignment As BarItemLinkAlignment
         Public Property SuperTip As DevExpress.Utils.SuperToolTip
-        Public Property Hint As String = ""
         Public Property Manager As BarManager
         Public ReadOnly Property Links As New List(Of BarItemLink)
 
@@ -124,9 +120,6 @@ Namespace DevExpress.XtraBars
         End Sub
         Public Property ButtonStyle As BarButtonStyle
         Public Property Down As Boolean
-        Public Property AllowAllUp As Boolean
-        Public Property ActAsDropDown As Boolean
-        Public Property DropDownControl As Object
     End Class
 
     ''' <summary>A group of items shown side by side (its links are the group's items).</summary>
@@ -230,9 +223,6 @@ Namespace DevExpress.XtraBars
         Public Property Images As Object
         Public Property AllowCustomization As Boolean = True
         Public Property AllowQuickCustomization As Boolean = True
-        Public Property MainMenu As Bar
-        Public Property StatusBar As Bar
-        Public Property Controller As Object
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
         End Sub
         Public Sub EndInit() Implements ISupportInitialize.EndInit
@@ -359,22 +349,10 @@ Namespace DevExpress.XtraBars
         Public Property Ribbon As Object
         Public ReadOnly Property LinksPersistInfo As New LinksInfo
         Public ReadOnly Property ItemLinks As New BarItemLinkCollection
-        Public Event BeforePopup As CancelEventHandler
-        Public Event CloseUp As EventHandler
         Private m_Menu As ContextMenuStrip
 
-        Public Sub AddItem(item As BarItem)
-            LinksPersistInfo.Add(New LinkPersistInfo(item))
-        End Sub
-
         Public Sub ShowPopup(p As Point)
-            Dim c As New CancelEventArgs()
-            RaiseEvent BeforePopup(Me, c)
-            If c.Cancel Then Exit Sub
-            If m_Menu Is Nothing Then
-                m_Menu = New ContextMenuStrip()
-                AddHandler m_Menu.Closed, Sub() RaiseEvent CloseUp(Me, EventArgs.Empty)
-            End If
+            If m_Menu Is Nothing Then m_Menu = New ContextMenuStrip()
             Dim all As New List(Of LinkPersistInfo)(LinksPersistInfo)
             For Each l In ItemLinks
                 all.Add(New LinkPersistInfo(l.Item, l.BeginGroup))
@@ -398,17 +376,26 @@ Namespace DevExpress.XtraBars
         End Sub
     End Class
 
-    ''' <summary>A panel shown as a drop-down at a point, hidden on HidePopup (or on losing focus).</summary>
+    ''' <summary>A panel shown in a window of its own at a point, hidden on HidePopup.</summary>
     Partial Public Class PopupControlContainer
         Inherits Panel
         Implements ISupportInitialize
         Public Property Manager As BarManager
         Public Property CloseOnLostFocus As Boolean = True
-        Public Property CloseOnOuterMouseClick As Boolean = True
         Public Property FormMinimumSize As Size
         Public Property Ribbon As Object
         Public Shadows Property BorderStyle As DevExpress.XtraEditors.Controls.BorderStyles
-        Private m_DropDown As ToolStripDropDown
+        Private m_Fenetre As FenetrePopup
+
+        ''' <summary>The popup's window: it shows without taking the keyboard (the caller's Focus gives it where it is wanted).</summary>
+        Private Class FenetrePopup
+            Inherits Form
+            Protected Overrides ReadOnly Property ShowWithoutActivation As Boolean
+                Get
+                    Return True
+                End Get
+            End Property
+        End Class
 
         Public Sub New()
             Visible = False
@@ -420,15 +407,14 @@ Namespace DevExpress.XtraBars
         End Sub
 
         Public Sub ShowPopup(p As Point)
-            If m_DropDown Is Nothing Then
-                m_DropDown = New ToolStripDropDown() With {.AutoClose = CloseOnLostFocus, .Padding = Padding.Empty}
+            If m_Fenetre Is Nothing Then
+                m_Fenetre = New FenetrePopup With {.FormBorderStyle = FormBorderStyle.None, .ShowInTaskbar = False, .StartPosition = FormStartPosition.Manual, .Owner = FindForm()}
+                m_Fenetre.Controls.Add(Me)
             End If
             Visible = True
             Location = Point.Empty
-            Dim host As New ToolStripControlHost(Me) With {.AutoSize = False, .Size = Size, .Margin = Padding.Empty, .Padding = Padding.Empty}
-            m_DropDown.Items.Clear()
-            m_DropDown.Items.Add(host)
-            m_DropDown.Show(p)
+            m_Fenetre.Bounds = New Rectangle(p, Size)
+            m_Fenetre.Show()
         End Sub
 
         Public Sub ShowPopup(manager As BarManager, p As Point)
@@ -436,7 +422,7 @@ Namespace DevExpress.XtraBars
         End Sub
 
         Public Sub HidePopup()
-            If m_DropDown IsNot Nothing Then m_DropDown.Close()
+            If m_Fenetre IsNot Nothing Then m_Fenetre.Hide()
         End Sub
 
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
@@ -451,8 +437,6 @@ Namespace DevExpress.XtraBars.Ribbon
 
     Public Enum RibbonQuickAccessToolbarLocation
         [Default] = 0
-        Above = 1
-        Below = 2
         Hidden = 3
     End Enum
 
@@ -460,7 +444,6 @@ Namespace DevExpress.XtraBars.Ribbon
         [Default] = 0
         Show = 1
         Hide = 2
-        ShowOnMultiplePages = 3
     End Enum
 
     Partial Public Class RibbonForm

@@ -2,7 +2,6 @@
 ' stand-in: date edit (spin with the arrow keys), image combo box (items with a value and a description), grid
 ' look-up (a combo box over the rows of its data source), radio group, check button, marquee progress bar, the
 ' filter control (a text box holding the filter string), and the context-menu event of text editors.
-Imports System.Windows.Forms
 Imports DevExpress.XtraEditors.Controls
 Imports DevExpress.XtraEditors.Repository
 
@@ -16,7 +15,6 @@ Namespace DevExpress.XtraEditors.Controls
         End Sub
         Public ReadOnly Property Menu As ContextMenuStrip
         Public ReadOnly Property Location As Point
-        Public Property RestoreMenu As Boolean
     End Class
     Public Delegate Sub BeforeShowMenuEventHandler(sender As Object, e As BeforeShowMenuEventArgs)
 
@@ -28,7 +26,6 @@ Namespace DevExpress.XtraEditors.Controls
         Public ReadOnly Property IsSpinUp As Boolean
         Public Property Handled As Boolean
     End Class
-    Public Delegate Sub SpinEventHandler(sender As Object, e As SpinEventArgs)
 
     ''' <summary>An item of an image combo box: its description is shown, its value is the edit value.</summary>
     Partial Public Class ImageComboBoxItem
@@ -100,17 +97,11 @@ Namespace DevExpress.XtraEditors.Repository
         Public Property DisplayMember As String = ""
         Public Property ValueMember As String = ""
         Public Property NullText As String = ""
-        Public Property ShowHeader As Boolean = True
-        Public Property ShowFooter As Boolean = True
     End Class
 
     Partial Public Class RepositoryItemGridLookUpEdit
         Inherits RepositoryItemLookUpEdit
         Public Property View As DevExpress.XtraGrid.Views.Grid.GridView
-        Public Property PopupFormSize As Size
-        Public Property PopupFilterMode As Object
-        Public Property ImmediatePopup As Boolean
-        Public Property TextEditStyle2 As TextEditStyles
     End Class
 
     Partial Public Class RepositoryItemFontEdit
@@ -131,9 +122,7 @@ Namespace DevExpress.XtraEditors
 
     Public Enum FilterControlMenuType
         Group = 0
-        Clause = 1
         Column = 2
-        ClauseOperation = 3
     End Enum
 
     Partial Public Class TextEdit
@@ -152,8 +141,6 @@ Namespace DevExpress.XtraEditors
     ''' <summary>A date editor: EditValue and DateTime are the date; the up and down keys spin the date.</summary>
     Partial Public Class DateEdit
         Inherits ButtonEdit
-
-        Public Event Spin As SpinEventHandler
 
         Protected Overrides Function CreateRepositoryItem() As RepositoryItem
             Return New RepositoryItemDateEdit
@@ -176,7 +163,6 @@ Namespace DevExpress.XtraEditors
         End Property
 
         Protected Overridable Sub OnSpin(e As SpinEventArgs)
-            RaiseEvent Spin(Me, e)
         End Sub
 
         Protected Overrides Sub OnKeyDown(e As KeyEventArgs)
@@ -274,7 +260,6 @@ Namespace DevExpress.XtraEditors
         Private ReadOnly m_Properties As New RepositoryItemRadioGroup
         Private ReadOnly m_Buttons As New List(Of RadioButton)
         Public Event EditValueChanged As EventHandler
-        Public Event SelectedIndexChanged As EventHandler
 
         Public Sub New()
             AddHandler m_Properties.Items.Changed, Sub() BuildButtons()
@@ -294,7 +279,6 @@ Namespace DevExpress.XtraEditors
                 Dim rb As New RadioButton With {.Text = it.Description, .Left = 4, .Top = y, .AutoSize = True, .Enabled = it.Enabled}
                 AddHandler rb.CheckedChanged, Sub(s, e)
                                                   If DirectCast(s, RadioButton).Checked Then
-                                                      RaiseEvent SelectedIndexChanged(Me, EventArgs.Empty)
                                                       RaiseEvent EditValueChanged(Me, EventArgs.Empty)
                                                   End If
                                               End Sub
@@ -339,7 +323,6 @@ Namespace DevExpress.XtraEditors
             Appearance = System.Windows.Forms.Appearance.Button
         End Sub
         Public Property ButtonStyle As BorderStyles
-        Public Property AllowAllUnchecked As Boolean = True
         Public Property GroupIndex As Integer
     End Class
 
@@ -354,11 +337,8 @@ Namespace DevExpress.XtraEditors
     End Class
 
     Public Enum FilterChangedAction
-        RebuildWholeTree = 0
         AddNode = 1
-        RemoveNode = 2
         FieldNameChange = 3
-        OperationChange = 4
         ValueChanged = 5
         FilterStringChanged = 6
     End Enum
@@ -383,15 +363,11 @@ Namespace DevExpress.XtraEditors
             End Get
         End Property
         Public Sub New(caption As String, fieldName As String, columnType As Type, columnEditor As RepositoryItem, clauseClass As Object)
-            Me.ColumnCaption = caption
             Me.FieldName = fieldName
             Me.ColumnType = columnType
-            Me.ColumnEditor = columnEditor
         End Sub
-        Public Property ColumnCaption As String = ""
         Public Property FieldName As String = ""
         Public Property ColumnType As Type
-        Public Property ColumnEditor As RepositoryItem
     End Class
 
     Partial Public Class UnboundFilterColumn
@@ -408,7 +384,6 @@ Namespace DevExpress.XtraEditors
         Public Event PopupMenuShowing As DevExpress.XtraEditors.Filtering.PopupMenuShowingEventHandler
         Public ReadOnly Property FilterColumns As New List(Of FilterColumn)
         Public Property MaxOperandsCount As Integer = -1
-        Public Property SourceControl As Object
 
         Public Sub New()
             Multiline = True
@@ -450,10 +425,6 @@ Namespace DevExpress.XtraEditors.Filtering
 
     Partial Public Class PopupMenuShowingEventArgs
         Inherits CancelEventArgs
-        Public Sub New(menuType As FilterControlMenuType, menu As Object)
-            Me.MenuType = menuType
-            Me.Menu = menu
-        End Sub
         Public ReadOnly Property MenuType As FilterControlMenuType
         Public ReadOnly Property Menu As Object
         Public Property CurrentNode As Object
@@ -472,15 +443,12 @@ Namespace DevExpress.Data.Filtering
         Generic = 0
         [String] = 1
         DateTime = 2
-        Lookup = 3
-        Blob = 4
     End Enum
 End Namespace
 
 Namespace DevExpress.Data.Filtering.Helpers
     Public Enum ClauseType
         [Equals] = 0
-        DoesNotEqual = 1
         Greater = 2
         GreaterOrEqual = 3
         Less = 4
@@ -489,14 +457,9 @@ Namespace DevExpress.Data.Filtering.Helpers
         NotBetween = 7
         Contains = 8
         DoesNotContain = 9
-        BeginsWith = 10
         EndsWith = 11
         [Like] = 12
-        NotLike = 13
         IsNull = 14
-        IsNotNull = 15
-        AnyOf = 16
-        NoneOf = 17
     End Enum
 End Namespace
 
@@ -504,11 +467,6 @@ Namespace DevExpress.Utils.Menu
     ''' <summary>A menu item holding items.</summary>
     Partial Public Class DXSubMenuItem
         Inherits DXMenuItem
-        Public Sub New()
-        End Sub
-        Public Sub New(caption As String)
-            MyBase.New(caption)
-        End Sub
         Public ReadOnly Property Items As New List(Of DXMenuItem)
     End Class
 End Namespace

@@ -2,7 +2,6 @@
 ' stand-in: banded views (bands only group their columns; rows show as in a grid view), row and cell clicks, sort
 ' info, layout saving (the visible columns' order and widths in the registry), level trees. Grouping options keep
 ' their values: rows show ungrouped.
-Imports System.Windows.Forms
 Imports DevExpress.Utils
 Imports DevExpress.XtraGrid.Columns
 Imports DevExpress.XtraGrid.Views.Base
@@ -10,14 +9,6 @@ Imports DevExpress.XtraGrid.Views.Base
 Namespace DevExpress.Data
     Partial Public Class SelectionChangedEventArgs
         Inherits EventArgs
-        Public Sub New()
-        End Sub
-        Public Sub New(action As CollectionChangeAction, controllerRow As Integer)
-            Me.Action = action
-            Me.ControllerRow = controllerRow
-        End Sub
-        Public ReadOnly Property Action As CollectionChangeAction = CollectionChangeAction.Refresh
-        Public ReadOnly Property ControllerRow As Integer = Integer.MinValue
     End Class
     Public Delegate Sub SelectionChangedEventHandler(sender As Object, e As SelectionChangedEventArgs)
 End Namespace
@@ -26,12 +17,10 @@ Namespace DevExpress.XtraEditors
     Public Enum FindMode
         [Default] = 0
         Always = 1
-        FindClick = 2
     End Enum
 
     Public Enum WaitAnimationOptions
         [Default] = 0
-        Indicator = 1
         Panel = 2
     End Enum
 End Namespace
@@ -42,8 +31,6 @@ Namespace DevExpress.XtraGrid
         [Default] = 0
         Value = 1
         [Date] = 2
-        DateMonth = 3
-        DateYear = 4
         DateRange = 5
         Alphabetical = 6
         DisplayText = 7
@@ -153,9 +140,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
 
     Partial Public Class OptionsLayoutGrid
         Public Property StoreAppearance As Boolean
-        Public Property StoreAllOptions As Boolean
-        Public Property StoreDataSettings As Boolean = True
-        Public Property StoreVisualOptions As Boolean = True
     End Class
 
     Partial Public Class GridOptionsView
@@ -381,8 +365,6 @@ Namespace DevExpress.XtraGrid.Views.BandedGrid
     Partial Public Class BandedGridColumn
         Inherits GridColumn
         Public Property RowIndex As Integer
-        Public Property ColVIndex As Integer
-        Public Property AutoFillDown As Boolean
     End Class
 
     ''' <summary>A grid view whose columns sit in bands; rows show as in a grid view.</summary>

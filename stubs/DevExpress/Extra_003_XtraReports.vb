@@ -2,7 +2,7 @@
 ' CreateDocument raises BeforePrint on the report and its controls, then lays the visible controls out as lines of
 ' text (a table row is one line, its cells side by side; rich text gives its plain text). The lines are printed
 ' through System.Drawing.Printing, previewed in a window of their own, and exported as HTML, RTF (a RichTextBox's) or
-' a one-font PDF.
+' a one-font PDF (written by PDFsharp).
 Imports System.Drawing.Printing
 Imports System.IO
 Imports System.Text
@@ -22,37 +22,17 @@ Namespace DevExpress.XtraPrinting
     <Flags>
     Public Enum BorderSide
         None = 0
-        Left = 1
-        Top = 2
-        Right = 4
         Bottom = 8
-        All = 15
     End Enum
 
     Public Enum TextAlignment
         TopLeft = 1
-        TopCenter = 2
-        TopRight = 4
         MiddleLeft = 16
         MiddleCenter = 32
-        MiddleRight = 64
-        BottomLeft = 256
-        BottomCenter = 512
-        BottomRight = 1024
-        TopJustify = 2048
-        MiddleJustify = 4096
-        BottomJustify = 8192
     End Enum
 
     Public Enum PageInfo
-        None = 0
-        PageNumber = 1
         Number = 2
-        NumberOfTotal = 3
-        RomLowNumber = 4
-        RomHiNumber = 5
-        DateTime = 6
-        UserName = 7
     End Enum
 
     Partial Public Structure PaddingInfo
@@ -61,9 +41,6 @@ Namespace DevExpress.XtraPrinting
             Me.Right = right
             Me.Top = top
             Me.Bottom = bottom
-        End Sub
-        Public Sub New(left As Integer, right As Integer, top As Integer, bottom As Integer)
-            Me.New(left, right, top, bottom, 100)
         End Sub
         Public Property Left As Integer
         Public Property Right As Integer
@@ -74,9 +51,7 @@ End Namespace
 
 Namespace DevExpress.XtraReports
     Public Enum ScriptLanguage
-        CSharp = 0
         VisualBasic = 1
-        JScript = 2
     End Enum
 End Namespace
 
@@ -89,8 +64,6 @@ Namespace DevExpress.XtraReports.UI
         Public Property UseBorderWidth As Boolean = True
         Public Property UsePadding As Boolean = True
         Public Property UseBorderColor As Boolean = True
-        Public Property UseForeColor As Boolean = True
-        Public Property UseBackColor As Boolean = True
     End Class
 
     Partial Public Class XRControlCollection
@@ -115,8 +88,6 @@ Namespace DevExpress.XtraReports.UI
         Public Overridable Property Text As String = ""
         Public Property Visible As Boolean = True
         Public Property Font As Font
-        Public Property ForeColor As Color = Color.Black
-        Public Property BackColor As Color = Color.Transparent
         Public Property BorderColor As Color = Color.Black
         Public Property BorderWidth As Single = 1
         Public Property Borders As DevExpress.XtraPrinting.BorderSide
@@ -127,7 +98,6 @@ Namespace DevExpress.XtraReports.UI
         Public Property WidthF As Single
         Public Property HeightF As Single
         Public Property Multiline As Boolean
-        Public Property Tag As Object
         Public ReadOnly Property StylePriority As New StylePriority
         Public ReadOnly Property Controls As New XRControlCollection
 
@@ -156,12 +126,11 @@ Namespace DevExpress.XtraReports.UI
     Partial Public Class XRPageInfo
         Inherits XRControl
         Public Property PageInfo As DevExpress.XtraPrinting.PageInfo
-        Public Property Format As String = ""
         Friend Overrides Sub Layout(lines As List(Of String))
         End Sub
     End Class
 
-    ''' <summary>Rich text: set as RTF or HTML, laid out as its plain text.</summary>
+    ''' <summary>Rich text: set as RTF, HTML or plain Text, laid out as its plain text.</summary>
     Partial Public Class XRRichText
         Inherits XRControl
         Private m_Rtf As String = ""
@@ -198,7 +167,7 @@ Namespace DevExpress.XtraReports.UI
                 t = System.Text.RegularExpressions.Regex.Replace(t, "<style.*?</style>|<[^>]+>", "", System.Text.RegularExpressions.RegexOptions.IgnoreCase Or System.Text.RegularExpressions.RegexOptions.Singleline)
                 Return System.Net.WebUtility.HtmlDecode(t)
             End If
-            If m_Rtf = "" Then Return ""
+            If m_Rtf = "" Then Return Text
             Using r As New RichTextBox()
                 Try
                     r.Rtf = m_Rtf
@@ -322,7 +291,6 @@ Namespace DevExpress.XtraReports.UI
         Public Property PaperKind As PaperKind = PaperKind.A4
         Public Property Version As String = ""
         Public Property ScriptLanguage As DevExpress.XtraReports.ScriptLanguage
-        Public Property DataSource As Object
         Private m_Lines As List(Of String)
 
         ''' <summary>Raises BeforePrint and lays the report out.</summary>
@@ -360,47 +328,35 @@ Namespace DevExpress.XtraReports.UI
             End Using
         End Sub
 
-        ''' <summary>A PDF of A4 pages in Helvetica, 60 lines a page.</summary>
+        ''' <summary>A PDF of A4 pages, 60 lines a page, written by PDFsharp.</summary>
         Public Sub ExportToPdf(path As String)
-            Dim pages As New List(Of List(Of String))
-            For i = 0 To Math.Max(0, Lines.Count - 1) Step 60
-                pages.Add(Lines.Skip(i).Take(60).ToList)
-            Next
-            If pages.Count = 0 Then pages.Add(New List(Of String))
-            Dim objs As New List(Of String)
-            objs.Add("<< /Type /Catalog /Pages 2 0 R >>")
-            objs.Add("<< /Type /Pages /Kids [" & String.Join(" ", pages.Select(Function(p, i) (4 + i * 2) & " 0 R")) & "] /Count " & pages.Count & " >>")
-            objs.Add("<< /Type /Font /Subtype /Type1 /BaseFont /Helvetica /Encoding /WinAnsiEncoding >>")
-            For Each p In pages
-                Dim content As New StringBuilder("BT /F1 10 Tf 50 800 Td 13 TL")
-                For Each l In p
-                    content.Append(" (").Append(l.Replace("\", "\\").Replace("(", "\(").Replace(")", "\)")).Append(") '")
+            If PdfSharp.Fonts.GlobalFontSettings.FontResolver Is Nothing Then PdfSharp.Fonts.GlobalFontSettings.FontResolver = New PoliceDuSysteme
+            Using document As New PdfSharp.Pdf.PdfDocument()
+                Dim police As New PdfSharp.Drawing.XFont("Sans", 10)
+                For i = 0 To Math.Max(0, Lines.Count - 1) Step 60
+                    Dim page = document.AddPage()
+                    page.Size = PdfSharp.PageSize.A4
+                    Using g = PdfSharp.Drawing.XGraphics.FromPdfPage(page)
+                        For Each l In Lines.Skip(i).Take(60).Select(Function(x, n) (x, n))
+                            g.DrawString(l.x, police, PdfSharp.Drawing.XBrushes.Black, 50, 50 + l.n * 13)
+                        Next
+                    End Using
                 Next
-                content.Append(" ET")
-                objs.Add("<< /Type /Page /Parent 2 0 R /MediaBox [0 0 595 842] /Resources << /Font << /F1 3 0 R >> >> /Contents " & (objs.Count + 2) & " 0 R >>")
-                Dim c = content.ToString
-                objs.Add("<< /Length " & Encoding.GetEncoding(1252).GetByteCount(c) & " >>" & vbLf & "stream" & vbLf & c & vbLf & "endstream")
-            Next
-            Dim enc = Encoding.GetEncoding(1252)
-            Using f As New FileStream(path, FileMode.Create)
-                Dim offsets As New List(Of Long)
-                Dim w = Sub(s As String)
-                            Dim b = enc.GetBytes(s)
-                            f.Write(b, 0, b.Length)
-                        End Sub
-                w("%PDF-1.4" & vbLf)
-                For i = 0 To objs.Count - 1
-                    offsets.Add(f.Position)
-                    w((i + 1) & " 0 obj" & vbLf & objs(i) & vbLf & "endobj" & vbLf)
-                Next
-                Dim xref = f.Position
-                w("xref" & vbLf & "0 " & (objs.Count + 1) & vbLf & "0000000000 65535 f " & vbLf)
-                For Each o In offsets
-                    w(o.ToString("0000000000") & " 00000 n " & vbLf)
-                Next
-                w("trailer << /Size " & (objs.Count + 1) & " /Root 1 0 R >>" & vbLf & "startxref" & vbLf & xref & vbLf & "%%EOF")
+                document.Save(path)
             End Using
         End Sub
+
+        ''' <summary>The one font of the PDF: a TrueType font of the machine (PDFsharp finds none by itself off Windows).</summary>
+        Private Class PoliceDuSysteme
+            Implements PdfSharp.Fonts.IFontResolver
+            Public Function ResolveTypeface(familyName As String, bold As Boolean, italic As Boolean) As PdfSharp.Fonts.FontResolverInfo Implements PdfSharp.Fonts.IFontResolver.ResolveTypeface
+                Return New PdfSharp.Fonts.FontResolverInfo("Sans")
+            End Function
+            Public Function GetFont(faceName As String) As Byte() Implements PdfSharp.Fonts.IFontResolver.GetFont
+                Dim dossier = If(Directory.Exists("/usr/share/fonts"), "/usr/share/fonts", Environment.GetFolderPath(Environment.SpecialFolder.Fonts))
+                Return File.ReadAllBytes(Directory.GetFiles(dossier, "*.ttf", SearchOption.AllDirectories).OrderBy(Function(f) Not {"dejavusans.ttf", "arial.ttf"}.Contains(Path.GetFileName(f).ToLower)).First)
+            End Function
+        End Class
 
         Friend Function CreatePrintDocument() As PrintDocument
             Dim doc As New PrintDocument()
@@ -424,7 +380,6 @@ Namespace DevExpress.XtraReports.UI
 
     ''' <summary>Prints or previews a report.</summary>
     Partial Public Class ReportPrintTool
-        Implements IDisposable
         Public Sub New(report As XtraReport)
             Me.Report = report
         End Sub
@@ -434,20 +389,8 @@ Namespace DevExpress.XtraReports.UI
             Dim f As New ReportPreviewForm(Report)
             f.Show()
         End Sub
-        Public Sub ShowPreviewDialog()
-            Using f As New ReportPreviewForm(Report)
-                f.ShowDialog()
-            End Using
-        End Sub
         Public Sub Print()
             Report.CreatePrintDocument().Print()
-        End Sub
-        Public Sub Print(printerName As String)
-            Dim d = Report.CreatePrintDocument()
-            d.PrinterSettings.PrinterName = printerName
-            d.Print()
-        End Sub
-        Public Sub Dispose() Implements IDisposable.Dispose
         End Sub
     End Class
 
@@ -479,13 +422,6 @@ Namespace DevExpress.XtraReports.UI
                 m_Pages.Controls.Add(page)
             Next
         End Sub
-
-        ''' <summary>The text of the pages shown.</summary>
-        Public ReadOnly Property Lines As List(Of String)
-            Get
-                Return m_Report.Lines
-            End Get
-        End Property
     End Class
 
 End Namespace

@@ -11,15 +11,12 @@ Namespace DevExpress.Office.Utils
     Public Enum OfficeImageFormat
         None = 0
         Bmp = 1
-        Emf = 2
         Exif = 3
         Gif = 4
         Icon = 5
         Jpeg = 6
         MemoryBmp = 7
         Png = 8
-        Tiff = 9
-        Wmf = 10
     End Enum
 
     ''' <summary>An image of a document: its format and bytes.</summary>
@@ -101,8 +98,6 @@ Namespace DevExpress.XtraRichEdit.Export
     Partial Public Class HtmlDocumentExporterOptions
         Inherits DocumentExporterOptions
         Public Property Encoding As Encoding = Encoding.UTF8
-        Public Property UriExportType As Integer
-        Public Property EmbedImages As Boolean
     End Class
 End Namespace
 
@@ -116,33 +111,23 @@ Namespace DevExpress.XtraRichEdit.API.Native
     Public Enum UnderlineType
         None = 0
         [Single] = 1
-        Dotted = 2
-        Dashed = 3
         [Double] = 5
-        Thick = 6
-        Wave = 7
     End Enum
 
     Public Enum ParagraphAlignment
         Left = 0
         Right = 1
         Center = 2
-        Justify = 3
     End Enum
 
     Public Enum ParagraphFirstLineIndent
         None = 0
-        Indented = 1
-        Hanging = 2
     End Enum
 
     Public Enum ParagraphLineSpacing
         [Single] = 0
-        Sesquialteral = 1
         [Double] = 2
         Multiple = 3
-        Exactly = 4
-        AtLeast = 5
     End Enum
 
     Partial Public Class CharacterStyle
@@ -192,14 +177,12 @@ End Namespace
 Namespace DevExpress.XtraRichEdit
 
     Public Enum DocumentFormat
-        Undefined = 0
         PlainText = 1
         Rtf = 2
         Html = 3
         OpenXml = 4
         Mht = 5
         WordML = 6
-        OpenDocument = 7
         Doc = 9
     End Enum
 
@@ -227,14 +210,11 @@ Namespace DevExpress.XtraRichEdit
         Public Property Paste As DocumentCapability
         Public Property Drag As DocumentCapability
         Public Property Drop As DocumentCapability
-        Public Property Printing As DocumentCapability
     End Class
 
     Partial Public Class DocumentCapabilitiesOptions
         Public Property Bookmarks As DocumentCapability
         Public Property Undo As DocumentCapability
-        Public Property Hyperlinks As DocumentCapability
-        Public Property InlinePictures As DocumentCapability
     End Class
 
     Partial Public Class BookmarkOptions

@@ -6,13 +6,11 @@ Imports System.Globalization
 Namespace DevExpress.XtraSpellChecker
 
     Public Enum SpellCheckMode
-        OnDemand = 0
         AsYouType = 1
     End Enum
 
     Partial Public Class CheckAsYouTypeOptions
         Public Property CheckControlsInParentContainer As Boolean
-        Public Property ShowSpellCheckForm As Boolean = True
     End Class
 
     ''' <summary>A word list read from a file.</summary>
@@ -23,11 +21,6 @@ Namespace DevExpress.XtraSpellChecker
         Public Property AlphabetPath As String = ""
         Public Property Encoding As System.Text.Encoding = System.Text.Encoding.UTF8
         Public ReadOnly Property Words As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase)
-        Public ReadOnly Property Loaded As Boolean
-            Get
-                Return Words.Count > 0
-            End Get
-        End Property
 
         Public Overridable Sub Load()
             Words.Clear()
@@ -64,9 +57,6 @@ Namespace DevExpress.XtraSpellChecker
             DictionaryPath = path
             Me.Culture = culture
         End Sub
-        Public Sub AddWord(word As String)
-            If Words.Add(word) AndAlso DictionaryPath <> "" Then IO.File.AppendAllText(DictionaryPath, word & Environment.NewLine)
-        End Sub
     End Class
 
     Partial Public Class DictionaryCollection
@@ -94,17 +84,6 @@ Namespace DevExpress.XtraSpellChecker
             Catch ex As Exception
             End Try
         End Sub
-
-        Public Sub SaveToRegistry(path As String)
-            Try
-                Microsoft.Win32.Registry.SetValue(path, "Culture", Culture.Name)
-            Catch ex As Exception
-            End Try
-        End Sub
-
-        Public Function IsKnownWord(word As String) As Boolean
-            Return Dictionaries.Any(Function(d) d.Contains(word))
-        End Function
     End Class
 
 End Namespace

@@ -1,7 +1,6 @@
 ' Stand-in for DevExpress.XtraTreeList (DevExpress WinForms, not served), the members 003_Messages calls:
 ' a tree over a WinForms TreeView; each node keeps one value per column and shows the first visible column's value.
 ' Focus, hit tests, filtering, check boxes and drag and drop work; appearance and options only keep their values.
-Imports System.Windows.Forms
 Imports DevExpress.Utils
 Imports DevExpress.XtraTreeList.Columns
 Imports DevExpress.XtraTreeList.Nodes
@@ -26,15 +25,6 @@ Namespace DevExpress.XtraTreeList
         TreeView = 2
     End Enum
 
-    Public Enum HitInfoType
-        None = 0
-        Cell = 1
-        Button = 2
-        SelectImage = 3
-        StateImage = 4
-        Empty = 5
-    End Enum
-
     Partial Public Class NodeEventArgs
         Inherits EventArgs
         Public Sub New(node As TreeListNode)
@@ -46,11 +36,9 @@ Namespace DevExpress.XtraTreeList
 
     Partial Public Class FocusedNodeChangedEventArgs
         Inherits NodeEventArgs
-        Public Sub New(oldNode As TreeListNode, node As TreeListNode)
+        Public Sub New(node As TreeListNode)
             MyBase.New(node)
-            Me.OldNode = oldNode
         End Sub
-        Public ReadOnly Property OldNode As TreeListNode
     End Class
     Public Delegate Sub FocusedNodeChangedEventHandler(sender As Object, e As FocusedNodeChangedEventArgs)
 
@@ -81,7 +69,6 @@ Namespace DevExpress.XtraTreeList
     Partial Public Class TreeListHitInfo
         Public Property Node As TreeListNode
         Public Property Column As TreeListColumn
-        Public Property HitInfoType As HitInfoType
     End Class
 
     Partial Public Class TreeListOptionsBehavior
@@ -125,7 +112,6 @@ Namespace DevExpress.XtraTreeList
         Public ReadOnly Property Row As New AppearanceObject
         Public ReadOnly Property Caption As New AppearanceObject
         Public ReadOnly Property FocusedNode As New AppearanceObject
-        Public ReadOnly Property SelectedRow As New AppearanceObject
     End Class
 
     ''' <summary>The nodes selected in the tree (the focused one here).</summary>
@@ -142,7 +128,6 @@ Namespace DevExpress.XtraTreeList
         Public Event FocusedNodeChanged As FocusedNodeChangedEventHandler
         Public Event FilterNode As FilterNodeEventHandler
         Public Event CustomDrawNodeCell As CustomDrawNodeCellEventHandler
-        Public Event AfterCheckNode As NodeEventHandler
 
         Public ReadOnly Property Columns As New TreeListColumnCollection(Me)
         Public Shadows ReadOnly Property Nodes As TreeListNodes
@@ -155,10 +140,7 @@ Namespace DevExpress.XtraTreeList
         Public Property StateImageList As Object
         Public Property ViewStyle As TreeListViewStyle
         Public Property TreeLevelWidth As Integer = 18
-        Public Property KeyFieldName As String = ""
-        Public Property ParentFieldName As String = ""
         Private m_SelectImages As Object
-        Private m_OldFocus As TreeListNode
 
         Public Sub New()
             Nodes = New TreeListNodes(Me, Nothing, MyBase.Nodes)
@@ -238,17 +220,12 @@ Namespace DevExpress.XtraTreeList
             Dim h As New TreeListHitInfo
             Dim tn = MyBase.GetNodeAt(p)
             h.Node = TreeListNode.Of(tn)
-            h.HitInfoType = If(tn Is Nothing, HitInfoType.Empty, HitInfoType.Cell)
             If tn IsNot Nothing AndAlso Columns.Count > 0 Then h.Column = Columns(0)
             Return h
         End Function
 
         Public Sub MoveFirst()
             If MyBase.Nodes.Count > 0 Then SelectedNode = MyBase.Nodes(0)
-        End Sub
-
-        Public Sub ClearNodes()
-            Nodes.Clear()
         End Sub
 
         Public Sub ExpandAll(Optional dummy As Boolean = True)
@@ -292,17 +269,24 @@ Namespace DevExpress.XtraTreeList
             Return 0
         End Function
 
-        Protected Overrides Sub OnAfterSelect(e As TreeViewEventArgs)
-            MyBase.OnAfterSelect(e)
-            Dim n = TreeListNode.Of(e.Node)
-            RaiseEvent FocusedNodeChanged(Me, New FocusedNodeChangedEventArgs(m_OldFocus, n))
-            RaiseEvent AfterFocusNode(Me, New NodeEventArgs(n))
-            m_OldFocus = n
+        ' Mono's TreeView selects its first node when it gets the focus with none selected, before the click's own
+        ' selection; a TreeList doesn't: that selection is undone, raising no AfterFocusNode (one click, one AfterFocusNode).
+        Private m_Focus As Boolean
+
+        Protected Overrides Sub WndProc(ByRef m As Message)
+            Dim Avant = SelectedNode
+            If m.Msg = &H7 Then m_Focus = True
+            MyBase.WndProc(m)
+            If m_Focus AndAlso SelectedNode IsNot Avant Then SelectedNode = Avant
+            If m.Msg = &H7 Then m_Focus = False
         End Sub
 
-        Protected Overrides Sub OnAfterCheck(e As TreeViewEventArgs)
-            MyBase.OnAfterCheck(e)
-            RaiseEvent AfterCheckNode(Me, New NodeEventArgs(TreeListNode.Of(e.Node)))
+        Protected Overrides Sub OnAfterSelect(e As TreeViewEventArgs)
+            MyBase.OnAfterSelect(e)
+            If m_Focus Then Exit Sub
+            Dim n = TreeListNode.Of(e.Node)
+            RaiseEvent FocusedNodeChanged(Me, New FocusedNodeChangedEventArgs(n))
+            RaiseEvent AfterFocusNode(Me, New NodeEventArgs(n))
         End Sub
 
         Protected Overrides Sub OnDrawNode(e As DrawTreeNodeEventArgs)
@@ -377,11 +361,6 @@ Namespace DevExpress.XtraTreeList.Columns
         Public ReadOnly Property OptionsFilter As New TreeListOptionsColumnFilter
         Public ReadOnly Property AppearanceCell As New DevExpress.Utils.AppearanceObject
         Public ReadOnly Property AppearanceHeader As New DevExpress.Utils.AppearanceObject
-        Public ReadOnly Property AbsoluteIndex As Integer
-            Get
-                Return If(TreeList Is Nothing, -1, TreeList.Columns.IndexOf(Me))
-            End Get
-        End Property
         Public Property TreeList As TreeList
     End Class
 
@@ -491,19 +470,6 @@ Namespace DevExpress.XtraTreeList.Nodes
             End Get
         End Property
 
-        Public ReadOnly Property NextNode As TreeListNode
-            Get
-                Dim i = Index
-                Return If(i >= 0 AndAlso i < Owner.Count - 1, Owner(i + 1), Nothing)
-            End Get
-        End Property
-
-        Public ReadOnly Property FirstNode As TreeListNode
-            Get
-                Return If(Nodes.Count > 0, Nodes(0), Nothing)
-            End Get
-        End Property
-
         Public Property Focused As Boolean
             Get
                 Return TreeList IsNot Nothing AndAlso TreeList.SelectedNode Is TreeNode
@@ -519,15 +485,6 @@ Namespace DevExpress.XtraTreeList.Nodes
             End Get
             Set(value As Boolean)
                 Focused = value
-            End Set
-        End Property
-
-        Public Property Expanded As Boolean
-            Get
-                Return TreeNode.IsExpanded
-            End Get
-            Set(value As Boolean)
-                If value Then TreeNode.Expand() Else TreeNode.Collapse()
             End Set
         End Property
 
@@ -651,18 +608,6 @@ Namespace DevExpress.XtraTreeList.Nodes
         Default Public ReadOnly Property Item(index As Integer) As TreeListNode
             Get
                 Return m_List(index)
-            End Get
-        End Property
-
-        Public ReadOnly Property FirstNode As TreeListNode
-            Get
-                Return If(m_List.Count > 0, m_List(0), Nothing)
-            End Get
-        End Property
-
-        Public ReadOnly Property LastNode As TreeListNode
-            Get
-                Return If(m_List.Count > 0, m_List(m_List.Count - 1), Nothing)
             End Get
         End Property
 

@@ -1,25 +1,13 @@
 ' Stand-in for DevExpress.LookAndFeel, DevExpress.Skins and DevExpress.UserSkins (DevExpress WinForms, not served):
-' skins are not drawn; the chosen skin name and style are only kept.
+' skins are not drawn; the chosen skin name is only kept.
 Namespace DevExpress.LookAndFeel
 
-    Public Enum LookAndFeelStyle
-        Flat = 0
-        UltraFlat = 1
-        Style3D = 2
-        Office2003 = 3
-        Skin = 4
-    End Enum
-
-    ''' <summary>Skin name and style of a control or of the application (kept).</summary>
+    ''' <summary>Skin name of a control or of the application (kept).</summary>
     Partial Public Class UserLookAndFeel
         Private m_SkinName As String = "DevExpress Style"
-        Private m_Style As LookAndFeelStyle = LookAndFeelStyle.Skin
         Public Event StyleChanged As EventHandler
 
         Public Shared ReadOnly Property [Default] As New UserLookAndFeel
-
-        Public Property UseDefaultLookAndFeel As Boolean = True
-        Public Property UseWindowsXPTheme As Boolean
 
         Public Property SkinName As String
             Get
@@ -31,39 +19,14 @@ Namespace DevExpress.LookAndFeel
             End Set
         End Property
 
-        Public Property Style As LookAndFeelStyle
-            Get
-                Return m_Style
-            End Get
-            Set(value As LookAndFeelStyle)
-                m_Style = value
-                OnStyleChanged()
-            End Set
-        End Property
-
-        Public ReadOnly Property ActiveSkinName As String
-            Get
-                Return m_SkinName
-            End Get
-        End Property
-
         Public Sub SetSkinStyle(skinName As String)
             m_SkinName = skinName
-            m_Style = LookAndFeelStyle.Skin
-            UseDefaultLookAndFeel = False
-            OnStyleChanged()
-        End Sub
-
-        Public Sub SetDefaultStyle()
-            UseDefaultLookAndFeel = True
             OnStyleChanged()
         End Sub
 
         Public Sub Assign(source As UserLookAndFeel)
             If source Is Nothing Then Exit Sub
             m_SkinName = source.m_SkinName
-            m_Style = source.m_Style
-            UseWindowsXPTheme = source.UseWindowsXPTheme
             OnStyleChanged()
         End Sub
 
@@ -99,15 +62,9 @@ End Namespace
 
 Namespace DevExpress.Skins
 
-    ''' <summary>Turns on skinned forms (kept).</summary>
+    ''' <summary>Turns on skinned forms: nothing is drawn with skins here.</summary>
     Partial Public Class SkinManager
-        Public Shared ReadOnly Property [Default] As New SkinManager
-        Public Shared Property FormSkinsEnabled As Boolean
         Public Shared Sub EnableFormSkins()
-            FormSkinsEnabled = True
-        End Sub
-        Public Shared Sub DisableFormSkins()
-            FormSkinsEnabled = False
         End Sub
     End Class
 
@@ -153,11 +110,9 @@ Namespace DevExpress.Skins
 End Namespace
 
 Namespace DevExpress.UserSkins
-    ''' <summary>Registers the extra skins: nothing is drawn with skins here, so it only records the call.</summary>
+    ''' <summary>Registers the extra skins: nothing is drawn with skins here.</summary>
     Partial Public Class BonusSkins
-        Public Shared Property Registered As Boolean
         Public Shared Sub Register()
-            Registered = True
         End Sub
     End Class
 End Namespace

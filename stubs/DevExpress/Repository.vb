@@ -26,9 +26,6 @@ Namespace DevExpress.XtraEditors.Repository
         Public Property NullText As String = ""
         Public Property AllowNullInput As DevExpress.Utils.DefaultBoolean = DevExpress.Utils.DefaultBoolean.Default
         Public ReadOnly Property Appearance As New DevExpress.Utils.AppearanceObject
-        Public ReadOnly Property AppearanceReadOnly As New DevExpress.Utils.AppearanceObject
-        Public ReadOnly Property AppearanceDisabled As New DevExpress.Utils.AppearanceObject
-        Public ReadOnly Property AppearanceFocused As New DevExpress.Utils.AppearanceObject
         Public ReadOnly Property LookAndFeel As New DevExpress.LookAndFeel.UserLookAndFeel
         Public ReadOnly Property DisplayFormat As New DevExpress.Utils.FormatInfo
         Public ReadOnly Property EditFormat As New DevExpress.Utils.FormatInfo
@@ -62,12 +59,6 @@ Namespace DevExpress.XtraEditors.Repository
             RaiseEvent EditValueChanged(sender, EventArgs.Empty)
         End Sub
 
-        Friend Function RaiseEditValueChanging(sender As Object, oldValue As Object, newValue As Object) As Boolean
-            Dim e As New ChangingEventArgs(oldValue, newValue)
-            RaiseEvent EditValueChanging(sender, e)
-            Return Not e.Cancel
-        End Function
-
         ''' <summary>Turns the text typed in a cell into the value stored (a number for a spin editor, a date...).</summary>
         Friend Overridable Function ParseEditValue(text As Object, targetType As Type) As Object
             If text Is Nothing OrElse TypeOf text Is DBNull Then Return DBNull.Value
@@ -100,7 +91,6 @@ Namespace DevExpress.XtraEditors.Repository
         Private m_CharacterCasing As CharacterCasing = CharacterCasing.Normal
 
         Public ReadOnly Property Mask As New DevExpress.XtraEditors.Mask.MaskProperties
-        Public Property UseSystemPasswordChar As Boolean
 
         Public Property PasswordChar As Char
             Get
@@ -155,7 +145,6 @@ Namespace DevExpress.XtraEditors.Repository
         End Sub
 
         Public ReadOnly Property Buttons As New EditorButtonCollection
-        Public Property ButtonsStyle As BorderStyles = BorderStyles.Default
 
         Friend Sub RaiseButtonClick(sender As Object, e As ButtonPressedEventArgs)
             RaiseEvent ButtonClick(sender, e)
@@ -174,9 +163,6 @@ Namespace DevExpress.XtraEditors.Repository
         End Sub
 
         Public ReadOnly Property Items As New ComboBoxItemCollection
-        Public Property DropDownRows As Integer = 7
-        Public Property Sorted As Boolean
-        Public Property ImmediatePopup As Boolean
     End Class
 
     ''' <summary>Settings of a number editor: the text typed is stored as a number within MinValue..MaxValue.</summary>
@@ -185,14 +171,11 @@ Namespace DevExpress.XtraEditors.Repository
 
         Public Property MinValue As Decimal
         Public Property MaxValue As Decimal
-        Public Property Increment As Decimal = 1D
-        Public Property IsFloatValue As Boolean = True
         Public Property EditMask As String = ""
 
         Friend Overrides Function ParseEditValue(text As Object, targetType As Type) As Object
             If text Is Nothing OrElse TypeOf text Is DBNull OrElse (TypeOf text Is String AndAlso Trim(CStr(text)) = "") Then Return DBNull.Value
             Dim d As Decimal = Convert.ToDecimal(text)
-            If Not IsFloatValue Then d = Math.Round(d)
             If MinValue <> 0D OrElse MaxValue <> 0D Then d = Math.Max(MinValue, Math.Min(MaxValue, d))
             If targetType Is Nothing OrElse targetType Is GetType(Object) OrElse targetType Is GetType(String) Then
                 Return If(targetType Is GetType(String), d.ToString, CObj(d))
@@ -209,8 +192,6 @@ Namespace DevExpress.XtraEditors.Repository
         Inherits RepositoryItemButtonEdit
 
         Public ReadOnly Property CalendarTimeProperties As New RepositoryItemTimeEdit
-        Public Property VistaDisplayMode As DevExpress.Utils.DefaultBoolean = DevExpress.Utils.DefaultBoolean.Default
-        Public Property VistaEditTime As DevExpress.Utils.DefaultBoolean = DevExpress.Utils.DefaultBoolean.Default
         Public Property MinValue As Date
         Public Property MaxValue As Date
 
@@ -241,23 +222,11 @@ Namespace DevExpress.XtraEditors.Repository
 
         Public Property NullStyle As StyleIndeterminate = StyleIndeterminate.Grayed
         Public Property GlyphAlignment As DevExpress.Utils.HorzAlignment = DevExpress.Utils.HorzAlignment.Default
-        Private m_AllowGrayed As Boolean
-        Public Property AllowGrayed As Boolean
-            Get
-                Return m_AllowGrayed
-            End Get
-            Set(value As Boolean)
-                m_AllowGrayed = value
-                OnChanged(Me, EventArgs.Empty)
-            End Set
-        End Property
         Public Property ValueChecked As Object = True
         Public Property ValueUnchecked As Object = False
         Public Property ValueGrayed As Object
         Public Property PictureChecked As Image
         Public Property PictureUnchecked As Image
-        Public Property PictureGrayed As Image
-        Public Property RadioGroupIndex As Integer = -1
 
         Friend Overrides Function ParseEditValue(value As Object, targetType As Type) As Object
             Dim isChecked As Boolean = value IsNot Nothing AndAlso Not TypeOf value Is DBNull AndAlso (Object.Equals(value, ValueChecked) OrElse (TypeOf value Is Boolean AndAlso CBool(value)))
@@ -276,9 +245,6 @@ Namespace DevExpress.XtraEditors.Repository
         Public Property ShowMenu As Boolean = True
         Public Property ShowZoomSubMenu As DevExpress.Utils.DefaultBoolean = DevExpress.Utils.DefaultBoolean.Default
         Public Property ZoomAccelerationFactor As Double = 1.0R
-        Public Property PictureAlignment As ContentAlignment = ContentAlignment.MiddleCenter
-        Public Property CustomHeight As Integer
-        Public Property PictureStoreMode As Integer
 
         Public Property SizeMode As PictureSizeMode
             Get
@@ -295,7 +261,6 @@ Namespace DevExpress.XtraEditors.Repository
         Inherits RepositoryItemButtonEdit
         Public Property SizeMode As PictureSizeMode = PictureSizeMode.Clip
         Public Property ShowMenu As Boolean = True
-        Public Property PopupFormSize As Size
         Public Property Images As Object
     End Class
 
@@ -306,10 +271,6 @@ Namespace DevExpress.XtraEditors.Repository
         Private m_Maximum As Integer = 100
         Private m_Step As Integer = 10
         Public Property ShowTitle As Boolean
-        Public Property PercentView As Boolean = True
-        Public Property StartColor As Color = Color.Empty
-        Public Property EndColor As Color = Color.Empty
-        Public Property FlowAnimationEnabled As Boolean
 
         Public Property Minimum As Integer
             Get
@@ -346,10 +307,7 @@ Namespace DevExpress.XtraEditors.Repository
         Inherits RepositoryItemButtonEdit
 
         Private m_Caption As String = ""
-        Public Property LinkColor As Color = Color.Blue
-        Public Property SingleClick As Boolean
         Public Property Image As Image
-        Public Property BrowserWindowStyle As Diagnostics.ProcessWindowStyle = Diagnostics.ProcessWindowStyle.Normal
 
         Public Property Caption As String
             Get

@@ -25,11 +25,8 @@ Namespace DevExpress.Utils
     Public Enum Trimming
         [Default] = 0
         None = 1
-        Character = 2
         Word = 3
-        EllipsisCharacter = 4
         EllipsisWord = 5
-        EllipsisPath = 6
     End Enum
 
     Public Enum DefaultBoolean
@@ -47,7 +44,6 @@ Namespace DevExpress.Utils
     Public Enum GroupElementLocation
         [Default] = 0
         BeforeText = 1
-        AfterText = 2
     End Enum
 
     ''' <summary>Text layout of an appearance (kept, applied where a control can).</summary>
@@ -63,7 +59,6 @@ Namespace DevExpress.Utils
         Public Property UseFont As Boolean
         Public Property UseForeColor As Boolean
         Public Property UseBackColor As Boolean
-        Public Property UseBorderColor As Boolean
         Public Property UseTextOptions As Boolean
         Public Property UseImage As Boolean
         Public Property UseImageAlign As Boolean
@@ -76,7 +71,6 @@ Namespace DevExpress.Utils
         Private m_BackColor As Color = Color.Empty
         Public Property BackColor2 As Color = Color.Empty
         Public Property BorderColor As Color = Color.Empty
-        Public Property GradientMode As Drawing2D.LinearGradientMode = Drawing2D.LinearGradientMode.Horizontal
         Public Property Image As Image
         Public Property ImageAlign As ContentAlignment = ContentAlignment.MiddleCenter
         Public ReadOnly Property TextOptions As New TextOptions
@@ -207,16 +201,6 @@ Namespace DevExpress.Utils
             End Set
         End Property
 
-        Public Property TransparentColor As Color = Color.Transparent
-
-        Public Sub AddImage(image As Image)
-            m_Images.Images.Add(image)
-        End Sub
-
-        Public Sub AddImage(image As Image, key As String)
-            m_Images.Images.Add(key, image)
-        End Sub
-
         Public Sub InsertGalleryImage(name As String, path As String, image As Image, index As Integer)
             m_Images.Images.Add(name, If(image, New Bitmap(16, 16)))
         End Sub
@@ -225,16 +209,6 @@ Namespace DevExpress.Utils
         End Sub
 
         Public Sub EndInit() Implements ISupportInitialize.EndInit
-        End Sub
-    End Class
-
-    ''' <summary>Tool tips of a form's controls (kept).</summary>
-    Partial Public Class ToolTipController
-        Inherits Component
-        Public Sub New()
-        End Sub
-        Public Sub New(container As IContainer)
-            If container IsNot Nothing Then container.Add(Me)
         End Sub
     End Class
 End Namespace

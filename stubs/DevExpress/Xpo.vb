@@ -27,40 +27,34 @@ Namespace DevExpress.Xpo.DB
 
     Public Enum AutoCreateOption
         DatabaseAndSchema = 0
-        SchemaOnly = 1
         None = 2
-        SchemaAlreadyExists = 3
     End Enum
 End Namespace
 
 Namespace DevExpress.Data.Filtering
-    ''' <summary>A criteria: its text, with the parameters written in as SQL literals.</summary>
+    ''' <summary>A criteria: its text, each parameter (?) named @c0, @c1... and its value handed on as a SqlParameter.</summary>
     Partial Public Class CriteriaOperator
         Private ReadOnly m_Text As String
+        Friend ReadOnly Values As New List(Of Object)
         Protected Sub New(text As String)
             m_Text = text
         End Sub
         Public Shared Function Parse(criteria As String, ParamArray parameters As Object()) As CriteriaOperator
             Dim sb As New System.Text.StringBuilder
-            Dim p = 0
+            Dim values As New List(Of Object)
             Dim inQuote = False
             For Each ch In criteria
                 If ch = "'"c Then inQuote = Not inQuote
-                If ch = "?"c AndAlso Not inQuote AndAlso parameters IsNot Nothing AndAlso p < parameters.Length Then
-                    sb.Append(Literal(parameters(p)))
-                    p += 1
+                If ch = "?"c AndAlso Not inQuote AndAlso parameters IsNot Nothing AndAlso values.Count < parameters.Length Then
+                    sb.Append("@c" & values.Count)
+                    values.Add(parameters(values.Count))
                 Else
                     sb.Append(ch)
                 End If
             Next
-            Return New CriteriaOperator(sb.ToString)
-        End Function
-        Friend Shared Function Literal(v As Object) As String
-            If v Is Nothing OrElse v Is DBNull.Value Then Return "NULL"
-            If TypeOf v Is String Then Return "'" & CStr(v).Replace("'", "''") & "'"
-            If TypeOf v Is Boolean Then Return If(CBool(v), "1", "0")
-            If TypeOf v Is Date Then Return "'" & CDate(v).ToString("yyyy-MM-dd HH:mm:ss") & "'"
-            Return Convert.ToString(v, Globalization.CultureInfo.InvariantCulture)
+            Dim c As New CriteriaOperator(sb.ToString)
+            c.Values.AddRange(values)
+            Return c
         End Function
         Public Overrides Function ToString() As String
             Return m_Text
@@ -109,21 +103,6 @@ Namespace DevExpress.Xpo
         Inherits Attribute
     End Class
 
-    <AttributeUsage(AttributeTargets.Field Or AttributeTargets.Property)>
-    Public Class SizeAttribute
-        Inherits Attribute
-        Public Const Unlimited As Integer = -1
-        Public Sub New(size As Integer)
-            Me.Size = size
-        End Sub
-        Public ReadOnly Property Size As Integer
-    End Class
-
-    <AttributeUsage(AttributeTargets.Field Or AttributeTargets.Property)>
-    Public Class DelayedAttribute
-        Inherits Attribute
-    End Class
-
     ''' <summary>The connection a session works through.</summary>
     Public Interface IDataLayer
         ReadOnly Property ConnectionString As String
@@ -141,7 +120,6 @@ Namespace DevExpress.Xpo
     Partial Public Class XpoDefault
         Public Shared Property DataLayer As IDataLayer
         Public Shared Property ConnectionString As String
-        Public Shared Property Session As Session
 
         ''' <summary>A data layer over a SQL Server connection string (an XpoProvider entry is dropped).</summary>
         Public Shared Function GetDataLayer(connectionString As String, autoCreate As DevExpress.Xpo.DB.AutoCreateOption) As IDataLayer
@@ -359,10 +337,6 @@ Namespace DevExpress.Xpo
             Reload(o)
         End Sub
 
-        Public Function GetObjectByKey(Of T)(key As Object) As T
-            Return CType(XPClassInfo.Of(GetType(T)).Load(Me, XPClassInfo.Of(GetType(T)).KeyColumn & " = " & DevExpress.Data.Filtering.CriteriaOperator.Literal(key)).FirstOrDefault, T)
-        End Function
-
         Public Function Query(Of T)() As XPQuery(Of T)
             Return New XPQuery(Of T)(Me)
         End Function
@@ -475,23 +449,12 @@ Namespace DevExpress.Xpo
         Private ReadOnly m_Session As Session
         Public Sub New(session As Session, objectType As Type)
             m_Session = session
-            Me.ObjectType = objectType
         End Sub
-        Public ReadOnly Property ObjectType As Type
         Public Overloads Sub Add(o As Object)
             MyBase.Add(o)
             If m_Session IsNot Nothing Then m_Session.MarkModified(o)
         End Sub
         Public Sub Dispose() Implements IDisposable.Dispose
-        End Sub
-    End Class
-
-    Partial Public Class XPObject
-        Inherits XPLiteObject
-        Public Sub New()
-        End Sub
-        Public Sub New(session As Session)
-            MyBase.New(session)
         End Sub
     End Class
 
@@ -503,25 +466,14 @@ Namespace DevExpress.Xpo
             m_Session = session
         End Sub
         Public Function GetEnumerator() As IEnumerator(Of T) Implements IEnumerable(Of T).GetEnumerator
-            Return XPClassInfo.Of(GetType(T)).Load(m_Session, "").Cast(Of T).GetEnumerator()
+            Return XPClassInfo.Of(GetType(T)).Load(m_Session, Nothing).Cast(Of T).GetEnumerator()
         End Function
         Private Function GetEnumerator1() As IEnumerator Implements IEnumerable.GetEnumerator
             Return GetEnumerator()
         End Function
     End Class
 
-    ''' <summary>The objects of a class matching a criteria string.</summary>
-    Partial Public Class XPCollection(Of T)
-        Inherits List(Of T)
-        Public Sub New(session As Session)
-            Me.New(session, Nothing)
-        End Sub
-        Public Sub New(session As Session, criteria As DevExpress.Data.Filtering.CriteriaOperator)
-            AddRange(XPClassInfo.Of(GetType(T)).Load(session, DevExpress.Data.Filtering.CriteriaOperator.ToSql(criteria)).Cast(Of T))
-        End Sub
-    End Class
-
-    ''' <summary>The objects of a class for a grid, loaded with the fixed filter (a SQL condition) and the sort.</summary>
+    ''' <summary>The objects of a class for a grid, loaded with the fixed filter (a SQL condition).</summary>
     Partial Public Class XPServerCollectionSource
         Inherits Component
         Implements IListSource, System.ComponentModel.ISupportInitialize
@@ -529,7 +481,7 @@ Namespace DevExpress.Xpo
         End Sub
         Public Sub EndInit() Implements System.ComponentModel.ISupportInitialize.EndInit
         End Sub
-        Private m_FixedFilter As String = ""
+        Private m_FixedFilter As DevExpress.Data.Filtering.CriteriaOperator
         Private m_List As IList
 
         Public Sub New()
@@ -547,27 +499,21 @@ Namespace DevExpress.Xpo
 
         Public Property Session As Session
         Public Property ObjectClassInfo As XPClassInfo
-        Public Property DefaultSorting As String = ""
         Public Property AllowEdit As Boolean
-        Public Property AllowNew As Boolean
-        Public Property AllowRemove As Boolean
 
-        Public Property FixedFilterString As String
-            Get
-                Return m_FixedFilter
-            End Get
+        Public WriteOnly Property FixedFilterString As String
             Set(value As String)
-                m_FixedFilter = If(value, "")
-                If m_List IsNot Nothing Then Reload()
+                FixedFilterCriteria = DevExpress.Data.Filtering.CriteriaOperator.Parse(If(value, ""))
             End Set
         End Property
 
         Public Property FixedFilterCriteria As DevExpress.Data.Filtering.CriteriaOperator
             Get
-                Return DevExpress.Data.Filtering.CriteriaOperator.Parse(m_FixedFilter)
+                Return m_FixedFilter
             End Get
             Set(value As DevExpress.Data.Filtering.CriteriaOperator)
-                FixedFilterString = DevExpress.Data.Filtering.CriteriaOperator.ToSql(value)
+                m_FixedFilter = value
+                If m_List IsNot Nothing Then Reload()
             End Set
         End Property
 
@@ -578,7 +524,7 @@ Namespace DevExpress.Xpo
             If prop IsNot Nothing Then prop.SetValue(m_List, False, Nothing)
             m_List.Clear()
             If ObjectClassInfo IsNot Nothing AndAlso Session IsNot Nothing Then
-                For Each o In ObjectClassInfo.Load(Session, m_FixedFilter, DefaultSorting)
+                For Each o In ObjectClassInfo.Load(Session, m_FixedFilter)
                     m_List.Add(o)
                 Next
             End If
@@ -598,7 +544,7 @@ Namespace DevExpress.Xpo
                 Dim t = If(ObjectClassInfo Is Nothing, GetType(Object), ObjectClassInfo.ClassType)
                 m_List = CType(Activator.CreateInstance(GetType(BindingList(Of )).MakeGenericType(t)), IList)
                 If ObjectClassInfo IsNot Nothing AndAlso Session IsNot Nothing Then
-                    For Each o In ObjectClassInfo.Load(Session, m_FixedFilter, DefaultSorting)
+                    For Each o In ObjectClassInfo.Load(Session, m_FixedFilter)
                         m_List.Add(o)
                     Next
                 End If
@@ -726,12 +672,6 @@ Namespace DevExpress.Xpo.Metadata
             Return list
         End Function
 
-        Public ReadOnly Property KeyColumn As String
-            Get
-                Return If(m_Members?.FirstOrDefault(Function(m) m.IsKey)?.MappingField, "Id")
-            End Get
-        End Property
-
         Private Function KeyMember(s As Session) As XPMemberInfo
             Return PersistentMembers(s).FirstOrDefault(Function(m) m.IsKey)
         End Function
@@ -753,12 +693,15 @@ Namespace DevExpress.Xpo.Metadata
         End Function
 
         ''' <summary>The objects of the rows matching the condition (SQL), in the given order.</summary>
-        Public Function Load(s As Session, condition As String, Optional order As String = "") As List(Of Object)
+        Public Function Load(s As Session, criteria As DevExpress.Data.Filtering.CriteriaOperator) As List(Of Object)
             Dim members = PersistentMembers(s)
             Dim result As New List(Of Object)
-            Dim sql = "SELECT * FROM [" & TableName & "]" & If(String.IsNullOrWhiteSpace(condition), "", " WHERE " & condition) & If(String.IsNullOrWhiteSpace(order), "", " ORDER BY " & order)
+            Dim condition = DevExpress.Data.Filtering.CriteriaOperator.ToSql(criteria)
             Dim rows As New DataTable
-            Using c = s.Command(sql)
+            Using c = s.Command("SELECT * FROM [" & TableName & "]" & If(String.IsNullOrWhiteSpace(condition), "", " WHERE " & condition))
+                For i = 0 To If(criteria Is Nothing, 0, criteria.Values.Count) - 1
+                    c.Parameters.AddWithValue("@c" & i, If(criteria.Values(i), DBNull.Value))
+                Next
                 Using a As New SqlDataAdapter(c)
                     a.Fill(rows)
                 End Using

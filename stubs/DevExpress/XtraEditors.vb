@@ -44,12 +44,7 @@ Namespace DevExpress.XtraEditors
 
     Public Enum ImageAlignToText
         None = 0
-        LeftTop = 1
         LeftCenter = 2
-        LeftBottom = 3
-        RightTop = 4
-        RightCenter = 5
-        RightBottom = 6
         TopLeft = 7
         TopCenter = 8
         TopRight = 9
@@ -114,21 +109,12 @@ Namespace DevExpress.XtraEditors
 
         Public ReadOnly Property LookAndFeel As New DevExpress.LookAndFeel.UserLookAndFeel
         Public ReadOnly Property Appearance As New AppearanceObject
-        Public Property AllowFormSkin As Boolean = True
-        Public Property FormBorderEffect As Integer
     End Class
 
     ''' <summary>A user control of the library: a UserControl keeping its look and feel.</summary>
     Partial Public Class XtraUserControl
         Inherits UserControl
 
-        Public ReadOnly Property LookAndFeel As New DevExpress.LookAndFeel.UserLookAndFeel
-        Public ReadOnly Property Appearance As New AppearanceObject
-    End Class
-
-    ''' <summary>A scrollable panel of the library.</summary>
-    Partial Public Class XtraScrollableControl
-        Inherits ScrollableControl
         Public ReadOnly Property LookAndFeel As New DevExpress.LookAndFeel.UserLookAndFeel
         Public ReadOnly Property Appearance As New AppearanceObject
     End Class
@@ -143,17 +129,12 @@ Namespace DevExpress.XtraEditors
         End Sub
 
         Public ReadOnly Property Appearance As New AppearanceObject
-        Public ReadOnly Property AppearanceHovered As New AppearanceObject
-        Public ReadOnly Property AppearancePressed As New AppearanceObject
-        Public ReadOnly Property AppearanceDisabled As New AppearanceObject
         Public ReadOnly Property ImageOptions As New SimpleButtonImageOptions
         Public ReadOnly Property LookAndFeel As New DevExpress.LookAndFeel.UserLookAndFeel
         Public Property ButtonStyle As BorderStyles = BorderStyles.Default
         Public Property AllowFocus As Boolean = True
-        Public Property AutoWidthInLayoutControl As Boolean
         Public Property StyleController As Object
         Public Property ToolTip As String = ""
-        Public Property AllowHtmlDraw As DefaultBoolean = DefaultBoolean.Default
         Public Property PaintStyle As Integer
 
         Public Shadows Property Image As Image
@@ -202,16 +183,11 @@ Namespace DevExpress.XtraEditors
         End Sub
 
         Public ReadOnly Property Appearance As New AppearanceObject
-        Public ReadOnly Property AppearanceHovered As New AppearanceObject
-        Public ReadOnly Property AppearancePressed As New AppearanceObject
-        Public ReadOnly Property AppearanceDisabled As New AppearanceObject
         Public ReadOnly Property ImageOptions As New ImageOptions
         Public ReadOnly Property LookAndFeel As New DevExpress.LookAndFeel.UserLookAndFeel
         Public Property LineVisible As Boolean
         Public Property LineLocation As LineLocation = LineLocation.Default
         Public Property LineOrientation As LabelLineOrientation = LabelLineOrientation.Default
-        Public Property LineStyle As Drawing2D.DashStyle = Drawing2D.DashStyle.Solid
-        Public Property ShowLineShadow As Boolean = True
         Public Property AllowHtmlString As Boolean
         Public Property ImageAlignToText As ImageAlignToText = ImageAlignToText.None
         Public Property StyleController As Object
@@ -253,9 +229,7 @@ Namespace DevExpress.XtraEditors
         Public ReadOnly Property AppearanceCaption As New AppearanceObject
         Public ReadOnly Property CaptionImageOptions As New ImageOptions
         Public ReadOnly Property LookAndFeel As New DevExpress.LookAndFeel.UserLookAndFeel
-        Public Property CaptionLocation As Integer
         Public Property CaptionImageLocation As GroupElementLocation = GroupElementLocation.Default
-        Public Property GroupStyle As Integer
         Public Property BorderStyle As BorderStyles = BorderStyles.Default
 
         Public Property ShowCaption As Boolean
@@ -304,8 +278,6 @@ Namespace DevExpress.XtraEditors
 
         Public ReadOnly Property Appearance As New AppearanceObject
         Public ReadOnly Property LookAndFeel As New DevExpress.LookAndFeel.UserLookAndFeel
-        Public Property ContentImage As Image
-        Public Property ContentImageAlignment As ContentAlignment = ContentAlignment.MiddleCenter
 
         Public Shadows Property BorderStyle As BorderStyles
             Get
@@ -391,7 +363,6 @@ Namespace DevExpress.XtraEditors
             End Set
         End Property
 
-        Public Property OldEditValue As Object
 
         Public Overrides Property Text As String
             Get
@@ -411,7 +382,6 @@ Namespace DevExpress.XtraEditors
         Protected Overrides Sub OnTextChanged(e As EventArgs)
             MyBase.OnTextChanged(e)
             If m_Updating Then Exit Sub
-            OldEditValue = m_EditValue
             m_EditValue = MyBase.Text
             OnEditValueChanged()
         End Sub
@@ -435,7 +405,6 @@ Namespace DevExpress.XtraEditors
             MyBase.ReadOnly = m_Properties.ReadOnly OrElse (p IsNot Nothing AndAlso p.TextEditStyle <> TextEditStyles.Standard)
             If p IsNot Nothing Then
                 MyBase.PasswordChar = p.PasswordChar
-                MyBase.UseSystemPasswordChar = p.UseSystemPasswordChar
                 If p.MaxLength > 0 Then MyBase.MaxLength = p.MaxLength
                 MyBase.CharacterCasing = p.CharacterCasing
             End If
@@ -447,10 +416,6 @@ Namespace DevExpress.XtraEditors
                 Case HorzAlignment.Near : TextAlign = HorizontalAlignment.Left
             End Select
         End Sub
-
-        Public Function DoValidate() As Boolean
-            Return True
-        End Function
     End Class
 
     Partial Public Class MemoEdit
@@ -816,7 +781,6 @@ Namespace DevExpress.XtraEditors
 
         Private Sub OnPropertiesChanged(sender As Object, e As EventArgs)
             If MyBase.Text <> m_Properties.Caption Then MyBase.Text = m_Properties.Caption
-            MyBase.ThreeState = m_Properties.AllowGrayed
             MyBase.AutoCheck = Not m_Properties.ReadOnly
             AppearanceHelper.Apply(Me, m_Properties.Appearance)
         End Sub
@@ -842,8 +806,6 @@ Namespace DevExpress.XtraEditors
             Set(value As Object)
                 If Object.Equals(value, m_Properties.ValueChecked) OrElse (TypeOf value Is Boolean AndAlso CBool(value) AndAlso TypeOf m_Properties.ValueChecked Is Boolean) Then
                     CheckState = CheckState.Checked
-                ElseIf value Is Nothing OrElse TypeOf value Is DBNull OrElse (m_Properties.ValueGrayed IsNot Nothing AndAlso Object.Equals(value, m_Properties.ValueGrayed)) Then
-                    CheckState = If(m_Properties.AllowGrayed, CheckState.Indeterminate, CheckState.Unchecked)
                 Else
                     CheckState = CheckState.Unchecked
                 End If
@@ -864,7 +826,6 @@ Namespace DevExpress.XtraEditors
 
         Private ReadOnly m_Properties As New RepositoryItemProgressBar
         Public Event EditValueChanged As EventHandler
-        Public Event PositionChanged As EventHandler
 
         Public Sub New()
             m_Properties.OwnerEdit = Me
@@ -896,7 +857,6 @@ Namespace DevExpress.XtraEditors
                 value = Math.Max(MyBase.Minimum, Math.Min(MyBase.Maximum, value))
                 If value = MyBase.Value Then Exit Property
                 MyBase.Value = value
-                RaiseEvent PositionChanged(Me, EventArgs.Empty)
                 RaiseEvent EditValueChanged(Me, EventArgs.Empty)
             End Set
         End Property
@@ -909,14 +869,6 @@ Namespace DevExpress.XtraEditors
                 Position = If(value Is Nothing OrElse TypeOf value Is DBNull, 0, CInt(value))
             End Set
         End Property
-
-        Public Shadows Sub PerformStep()
-            Position += MyBase.Step
-        End Sub
-
-        Public Shadows Sub Increment(value As Integer)
-            Position += value
-        End Sub
 
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
         End Sub
@@ -932,7 +884,6 @@ Namespace DevExpress.XtraEditors
 
         Private ReadOnly m_Properties As New RepositoryItemPictureEdit
         Public Event EditValueChanged As EventHandler
-        Public Event ImageChanged As EventHandler
 
         Public Sub New()
             m_Properties.OwnerEdit = Me
@@ -963,7 +914,6 @@ Namespace DevExpress.XtraEditors
             End Get
             Set(value As Image)
                 MyBase.Image = value
-                RaiseEvent ImageChanged(Me, EventArgs.Empty)
                 RaiseEvent EditValueChanged(Me, EventArgs.Empty)
             End Set
         End Property
@@ -991,8 +941,8 @@ Namespace DevExpress.XtraEditors
     End Class
 
     ''' <summary>A CheckedListBox holding CheckedListBoxItem objects. ItemCheck is raised after a tick made by the
-    ''' user (or SetItemChecked/SetItemCheckState), with the item's CheckState already changed; setting an item's
-    ''' CheckState from code only changes the tick shown.</summary>
+    ''' user, with the item's CheckState already changed; a change of an item's CheckState made from code raises it
+    ''' once the code's current message is handled, so that code setting several items in turn sees all of them set.</summary>
     Partial Public Class CheckedListBoxControl
         Inherits CheckedListBox
         Implements ISupportInitialize
@@ -1062,6 +1012,8 @@ Namespace DevExpress.XtraEditors
                 Finally
                     m_Silent = False
                 End Try
+                Dim e As New DevExpress.XtraEditors.Controls.ItemCheckEventArgs(i, item.CheckState)
+                If IsHandleCreated Then BeginInvoke(Sub() RaiseEvent ItemCheck(Me, e)) Else RaiseEvent ItemCheck(Me, e)
             End If
         End Sub
 
@@ -1083,50 +1035,6 @@ Namespace DevExpress.XtraEditors
             item.SetStateSilently(ice.NewValue)
             RaiseEvent ItemCheck(Me, New DevExpress.XtraEditors.Controls.ItemCheckEventArgs(ice.Index, ice.NewValue))
         End Sub
-
-        Public Shadows Function GetItemChecked(index As Integer) As Boolean
-            Return m_Items(index).CheckState = CheckState.Checked
-        End Function
-
-        Public Shadows Function GetItemCheckState(index As Integer) As CheckState
-            Return m_Items(index).CheckState
-        End Function
-
-        Public Shadows Sub SetItemChecked(index As Integer, value As Boolean)
-            SetItemCheckState(index, If(value, CheckState.Checked, CheckState.Unchecked))
-        End Sub
-
-        Public Shadows Sub SetItemCheckState(index As Integer, value As CheckState)
-            If m_Items(index).CheckState = value Then Exit Sub
-            MyBase.SetItemCheckState(index, value)
-        End Sub
-
-        Public Function GetItemValue(index As Integer) As Object
-            Return m_Items(index).Value
-        End Function
-
-        Public Function GetItemText(index As Integer) As String
-            Return m_Items(index).ToString
-        End Function
-
-        Public Sub CheckAll()
-            For i = 0 To m_Items.Count - 1
-                SetItemChecked(i, True)
-            Next
-        End Sub
-
-        Public Sub UnCheckAll()
-            For i = 0 To m_Items.Count - 1
-                SetItemChecked(i, False)
-            Next
-        End Sub
-
-        ''' <summary>The values of the checked items.</summary>
-        Public ReadOnly Property CheckedItemValues As List(Of Object)
-            Get
-                Return (From it In m_Items Where it.CheckState = CheckState.Checked Select it.Value).ToList
-            End Get
-        End Property
 
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
         End Sub

@@ -7,9 +7,7 @@ Namespace DevExpress.XtraEditors.Controls
         NoBorder = 1
         Simple = 2
         Flat = 3
-        HotFlat = 4
         UltraFlat = 5
-        Style3D = 6
         Office2003 = 7
     End Enum
 
@@ -28,7 +26,6 @@ Namespace DevExpress.XtraEditors.Controls
         Delete = 11
         Search = 12
         Clear = 13
-        Separator = 14
         DropDown = 15
         Combo = 16
         Ellipsis = 17
@@ -46,31 +43,16 @@ Namespace DevExpress.XtraEditors.Controls
 
     Public Enum CheckStyles
         Standard = 0
-        Radio = 1
         UserDefined = 2
         Style1 = 3
         Style2 = 4
         Style3 = 5
-        Style4 = 6
-        Style5 = 7
-        Style6 = 8
-        Style7 = 9
-        Style8 = 10
-        Style9 = 11
-        Style10 = 12
-        Style11 = 13
-        Style12 = 14
-        Style13 = 15
-        Style14 = 16
-        Style15 = 17
         Style16 = 18
     End Enum
 
     Public Enum StyleIndeterminate
-        Inactive = 0
         Checked = 1
         Unchecked = 2
-        InactiveChecked = 3
         Grayed = 4
     End Enum
 
@@ -204,10 +186,6 @@ Namespace DevExpress.XtraEditors.Controls
                 Case Else : Return m_Caption
             End Select
         End Function
-
-        Friend Sub RaiseChanged()
-            RaiseEvent Changed(Me, EventArgs.Empty)
-        End Sub
     End Class
 
     ''' <summary>The buttons of an editor; Changed tells the editor to lay them out again.</summary>
@@ -317,12 +295,13 @@ Namespace DevExpress.XtraEditors.Controls
             End Set
         End Property
 
-        ''' <summary>Setting it from code changes the tick shown without raising the control's ItemCheck.</summary>
+        ''' <summary>A change made from code shows the tick and raises the control's ItemCheck.</summary>
         Public Property CheckState As CheckState
             Get
                 Return m_CheckState
             End Get
             Set(value As CheckState)
+                If m_CheckState = value Then Exit Property
                 m_CheckState = value
                 If Owner IsNot Nothing Then Owner.ShowItemState(Me)
             End Set
@@ -428,7 +407,6 @@ Namespace DevExpress.XtraEditors.Mask
     Public Enum MaskType
         None = 0
         DateTime = 1
-        DateTimeAdvancingCaret = 2
         Numeric = 3
         RegEx = 4
         Regular = 5
@@ -441,9 +419,5 @@ Namespace DevExpress.XtraEditors.Mask
         Public Property MaskType As MaskType = MaskType.None
         Public Property EditMask As String = ""
         Public Property UseMaskAsDisplayFormat As Boolean
-        Public Property IgnoreMaskBlank As Boolean = True
-        Public Property SaveLiteral As Boolean = True
-        Public Property ShowPlaceHolders As Boolean = True
-        Public Property PlaceHolder As Char = "_"c
     End Class
 End Namespace

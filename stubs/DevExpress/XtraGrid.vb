@@ -1,6 +1,6 @@
 ' Stand-in for DevExpress.XtraGrid (DevExpress WinForms, not served): GridControl shows its MainView (a GridView)
-' in a DataGridView in virtual mode. The view reads its rows from the DataSource (DataTable, DataView, DataSet with
-' DataMember, BindingSource, List(Of T)...), filters and sorts DataView rows, gives the values of unbound columns through
+' in a DataGridView in virtual mode. The view reads its rows from the DataSource (DataTable, DataView, BindingSource,
+' List(Of T)...), filters and sorts DataView rows, gives the values of unbound columns through
 ' CustomUnboundColumnData, edits cells through the column's RepositoryItem and applies format conditions and style events.
 Imports DevExpress.Utils
 Imports DevExpress.XtraEditors.Repository
@@ -16,32 +16,24 @@ Namespace DevExpress.XtraGrid
         Implements ISupportInitialize
 
         Public Const InvalidRowHandle As Integer = Integer.MinValue
-        Public Const NewItemRowHandle As Integer = Integer.MinValue + 1
-        Public Const AutoFilterRowHandle As Integer = Integer.MinValue + 2
 
         Friend ReadOnly Display As New GridDisplay
         Private m_DataSource As Object
-        Private m_DataMember As String = ""
         Private m_MainView As BaseView
 
         Public Sub New()
             Display.Owner = Me
             Display.Dock = DockStyle.Fill
             Controls.Add(Display)
+            ' A click on the rows is the grid control's own click too (the parts handle the control's MouseClick).
+            AddHandler Display.MouseClick, Sub(s, e) OnMouseClick(e)
+            AddHandler Display.MouseDown, Sub(s, e) OnMouseDown(e)
+            AddHandler Display.MouseMove, Sub(s, e) OnMouseMove(e)
         End Sub
 
         Public ReadOnly Property ViewCollection As New ViewCollection
         Public ReadOnly Property RepositoryItems As New RepositoryItemCollection
         Public ReadOnly Property LookAndFeel As New DevExpress.LookAndFeel.UserLookAndFeel
-        Public Property UseEmbeddedNavigator As Boolean
-        Public Property ShowOnlyPredefinedDetails As Boolean
-
-        ''' <summary>The DataGridView that shows the rows.</summary>
-        Public ReadOnly Property DataGridView As DataGridView
-            Get
-                Return Display
-            End Get
-        End Property
 
         Public Property MainView As BaseView
             Get
@@ -58,18 +50,6 @@ Namespace DevExpress.XtraGrid
             End Set
         End Property
 
-        Public ReadOnly Property DefaultView As BaseView
-            Get
-                Return m_MainView
-            End Get
-        End Property
-
-        Public ReadOnly Property FocusedView As BaseView
-            Get
-                Return m_MainView
-            End Get
-        End Property
-
         Public Property DataSource As Object
             Get
                 Return m_DataSource
@@ -80,22 +60,8 @@ Namespace DevExpress.XtraGrid
             End Set
         End Property
 
-        Public Property DataMember As String
-            Get
-                Return m_DataMember
-            End Get
-            Set(value As String)
-                m_DataMember = If(value, "")
-                If m_MainView IsNot Nothing Then m_MainView.OnDataSourceChanged()
-            End Set
-        End Property
-
         ''' <summary>Reads the data source again (after the code changed a list that does not notify).</summary>
         Public Sub RefreshDataSource()
-            If m_MainView IsNot Nothing Then m_MainView.RefreshData()
-        End Sub
-
-        Public Sub ForceInitialize()
             If m_MainView IsNot Nothing Then m_MainView.RefreshData()
         End Sub
 
@@ -170,6 +136,14 @@ Namespace DevExpress.XtraGrid
             End Get
         End Property
 
+        ''' <summary>A press on a row selected among others keeps them all selected (a drag of them may start).</summary>
+        Protected Overrides Sub OnMouseDown(e As MouseEventArgs)
+            Dim ht = HitTest(e.X, e.Y)
+            Dim kept = If(ModifierKeys = Keys.None AndAlso ht.RowIndex >= 0 AndAlso Rows(ht.RowIndex).Selected, SelectedRows.Cast(Of DataGridViewRow).ToList, Nothing)
+            MyBase.OnMouseDown(e)
+            If kept IsNot Nothing Then kept.ForEach(Sub(r) r.Selected = True)
+        End Sub
+
         Protected Overrides Sub OnCellValueNeeded(e As DataGridViewCellValueEventArgs)
             MyBase.OnCellValueNeeded(e)
             If View IsNot Nothing Then View.DisplayValueNeeded(e)
@@ -200,6 +174,12 @@ Namespace DevExpress.XtraGrid
             If IsCurrentCellDirty AndAlso TypeOf CurrentCell Is DataGridViewCheckBoxCell Then CommitEdit(DataGridViewDataErrorContexts.Commit)
         End Sub
 
+        ''' <summary>A click on a check box commits its tick at once and ends the edit (Mono marks no cell dirty on a click).</summary>
+        Protected Overrides Sub OnCellContentClick(e As DataGridViewCellEventArgs)
+            MyBase.OnCellContentClick(e)
+            If TypeOf CurrentCell Is DataGridViewCheckBoxCell Then EndEdit()
+        End Sub
+
         Protected Overrides Sub OnDataError(displayErrorDialogIfNoHandler As Boolean, e As DataGridViewDataErrorEventArgs)
             ' A value that does not fit the field: the cell keeps its old value.
             e.Cancel = True
@@ -218,24 +198,9 @@ Namespace DevExpress.XtraGrid
             If View IsNot Nothing AndAlso e.Button = MouseButtons.Left Then View.DisplayHeaderClick(e.ColumnIndex)
         End Sub
 
-        Protected Overrides Sub OnClick(e As EventArgs)
-            MyBase.OnClick(e)
-            If View IsNot Nothing Then View.RaiseClick(e)
-        End Sub
-
         Protected Overrides Sub OnDoubleClick(e As EventArgs)
             MyBase.OnDoubleClick(e)
             If View IsNot Nothing Then View.RaiseDoubleClick(e)
-        End Sub
-
-        Protected Overrides Sub OnMouseDown(e As MouseEventArgs)
-            MyBase.OnMouseDown(e)
-            If View IsNot Nothing Then View.RaiseMouseDown(e)
-        End Sub
-
-        Protected Overrides Sub OnMouseUp(e As MouseEventArgs)
-            MyBase.OnMouseUp(e)
-            If View IsNot Nothing Then View.RaiseMouseUp(e)
         End Sub
 
         Protected Overrides Sub OnKeyDown(e As KeyEventArgs)
@@ -250,7 +215,7 @@ Namespace DevExpress.XtraGrid
 
         Protected Overrides Sub OnCellBeginEdit(e As DataGridViewCellCancelEventArgs)
             MyBase.OnCellBeginEdit(e)
-            If View IsNot Nothing AndAlso Not e.Cancel Then e.Cancel = Not View.CellEditable(e.RowIndex, e.ColumnIndex) OrElse Not View.RaiseShowingEditor()
+            If View IsNot Nothing AndAlso Not e.Cancel Then e.Cancel = Not View.CellEditable(e.RowIndex, e.ColumnIndex)
         End Sub
     End Class
 End Namespace
@@ -265,16 +230,11 @@ Namespace DevExpress.XtraGrid.Views.Base
         Private m_GridControl As GridControl
         Friend m_InInit As Integer
         Private m_UpdateCount As Integer
-        Public Event Click As EventHandler
         Public Event DoubleClick As EventHandler
-        Public Event MouseDown As MouseEventHandler
-        Public Event MouseUp As MouseEventHandler
         Public Event KeyDown As KeyEventHandler
-        Public Event DataSourceChanged As EventHandler
 
         Public Property Name As String = ""
         Public Property Tag As Object
-        Public Property ViewCaption As String = ""
 
         Public Property GridControl As GridControl
             Get
@@ -298,7 +258,6 @@ Namespace DevExpress.XtraGrid.Views.Base
         End Property
 
         Friend Overridable Sub OnDataSourceChanged()
-            RaiseEvent DataSourceChanged(Me, EventArgs.Empty)
         End Sub
 
         Public Overridable Sub RefreshData()
@@ -320,14 +279,6 @@ Namespace DevExpress.XtraGrid.Views.Base
             If m_UpdateCount = 0 Then RefreshData()
         End Sub
 
-        Public Sub BeginDataUpdate()
-            BeginUpdate()
-        End Sub
-
-        Public Sub EndDataUpdate()
-            EndUpdate()
-        End Sub
-
         Public Overridable Sub BeginInit() Implements ISupportInitialize.BeginInit
             m_InInit += 1
         End Sub
@@ -337,20 +288,8 @@ Namespace DevExpress.XtraGrid.Views.Base
             If m_InInit = 0 Then OnDataSourceChanged()
         End Sub
 
-        Friend Sub RaiseClick(e As EventArgs)
-            RaiseEvent Click(Me, e)
-        End Sub
-
         Friend Sub RaiseDoubleClick(e As EventArgs)
             RaiseEvent DoubleClick(Me, e)
-        End Sub
-
-        Friend Sub RaiseMouseDown(e As MouseEventArgs)
-            RaiseEvent MouseDown(Me, e)
-        End Sub
-
-        Friend Sub RaiseMouseUp(e As MouseEventArgs)
-            RaiseEvent MouseUp(Me, e)
         End Sub
 
         Friend Sub RaiseKeyDown(e As KeyEventArgs)
@@ -360,27 +299,13 @@ Namespace DevExpress.XtraGrid.Views.Base
 
     Partial Public Class FocusedRowChangedEventArgs
         Inherits EventArgs
-        Public Sub New(prevFocusedRowHandle As Integer, focusedRowHandle As Integer)
-            Me.PrevFocusedRowHandle = prevFocusedRowHandle
+        Public Sub New(focusedRowHandle As Integer)
             Me.FocusedRowHandle = focusedRowHandle
         End Sub
-        Public ReadOnly Property PrevFocusedRowHandle As Integer
         Public ReadOnly Property FocusedRowHandle As Integer
     End Class
 
     Public Delegate Sub FocusedRowChangedEventHandler(sender As Object, e As FocusedRowChangedEventArgs)
-
-    Partial Public Class FocusedColumnChangedEventArgs
-        Inherits EventArgs
-        Public Sub New(prevFocusedColumn As GridColumn, focusedColumn As GridColumn)
-            Me.PrevFocusedColumn = prevFocusedColumn
-            Me.FocusedColumn = focusedColumn
-        End Sub
-        Public ReadOnly Property PrevFocusedColumn As GridColumn
-        Public ReadOnly Property FocusedColumn As GridColumn
-    End Class
-
-    Public Delegate Sub FocusedColumnChangedEventHandler(sender As Object, e As FocusedColumnChangedEventArgs)
 
     ''' <summary>Asks for (IsGetData) or hands on (IsSetData) the value of an unbound column in a row.</summary>
     Partial Public Class CustomColumnDataEventArgs
@@ -479,7 +404,6 @@ Namespace DevExpress.XtraGrid.Views.Base
         Friend m_Rows As IList
         Private m_Props As PropertyDescriptorCollection
         Private m_Focused As Integer = GridControl.InvalidRowHandle
-        Private m_FocusedColumn As GridColumn
         Private m_FilterString As String = ""
         Private m_FilterEnabled As Boolean = True
         Private m_Notifying As IBindingList
@@ -488,14 +412,10 @@ Namespace DevExpress.XtraGrid.Views.Base
         Friend ReadOnly m_ConditionCache As New Dictionary(Of StyleFormatCondition, HashSet(Of DataRow))
 
         Public Event FocusedRowChanged As FocusedRowChangedEventHandler
-        Public Event FocusedColumnChanged As FocusedColumnChangedEventHandler
         Public Event CustomUnboundColumnData As CustomColumnDataEventHandler
-        Public Event CellValueChanged As CellValueChangedEventHandler
         Public Event CellValueChanging As CellValueChangedEventHandler
         Public Event CustomColumnDisplayText As CustomColumnDisplayTextEventHandler
-        Public Event ShowingEditor As CancelEventHandler
         Public Event SelectionChanged As EventHandler
-        Public Event ColumnFilterChanged As EventHandler
 
         Public Sub New()
             m_Columns = New GridColumnCollection(Me)
@@ -532,7 +452,7 @@ Namespace DevExpress.XtraGrid.Views.Base
             m_ConditionCache.Clear()
             Dim ds = If(GridControl Is Nothing, Nothing, GridControl.DataSource)
             If ds IsNot Nothing Then
-                m_Source = TryCast(ListBindingHelper.GetList(ds, GridControl.DataMember), IList)
+                m_Source = TryCast(ListBindingHelper.GetList(ds), IList)
                 If m_Source Is Nothing AndAlso TypeOf ds Is IEnumerable Then
                     m_Source = New ArrayList
                     For Each o In DirectCast(ds, IEnumerable)
@@ -547,7 +467,6 @@ Namespace DevExpress.XtraGrid.Views.Base
                 If dv IsNot Nothing Then
                     Dim filter = CriteriaToExpression(If(m_FilterEnabled, m_FilterString, ""))
                     Dim sort = String.Join(", ", m_Columns.Where(Function(c) c.SortOrder <> DevExpress.Data.ColumnSortOrder.None AndAlso Not c.IsUnbound AndAlso dv.Table.Columns.Contains(c.FieldName)) _
-                                                           .OrderBy(Function(c) c.SortIndex) _
                                                            .Select(Function(c) "[" & c.FieldName & "]" & If(c.SortOrder = DevExpress.Data.ColumnSortOrder.Descending, " DESC", "")))
                     If filter <> "" OrElse sort <> "" Then
                         Dim combined = If(dv.RowFilter <> "" AndAlso filter <> "", "(" & dv.RowFilter & ") AND (" & filter & ")", If(filter <> "", filter, dv.RowFilter))
@@ -556,7 +475,7 @@ Namespace DevExpress.XtraGrid.Views.Base
                 End If
                 m_Notifying = TryCast(m_Rows, IBindingList)
                 If m_Notifying IsNot Nothing Then AddHandler m_Notifying.ListChanged, AddressOf OnSourceListChanged
-                If m_Columns.Count = 0 AndAlso OptionsBehavior.AutoPopulateColumns Then PopulateColumns()
+                If m_Columns.Count = 0 Then PopulateColumns()
             End If
         End Sub
 
@@ -623,26 +542,12 @@ Namespace DevExpress.XtraGrid.Views.Base
             End Get
         End Property
 
-        Public ReadOnly Property DataRowCount As Integer
-            Get
-                Return RowCount
-            End Get
-        End Property
-
         Public Function IsValidRowHandle(rowHandle As Integer) As Boolean
             Return rowHandle >= 0 AndAlso rowHandle < RowCount
         End Function
 
-        Public Function IsDataRow(rowHandle As Integer) As Boolean
-            Return IsValidRowHandle(rowHandle)
-        End Function
-
         Public Function IsGroupRow(rowHandle As Integer) As Boolean
             Return False
-        End Function
-
-        Public Function IsNewItemRow(rowHandle As Integer) As Boolean
-            Return rowHandle = GridControl.NewItemRowHandle
         End Function
 
         ''' <summary>The row object (a DataRowView for a DataTable or DataView, the item for a list).</summary>
@@ -654,10 +559,6 @@ Namespace DevExpress.XtraGrid.Views.Base
         Public Function GetDataRow(rowHandle As Integer) As DataRow
             Dim drv = TryCast(GetRow(rowHandle), DataRowView)
             Return If(drv Is Nothing, TryCast(GetRow(rowHandle), DataRow), drv.Row)
-        End Function
-
-        Public Function GetFocusedRow() As Object
-            Return GetRow(m_Focused)
         End Function
 
         Public Function GetFocusedDataRow() As DataRow
@@ -708,19 +609,15 @@ Namespace DevExpress.XtraGrid.Views.Base
             If row Is Nothing OrElse column Is Nothing Then Return Nothing
             Dim p = If(column.IsUnbound, Nothing, FindProperty(column.FieldName))
             If p IsNot Nothing Then Return p.GetValue(row)
+            ' A persistent class may map public fields (XPO): the field's value.
+            Dim champ = If(column.IsUnbound OrElse String.IsNullOrEmpty(column.FieldName), Nothing, row.GetType.GetField(column.FieldName))
+            If champ IsNot Nothing Then Return champ.GetValue(row)
             Dim stored As Object = Nothing
             Dim values As Dictionary(Of GridColumn, Object) = Nothing
             If m_Unbound.TryGetValue(UnboundKey(row), values) Then values.TryGetValue(column, stored)
             Dim e As New CustomColumnDataEventArgs(column, SourceIndexOf(row), row, stored, True)
             RaiseEvent CustomUnboundColumnData(Me, e)
             Return e.Value
-        End Function
-
-        Public Function GetRowCellDisplayText(rowHandle As Integer, fieldName As String) As String
-            Dim col = m_Columns.ColumnByFieldName(fieldName)
-            If col IsNot Nothing Then Return GetRowCellDisplayText(rowHandle, col)
-            Dim v = GetRowCellValue(rowHandle, fieldName)
-            Return If(v Is Nothing OrElse TypeOf v Is DBNull, "", v.ToString)
         End Function
 
         Public Function GetRowCellDisplayText(rowHandle As Integer, column As GridColumn) As String
@@ -746,27 +643,6 @@ Namespace DevExpress.XtraGrid.Views.Base
             Return GetRowCellValue(m_Focused, column)
         End Function
 
-        Public Function GetFocusedRowCellDisplayText(fieldName As String) As String
-            Return GetRowCellDisplayText(m_Focused, fieldName)
-        End Function
-
-        Public Function GetFocusedRowCellDisplayText(column As GridColumn) As String
-            Return GetRowCellDisplayText(m_Focused, column)
-        End Function
-
-        Public Sub SetRowCellValue(rowHandle As Integer, fieldName As String, value As Object)
-            Dim col = m_Columns.ColumnByFieldName(fieldName)
-            If col IsNot Nothing Then
-                SetRowCellValue(rowHandle, col, value)
-                Exit Sub
-            End If
-            Dim row = GetRow(rowHandle)
-            Dim p = FindProperty(fieldName)
-            If row Is Nothing OrElse p Is Nothing Then Exit Sub
-            SetFieldValue(row, p, value)
-            AfterCellChanged(rowHandle, Nothing, value)
-        End Sub
-
         ''' <summary>Sets a cell: the field of the row, or for an unbound column the value kept and handed on to CustomUnboundColumnData.</summary>
         Public Sub SetRowCellValue(rowHandle As Integer, column As GridColumn, value As Object)
             Dim row = GetRow(rowHandle)
@@ -781,15 +657,7 @@ Namespace DevExpress.XtraGrid.Views.Base
                 m_Unbound(key)(column) = value
                 RaiseEvent CustomUnboundColumnData(Me, New CustomColumnDataEventArgs(column, SourceIndexOf(row), row, value, False))
             End If
-            AfterCellChanged(rowHandle, column, value)
-        End Sub
-
-        Public Sub SetFocusedRowCellValue(fieldName As String, value As Object)
-            SetRowCellValue(m_Focused, fieldName, value)
-        End Sub
-
-        Public Sub SetFocusedRowCellValue(column As GridColumn, value As Object)
-            SetRowCellValue(m_Focused, column, value)
+            AfterCellChanged(rowHandle)
         End Sub
 
         Private Shared Sub SetFieldValue(row As Object, p As PropertyDescriptor, value As Object)
@@ -801,10 +669,9 @@ Namespace DevExpress.XtraGrid.Views.Base
             End If
         End Sub
 
-        Private Sub AfterCellChanged(rowHandle As Integer, column As GridColumn, value As Object)
+        Private Sub AfterCellChanged(rowHandle As Integer)
             m_ConditionCache.Clear()
             If rowHandle < RowCount Then RefreshRow(rowHandle)
-            If column IsNot Nothing Then RaiseEvent CellValueChanged(Me, New CellValueChangedEventArgs(rowHandle, column, value))
         End Sub
 
         Public Sub DeleteRow(rowHandle As Integer)
@@ -835,7 +702,6 @@ Namespace DevExpress.XtraGrid.Views.Base
             Set(value As String)
                 m_FilterString = If(value, "")
                 RefreshData()
-                RaiseEvent ColumnFilterChanged(Me, EventArgs.Empty)
             End Set
         End Property
 
@@ -846,13 +712,8 @@ Namespace DevExpress.XtraGrid.Views.Base
             Set(value As Boolean)
                 m_FilterEnabled = value
                 RefreshData()
-                RaiseEvent ColumnFilterChanged(Me, EventArgs.Empty)
             End Set
         End Property
-
-        Public Sub ClearColumnsFilter()
-            ActiveFilterString = ""
-        End Sub
 
         ' ---- focus and selection ----
 
@@ -866,23 +727,12 @@ Namespace DevExpress.XtraGrid.Views.Base
             End Set
         End Property
 
-        Public Property FocusedColumn As GridColumn
-            Get
-                Return m_FocusedColumn
-            End Get
-            Set(value As GridColumn)
-                If value Is m_FocusedColumn Then Exit Property
-                Dim prev = m_FocusedColumn
-                m_FocusedColumn = value
-                RaiseEvent FocusedColumnChanged(Me, New FocusedColumnChangedEventArgs(prev, value))
-            End Set
-        End Property
 
         Private Sub SetFocused(value As Integer, moveDisplay As Boolean)
             Dim prev = m_Focused
             m_Focused = value
             If moveDisplay Then MoveDisplayTo(value)
-            If prev <> value Then RaiseEvent FocusedRowChanged(Me, New FocusedRowChangedEventArgs(prev, value))
+            If prev <> value Then RaiseEvent FocusedRowChanged(Me, New FocusedRowChangedEventArgs(value))
         End Sub
 
         Private Sub MoveDisplayTo(rowHandle As Integer)
@@ -917,28 +767,11 @@ Namespace DevExpress.XtraGrid.Views.Base
             Dim d = Display
             If d.CurrentCell Is Nothing Then Exit Sub
             Dim col = TryCast(d.Columns(d.CurrentCell.ColumnIndex).Tag, GridColumn)
-            If col IsNot Nothing Then FocusedColumn = col
             If d.CurrentCell.RowIndex <> m_Focused Then SetFocused(d.CurrentCell.RowIndex, False)
         End Sub
 
         Public Sub MoveFirst()
             FocusedRowHandle = 0
-        End Sub
-
-        Public Sub MoveLast()
-            FocusedRowHandle = RowCount - 1
-        End Sub
-
-        Public Sub MoveNext()
-            If m_Focused < RowCount - 1 Then FocusedRowHandle = m_Focused + 1
-        End Sub
-
-        Public Sub MovePrev()
-            If m_Focused > 0 Then FocusedRowHandle = m_Focused - 1
-        End Sub
-
-        Public Sub MoveBy(delta As Integer)
-            FocusedRowHandle = m_Focused + delta
         End Sub
 
         Public Function GetSelectedRows() As Integer()
@@ -988,12 +821,6 @@ Namespace DevExpress.XtraGrid.Views.Base
             RaiseEvent SelectionChanged(Me, EventArgs.Empty)
         End Sub
 
-        Friend Function RaiseShowingEditor() As Boolean
-            Dim e As New CancelEventArgs
-            RaiseEvent ShowingEditor(Me, e)
-            Return Not e.Cancel
-        End Function
-
         ' ---- refresh ----
 
         Friend Overrides Sub OnDataSourceChanged()
@@ -1003,7 +830,6 @@ Namespace DevExpress.XtraGrid.Views.Base
             RebuildDisplay()
             m_Focused = GridControl.InvalidRowHandle
             FocusedRowHandle = 0
-            MyBase.OnDataSourceChanged()
         End Sub
 
         ''' <summary>Reads the rows again (filter and sort included) and shows them, keeping the focused row where it can.</summary>
@@ -1311,19 +1137,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
 
     Public Delegate Sub RowCellStyleEventHandler(sender As Object, e As RowCellStyleEventArgs)
 
-    Partial Public Class RowStyleEventArgs
-        Inherits EventArgs
-        Public Sub New(rowHandle As Integer, appearance As AppearanceObject)
-            Me.RowHandle = rowHandle
-            Me.Appearance = appearance
-        End Sub
-        Public ReadOnly Property RowHandle As Integer
-        Public ReadOnly Property Appearance As AppearanceObject
-        Public Property HighPriority As Boolean
-    End Class
-
-    Public Delegate Sub RowStyleEventHandler(sender As Object, e As RowStyleEventArgs)
-
     Public Enum GridHitTest
         None = 0
         RowCell = 1
@@ -1337,16 +1150,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Public Property HitTest As GridHitTest = GridHitTest.None
         Public Property RowHandle As Integer = GridControl.InvalidRowHandle
         Public Property Column As GridColumn
-        Public ReadOnly Property InRow As Boolean
-            Get
-                Return HitTest = GridHitTest.RowCell OrElse HitTest = GridHitTest.RowIndicator
-            End Get
-        End Property
-        Public ReadOnly Property InRowCell As Boolean
-            Get
-                Return HitTest = GridHitTest.RowCell
-            End Get
-        End Property
         Public ReadOnly Property InColumn As Boolean
             Get
                 Return HitTest = GridHitTest.Column
@@ -1367,7 +1170,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Public Event CustomDrawEmptyForeground As CustomDrawEventHandler
         Public Event CustomRowCellEdit As CustomRowCellEditEventHandler
         Public Event RowCellStyle As RowCellStyleEventHandler
-        Public Event RowStyle As RowStyleEventHandler
 
         Public Sub New()
         End Sub
@@ -1381,14 +1183,26 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Public ReadOnly Property OptionsMenu As New GridOptionsMenu
         Public ReadOnly Property Appearance As New GridViewAppearances
         Public Property FocusRectStyle As DrawFocusRectStyle = DrawFocusRectStyle.CellFocus
-        Public Property RowHeight As Integer = -1
-        Public Property IndicatorWidth As Integer = -1
+
+        ''' <summary>The height of a row shown.</summary>
+        Public ReadOnly Property RowHeight As Integer
+            Get
+                Return If(Display Is Nothing, 0, Display.RowTemplate.Height)
+            End Get
+        End Property
+
+        ''' <summary>The height of the column headers shown.</summary>
+        Public ReadOnly Property ColumnPanelRowHeight As Integer
+            Get
+                Return If(Display Is Nothing, 0, Display.ColumnHeadersHeight)
+            End Get
+        End Property
 
         Friend Overrides Sub RebuildDisplay()
             BaseRebuildDisplay(OptionsView.ShowColumnHeaders, OptionsView.ShowIndicator, OptionsView.ColumnAutoWidth)
             Dim d = Display
             If d Is Nothing Then Exit Sub
-            If RowHeight > 0 Then d.RowTemplate.Height = RowHeight
+            d.CellBorderStyle = If(OptionsView.ShowHorizontalLines = DefaultBoolean.False AndAlso OptionsView.ShowVerticalLines = DefaultBoolean.False, DataGridViewCellBorderStyle.None, DataGridViewCellBorderStyle.Single)
             If Appearance.HeaderPanel.FontSet IsNot Nothing Then d.ColumnHeadersDefaultCellStyle.Font = Appearance.HeaderPanel.FontSet
             If Appearance.FocusedRow.BackColor <> Color.Empty Then d.DefaultCellStyle.SelectionBackColor = Appearance.FocusedRow.BackColor
             If Appearance.FocusedRow.ForeColor <> Color.Empty Then d.DefaultCellStyle.SelectionForeColor = Appearance.FocusedRow.ForeColor
@@ -1420,33 +1234,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Return info
         End Function
 
-        Public Sub ShowEditor()
-            If Display IsNot Nothing Then Display.BeginEdit(True)
-        End Sub
-
-        Public Sub CloseEditor()
-            If Display IsNot Nothing Then Display.EndEdit()
-        End Sub
-
-        Public Function PostEditor() As Boolean
-            Return Display Is Nothing OrElse Display.EndEdit()
-        End Function
-
-        Public Sub UpdateCurrentRow()
-            PostEditor()
-        End Sub
-
-        Public Sub BestFitColumns()
-            If Display IsNot Nothing Then Display.AutoResizeColumns(DataGridViewAutoSizeColumnsMode.DisplayedCells)
-        End Sub
-
-        Public Sub ExpandAllGroups()
-        End Sub
-
-        Public Sub CollapseAllGroups()
-        End Sub
-
-        ''' <summary>Cell style: column appearance, format conditions, then RowStyle and RowCellStyle.</summary>
+        ''' <summary>Cell style: column appearance, format conditions, then RowCellStyle.</summary>
         Friend Sub DisplayCellFormatting(e As DataGridViewCellFormattingEventArgs)
             Dim col = TryCast(Display.Columns(e.ColumnIndex).Tag, GridColumn)
             If col Is Nothing OrElse Not IsValidRowHandle(e.RowIndex) Then Exit Sub
@@ -1458,8 +1246,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
             For Each cond In FormatConditions
                 If (cond.ApplyToRow OrElse cond.Column Is col) AndAlso ConditionMet(cond, e.RowIndex) Then OverlayInto(app, cond.Appearance)
             Next
-            Dim rs As New RowStyleEventArgs(e.RowIndex, app)
-            RaiseEvent RowStyle(Me, rs)
             RaiseEvent RowCellStyle(Me, New RowCellStyleEventArgs(e.RowIndex, col, app))
             If app.FontSet IsNot Nothing Then e.CellStyle.Font = app.FontSet
             If app.ForeColor <> Color.Empty Then e.CellStyle.ForeColor = app.ForeColor

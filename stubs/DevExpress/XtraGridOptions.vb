@@ -127,20 +127,12 @@ Namespace DevExpress.XtraGrid.Columns
         Public Property UnboundType As DevExpress.Data.UnboundColumnType = DevExpress.Data.UnboundColumnType.Bound
         Public Property UnboundExpression As String = ""
         Public Property MinWidth As Integer = 20
-        Public Property MaxWidth As Integer
         Public Property GroupIndex As Integer = -1
-        Public Property SortIndex As Integer = -1
         Public ReadOnly Property OptionsColumn As New OptionsColumn
         Public ReadOnly Property OptionsFilter As New OptionsColumnFilter
         Public ReadOnly Property AppearanceCell As New AppearanceObject
         Public ReadOnly Property AppearanceHeader As New AppearanceObject
         Public ReadOnly Property DisplayFormat As New FormatInfo
-
-        Public ReadOnly Property AbsoluteIndex As Integer
-            Get
-                Return If(View Is Nothing, -1, View.Columns.IndexOf(Me))
-            End Get
-        End Property
 
         Public ReadOnly Property ColumnType As Type
             Get
@@ -293,30 +285,8 @@ Namespace DevExpress.XtraGrid.Columns
             Return c
         End Function
 
-        Public Function AddField(fieldName As String) As GridColumn
-            Dim c As New GridColumn With {.FieldName = fieldName}
-            Add(c)
-            Return c
-        End Function
-
-        Public Function AddVisible(fieldName As String) As GridColumn
-            Dim c = AddField(fieldName)
-            c.Visible = True
-            Return c
-        End Function
-
-        Public Function AddVisible(fieldName As String, caption As String) As GridColumn
-            Dim c = AddVisible(fieldName)
-            c.Caption = caption
-            Return c
-        End Function
-
         Public Function ColumnByFieldName(fieldName As String) As GridColumn
             Return Me.FirstOrDefault(Function(c) String.Equals(c.FieldName, fieldName, StringComparison.OrdinalIgnoreCase))
-        End Function
-
-        Public Function ColumnByName(name As String) As GridColumn
-            Return Me.FirstOrDefault(Function(c) c.Name = name)
         End Function
 
         Protected Overrides Sub InsertItem(index As Integer, item As GridColumn)
@@ -352,9 +322,6 @@ Namespace DevExpress.XtraGrid.Views.Base
     Public Enum ShowButtonModeEnum
         [Default] = 0
         ShowAlways = 1
-        ShowForFocusedRow = 2
-        ShowForFocusedCell = 3
-        ShowOnlyInEditor = 4
     End Enum
 
     Public Enum ShowFilterPanelMode
@@ -366,8 +333,6 @@ Namespace DevExpress.XtraGrid.Views.Base
     Public Enum GridAnimationType
         [Default] = 0
         AnimateAllContent = 1
-        AnimateFocusedItem = 2
-        NeverAnimate = 3
     End Enum
 
     Partial Public Class ColumnViewOptionsBehavior
@@ -376,28 +341,19 @@ Namespace DevExpress.XtraGrid.Views.Base
         Public Property AllowAddRows As DefaultBoolean = DefaultBoolean.Default
         Public Property AllowDeleteRows As DefaultBoolean = DefaultBoolean.Default
         Public Property AutoSelectAllInEditor As Boolean = True
-        Public Property AutoPopulateColumns As Boolean = True
         Public Property AllowIncrementalSearch As Boolean
-        Public Property EditorShowMode As Integer
-        Public Property ImmediateUpdateRowPosition As Boolean = True
-        Public Property FocusLeaveOnTab As Boolean
     End Class
 
     Partial Public Class ColumnViewOptionsSelection
         Public Property EnableAppearanceFocusedCell As Boolean = True
         Public Property EnableAppearanceFocusedRow As Boolean = True
-        Public Property EnableAppearanceHideSelection As Boolean = True
         Public Property UseIndicatorForSelection As Boolean = True
         Public Property MultiSelect As Boolean
-        Public Property InvertSelection As Boolean
-        Public Property MultiSelectMode As Integer
     End Class
 
     Partial Public Class ColumnViewOptionsFilter
         Public Property AllowColumnMRUFilterList As Boolean = True
         Public Property AllowFilterEditor As Boolean = True
-        Public Property AllowMRUFilterList As Boolean = True
-        Public Property AllowFilterIncrementalSearch As Boolean = True
     End Class
 
     Partial Public Class ColumnViewOptionsFind
@@ -415,7 +371,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
         None = 0
         CellFocus = 1
         RowFocus = 2
-        RowFullFocus = 3
     End Enum
 
     Partial Public Class GridOptionsView
@@ -431,11 +386,9 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Public Property EnableAppearanceEvenRow As Boolean
         Public Property EnableAppearanceOddRow As Boolean
         Public Property ShowAutoFilterRow As Boolean
-        Public Property ShowFooter As Boolean
         Public Property RowAutoHeight As Boolean
         Public Property ShowHorizontalLines As DefaultBoolean = DefaultBoolean.Default
         Public Property ShowVerticalLines As DefaultBoolean = DefaultBoolean.Default
-        Public Property NewItemRowPosition As Integer
     End Class
 
     Partial Public Class GridOptionsCustomization
@@ -445,7 +398,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Public Property AllowGroup As Boolean = True
         Public Property AllowQuickHideColumns As Boolean = True
         Public Property AllowSort As Boolean = True
-        Public Property AllowRowSizing As Boolean
     End Class
 
     Partial Public Class GridOptionsMenu
@@ -461,16 +413,8 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Public ReadOnly Property EvenRow As New AppearanceObject
         Public ReadOnly Property OddRow As New AppearanceObject
         Public ReadOnly Property FocusedRow As New AppearanceObject
-        Public ReadOnly Property FocusedCell As New AppearanceObject
-        Public ReadOnly Property SelectedRow As New AppearanceObject
-        Public ReadOnly Property HideSelectionRow As New AppearanceObject
         Public ReadOnly Property HeaderPanel As New AppearanceObject
         Public ReadOnly Property Empty As New AppearanceObject
-        Public ReadOnly Property GroupPanel As New AppearanceObject
         Public ReadOnly Property GroupRow As New AppearanceObject
-        Public ReadOnly Property FooterPanel As New AppearanceObject
-        Public ReadOnly Property ViewCaption As New AppearanceObject
-        Public ReadOnly Property HorzLine As New AppearanceObject
-        Public ReadOnly Property VertLine As New AppearanceObject
     End Class
 End Namespace

@@ -8,7 +8,6 @@ Namespace DevExpress.XtraLayout.Utils
     Public Enum LayoutVisibility
         Always = 0
         Never = 1
-        OnlyInCustomization = 2
         OnlyInRuntime = 3
     End Enum
 
@@ -34,21 +33,11 @@ Namespace DevExpress.XtraLayout
 
     Public Enum SizeConstraintsType
         [Default] = 0
-        SupportHorzAlignment = 1
         Custom = 2
-    End Enum
-
-    Public Enum TextLocation
-        [Default] = 0
-        Top = 1
-        Left = 2
-        Bottom = 3
-        Right = 4
     End Enum
 
     Partial Public Class OptionsCustomizationForm
         Public Property DesignTimeCustomizationFormPositionAndSize As Rectangle
-        Public Property ShowPropertyGrid As Boolean
     End Class
 
     ''' <summary>An element of a layout: its designed place and size, its caption and whether it is shown.</summary>
@@ -64,7 +53,6 @@ Namespace DevExpress.XtraLayout
         Public Property CustomizationFormText As String = ""
         Public Property TextVisible As Boolean = True
         Public Property TextSize As Size
-        Public Property TextLocation As TextLocation = TextLocation.Default
         Public Property Location As Point
         Public Property Size As Size
         Public Property MinSize As Size
@@ -174,11 +162,6 @@ Namespace DevExpress.XtraLayout
         End Sub
     End Class
 
-    ''' <summary>An empty item that only takes space.</summary>
-    Partial Public Class EmptySpaceItem
-        Inherits BaseLayoutItem
-    End Class
-
     Partial Public Class LayoutItemCollection
         Inherits System.Collections.ObjectModel.Collection(Of BaseLayoutItem)
         Public Sub AddRange(items As BaseLayoutItem())
@@ -258,10 +241,6 @@ Namespace DevExpress.XtraLayout
                 it.Owner = Me
                 If TypeOf it Is LayoutControlGroup Then SetOwner(DirectCast(it, LayoutControlGroup))
             Next
-        End Sub
-
-        Public Sub BestFit()
-            PerformLayout()
         End Sub
 
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit

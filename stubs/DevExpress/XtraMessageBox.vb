@@ -4,8 +4,6 @@ Namespace DevExpress.XtraEditors
 
     Partial Public Class XtraMessageBox
 
-        Public Shared Property AllowCustomLookAndFeel As Boolean
-
         Public Shared Function Show(text As String) As DialogResult
             Return Show(Nothing, text, "", MessageBoxButtons.OK, MessageBoxIcon.None, MessageBoxDefaultButton.Button1)
         End Function
@@ -56,7 +54,6 @@ Namespace DevExpress.XtraEditors
         Public Sub New(text As String, caption As String, buttons As MessageBoxButtons, icon As MessageBoxIcon, defaultButton As MessageBoxDefaultButton)
             Me.Text = caption
             Me.Message = text
-            Me.Icon2 = icon
             FormBorderStyle = FormBorderStyle.FixedDialog
             StartPosition = FormStartPosition.CenterScreen
             MaximizeBox = False
@@ -106,7 +103,6 @@ Namespace DevExpress.XtraEditors
 
         ''' <summary>The message shown.</summary>
         Public ReadOnly Property Message As String
-        Public ReadOnly Property Icon2 As MessageBoxIcon
 
         Private Shared Function ButtonText(r As DialogResult) As String
             Select Case r

@@ -44,10 +44,6 @@ Namespace DevExpress.XtraRichEdit
             End Set
         End Property
 
-        Public Sub CreateNewDocument()
-            Clear()
-        End Sub
-
         ' Mono's RichTextBox sometimes fails to lay out a wrapped line of formatted text (ArgumentException
         ' "Item has already been added"); the text is laid out again on the next paint, so the error is let go.
         Protected Overrides Sub OnVisibleChanged(e As EventArgs)

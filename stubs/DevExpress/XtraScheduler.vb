@@ -6,16 +6,12 @@
 ' text is written here: the served Ical.Net can't be used on net48 (its netstandard2.0 build needs
 ' Portable.System.DateTimeOnly, which is not served).
 Imports System.IO
-Imports System.Xml.Linq
 
 Namespace DevExpress.XtraScheduler
 
     Public Enum AppointmentType
         Normal = 0
         Pattern = 1
-        Occurrence = 2
-        ChangedOccurrence = 3
-        DeletedOccurrence = 4
     End Enum
 
     Public Enum RecurrenceType
@@ -65,7 +61,7 @@ Namespace DevExpress.XtraScheduler
         Public Property Id As Object = Nothing
     End Class
 
-    ''' <summary>A series' rule; Parse/ToXml give the form kept in the storage's RecurrenceInfo column.</summary>
+    ''' <summary>A series' rule; Parse reads the form kept in the storage's RecurrenceInfo column.</summary>
     Partial Public Class RecurrenceInfo
         Public Property Type As RecurrenceType = RecurrenceType.Daily
         Public Property Periodicity As Integer = 1
@@ -77,12 +73,6 @@ Namespace DevExpress.XtraScheduler
         Public Property WeekOfMonth As WeekOfMonth = WeekOfMonth.None
         Public Property DayNumber As Integer = 1
         Public Property Month As Integer = 1
-
-        Public Function ToXml() As String
-            Return New XElement("RecurrenceInfo", New XAttribute("Type", Type), New XAttribute("Periodicity", Periodicity), New XAttribute("Range", Range),
-                New XAttribute("OccurrenceCount", OccurrenceCount), New XAttribute("Start", Start.ToString("s")), New XAttribute("End", [End].ToString("s")),
-                New XAttribute("WeekDays", CInt(WeekDays)), New XAttribute("WeekOfMonth", WeekOfMonth), New XAttribute("DayNumber", DayNumber), New XAttribute("Month", Month)).ToString()
-        End Function
 
         Public Shared Function Parse(ByVal xml As String) As RecurrenceInfo
             Dim x As XElement = XElement.Parse(xml)
@@ -120,7 +110,6 @@ Namespace DevExpress.XtraScheduler
 
     ''' <summary>Storage column names of the appointments' fields.</summary>
     Partial Public Class AppointmentMappingInfo
-        Public Property AppointmentId As String
         Public Property Start As String
         Public Property [End] As String
         Public Property Subject As String

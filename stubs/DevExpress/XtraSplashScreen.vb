@@ -57,14 +57,6 @@ Namespace DevExpress.XtraSplashScreen
         Public Property ClosingDelay As Integer
         Public Property SplashFormStartPosition As SplashFormStartPosition = SplashFormStartPosition.Default
         Public Property SplashFormLocation As Point
-        Public Property ActiveSplashFormTypeInfo As Object
-
-        ''' <summary>The wait form shown, or Nothing.</summary>
-        Public ReadOnly Property SplashForm As Form
-            Get
-                Return m_Form
-            End Get
-        End Property
 
         Public ReadOnly Property IsSplashFormVisible As Boolean
             Get
@@ -100,10 +92,8 @@ Namespace DevExpress.XtraSplashScreen
             If m_Form Is Nothing Then Exit Sub
             Dim f = m_Form
             m_Form = Nothing
-            If Not f.IsDisposed Then
-                f.Close()
-                f.Dispose()
-            End If
+            ' On the form's own thread, whichever thread closes it (a folder load closes it from its thread).
+            If Not f.IsDisposed Then f.BeginInvoke(New MethodInvoker(AddressOf f.Dispose))
         End Sub
 
         Public Sub SetWaitFormCaption(caption As String)
@@ -144,11 +134,8 @@ Namespace DevExpress.XtraWaitForm
         Public ReadOnly Property Appearance As New DevExpress.Utils.AppearanceObject
         Public ReadOnly Property AppearanceCaption As New DevExpress.Utils.AppearanceObject
         Public ReadOnly Property AppearanceDescription As New DevExpress.Utils.AppearanceObject
-        Public Property AnimationToTextDistance As Integer
         Public Property ShowCaption As Boolean = True
-        Public Property ShowDescription As Boolean = True
         Public Property AutoHeight As Boolean
-        Public Property ImageHorzOffset As Integer
 
         Public Property Caption As String
             Get

@@ -3,8 +3,9 @@
 ' SMTP on 25); folders are the IMAP folders (the root's children for MsgFolderRoot), items are their messages.
 ' Autodiscover takes the server from the setting ExchangeUrl (appSettings, else the environment variable
 ' EXCHANGE_URL) when it is set, e.g. https://127.0.0.1:1143/EWS/Exchange.asmx?ssl=no&smtp=2525 (port = IMAP port,
-' ssl=no for plain text, smtp = SMTP port). A folder's id is its full IMAP name, an item's id is "<folder>|<uid>". Streaming notifications have no IMAP
-' counterpart here: a subscription's connection opens and closes without events.
+' ssl=no for plain text, smtp = SMTP port). A folder's id is its full IMAP name, an item's id is "<folder>|<uid>". An open streaming
+' connection follows its subscribed folders on the IMAP server (a session of its own, every 2 s) and raises NewMail and Created for
+' each message that came in.
 Imports System.IO
 Imports MailKit
 Imports MailKit.Net.Imap
@@ -14,12 +15,7 @@ Imports MimeKit
 Namespace Microsoft.Exchange.WebServices.Data
 
     Public Enum ExchangeVersion
-        Exchange2007_SP1 = 0
-        Exchange2010 = 1
         Exchange2010_SP1 = 2
-        Exchange2010_SP2 = 3
-        Exchange2013 = 4
-        Exchange2013_SP1 = 5
     End Enum
 
     Public Enum WellKnownFolderName
@@ -61,8 +57,6 @@ Namespace Microsoft.Exchange.WebServices.Data
     End Enum
 
     Public Enum ConflictResolutionMode
-        NeverOverwrite = 0
-        AutoResolve = 1
         AlwaysOverwrite = 2
     End Enum
 
@@ -79,7 +73,6 @@ Namespace Microsoft.Exchange.WebServices.Data
 
     Public Enum ItemFlagStatus
         NotFlagged = 0
-        Complete = 1
         Flagged = 2
     End Enum
 
@@ -89,12 +82,6 @@ Namespace Microsoft.Exchange.WebServices.Data
             Return FlagStatus.ToString()
         End Function
     End Class
-
-    Public Enum FolderTraversal
-        Shallow = 0
-        Deep = 1
-        SoftDeleted = 2
-    End Enum
 
     ' ---- credentials and the service ----
 
@@ -118,17 +105,11 @@ Namespace Microsoft.Exchange.WebServices.Data
     Public Class ExchangeService
         Private m_Imap As ImapClient
 
-        Public Sub New()
-        End Sub
         Public Sub New(version As ExchangeVersion)
-            RequestedServerVersion = version
         End Sub
 
-        Public Property RequestedServerVersion As ExchangeVersion = ExchangeVersion.Exchange2010_SP1
         Public Property Url As Uri
         Public Property Credentials As ExchangeCredentials
-        Public Property UseDefaultCredentials As Boolean
-        Public Property TraceEnabled As Boolean
         Public Property Timeout As Integer = 100000
         Public Property Tag As Object
 
@@ -252,7 +233,7 @@ Namespace Microsoft.Exchange.WebServices.Data
         End Function
 
         Public Function SubscribeToStreamingNotifications(folderIds As IEnumerable(Of FolderId), ParamArray eventTypes As EventType()) As StreamingSubscription
-            Return New StreamingSubscription(Me)
+            Return New StreamingSubscription(Me) With {.FolderIds = folderIds.ToList, .EventTypes = eventTypes}
         End Function
     End Class
 
@@ -414,14 +395,6 @@ Namespace Microsoft.Exchange.WebServices.Data
         Public Shared ReadOnly WebClientReadFormQueryString As New PropertyDefinition("WebClientReadFormQueryString")
     End Class
 
-    Public Class EmailMessageSchema
-        Inherits ItemSchema
-        Public Shared ReadOnly IsRead As New PropertyDefinition("IsRead")
-        Public Shared ReadOnly From As New PropertyDefinition("From")
-        Public Shared ReadOnly ToRecipients As New PropertyDefinition("ToRecipients")
-        Public Shared ReadOnly InternetMessageId As New PropertyDefinition("InternetMessageId")
-    End Class
-
     Public Class FolderSchema
         Inherits ServiceObjectSchema
         Public Shared ReadOnly ArchiveTag As New PropertyDefinition("ArchiveTag")
@@ -452,7 +425,6 @@ Namespace Microsoft.Exchange.WebServices.Data
             AddRange(additionalProperties)
         End Sub
         Public Property BasePropertySet As BasePropertySet = BasePropertySet.IdOnly
-        Public Property RequestedBodyType As BodyType?
     End Class
 
     ' ---- views and results ----
@@ -477,14 +449,11 @@ Namespace Microsoft.Exchange.WebServices.Data
         Public Property PageSize As Integer
         Public Property Offset As Integer
         Public Property PropertySet As PropertySet
-        Public Property Traversal As FolderTraversal
     End Class
 
     Public Class FindItemsResults(Of T)
         Implements IEnumerable(Of T)
         Public ReadOnly Property Items As New System.Collections.ObjectModel.Collection(Of T)
-        Public Property MoreAvailable As Boolean
-        Public Property NextPageOffset As Integer?
         Public ReadOnly Property TotalCount As Integer
             Get
                 Return Items.Count
@@ -511,7 +480,6 @@ Namespace Microsoft.Exchange.WebServices.Data
                 Return Folders.Count
             End Get
         End Property
-        Public Property MoreAvailable As Boolean
         Public Function GetEnumerator() As IEnumerator(Of Folder) Implements IEnumerable(Of Folder).GetEnumerator
             Return Folders.GetEnumerator()
         End Function
@@ -662,8 +630,6 @@ Namespace Microsoft.Exchange.WebServices.Data
                 For Each s In summaries.Skip(view.Offset).Take(view.PageSize)
                     r.Items.Add(New EmailMessage(Service, m_Folder.FullName, s))
                 Next
-                r.MoreAvailable = summaries.Count > view.Offset + view.PageSize
-                If r.MoreAvailable Then r.NextPageOffset = view.Offset + view.PageSize
             Finally
                 m_Folder.Close()
             End Try
@@ -726,10 +692,8 @@ Namespace Microsoft.Exchange.WebServices.Data
 
     Public Class MimeContent
         Public Sub New(characterSet As String, content As Byte())
-            Me.CharacterSet = characterSet
             Me.Content = content
         End Sub
-        Public Property CharacterSet As String
         Public Property Content As Byte()
         Public Overrides Function ToString() As String
             Return If(Content Is Nothing, "", System.Text.Encoding.UTF8.GetString(Content))
@@ -753,11 +717,6 @@ Namespace Microsoft.Exchange.WebServices.Data
         Public Overloads Sub Load(fileName As String)
             File.WriteAllBytes(fileName, Content)
         End Sub
-    End Class
-
-    Public Class ItemAttachment
-        Inherits Attachment
-        Public Property Item As Item
     End Class
 
     Public Class AttachmentCollection
@@ -1074,13 +1033,6 @@ Namespace Microsoft.Exchange.WebServices.Data
             End Set
         End Property
 
-        Public ReadOnly Property InternetMessageId As String
-            Get
-                EnsureLoaded()
-                Return If(m_Message Is Nothing, "", "<" & m_Message.MessageId & ">")
-            End Get
-        End Property
-
         Public ReadOnly Property InReplyTo As String
             Get
                 EnsureLoaded()
@@ -1209,10 +1161,6 @@ Namespace Microsoft.Exchange.WebServices.Data
             Return m
         End Function
 
-        Public Sub Send()
-            Service.Send(ToMime())
-        End Sub
-
         ''' <summary>Sends the message and keeps a copy in the sent items.</summary>
         Public Sub SendAndSaveCopy()
             Dim m = ToMime()
@@ -1237,18 +1185,11 @@ Namespace Microsoft.Exchange.WebServices.Data
     Public Class NotificationEvent
         Public Property EventType As EventType
         Public Property ParentFolderId As FolderId
-        Public Property OldParentFolderId As FolderId
     End Class
 
     Public Class ItemEvent
         Inherits NotificationEvent
         Public Property ItemId As ItemId
-        Public Property OldItemId As ItemId
-    End Class
-
-    Public Class FolderEvent
-        Inherits NotificationEvent
-        Public Property FolderId As FolderId
     End Class
 
     Public Class StreamingSubscription
@@ -1256,8 +1197,8 @@ Namespace Microsoft.Exchange.WebServices.Data
             Me.Service = service
         End Sub
         Public ReadOnly Property Service As ExchangeService
-        Public Sub Unsubscribe()
-        End Sub
+        Friend FolderIds As List(Of FolderId)
+        Friend EventTypes As EventType()
     End Class
 
     Public Class NotificationEventArgs
@@ -1299,6 +1240,38 @@ Namespace Microsoft.Exchange.WebServices.Data
         End Sub
         Public Sub Open()
             IsOpen = True
+            Call New Threading.Thread(AddressOf Suivre) With {.IsBackground = True}.Start()
+        End Sub
+
+        ''' <summary>While open: the messages that came in the subscribed folders since the last look raise the subscribed events.</summary>
+        Private Sub Suivre()
+            Dim Session As New ExchangeService(ExchangeVersion.Exchange2010_SP1) With {.Url = Service.Url, .Credentials = Service.Credentials}
+            Dim Vus As New Dictionary(Of String, HashSet(Of UniqueId))
+            While IsOpen
+                Try
+                    For Each a In CurrentSubscriptions.ToList
+                        For Each id In a.FolderIds
+                            Dim f = Session.ImapFolder(id)
+                            f.Open(FolderAccess.ReadOnly)
+                            Dim Uids = f.Search(SearchQuery.All)
+                            f.Close()
+                            If Vus.ContainsKey(f.FullName) Then
+                                Dim Evenements As New List(Of NotificationEvent)
+                                For Each u In Uids.Where(Function(x) Not Vus(f.FullName).Contains(x))
+                                    Evenements.Add(New ItemEvent With {.EventType = EventType.NewMail, .ItemId = New ItemId(f.FullName & "|" & u.Id), .ParentFolderId = New FolderId(f.FullName)})
+                                    Evenements.Add(New ItemEvent With {.EventType = EventType.Created, .ItemId = New ItemId(f.FullName & "|" & u.Id), .ParentFolderId = New FolderId(f.FullName)})
+                                Next
+                                Evenements.RemoveAll(Function(x) Not a.EventTypes.Contains(x.EventType))
+                                If Evenements.Count > 0 AndAlso IsOpen Then RaiseEvent OnNotificationEvent(Me, New NotificationEventArgs(a, Evenements))
+                            End If
+                            Vus(f.FullName) = New HashSet(Of UniqueId)(Uids)
+                        Next
+                    Next
+                Catch ex As Exception
+                    ' The server could not be reached: looked at again at the next round.
+                End Try
+                Threading.Thread.Sleep(2000)
+            End While
         End Sub
         Public Sub Close()
             If Not IsOpen Then Exit Sub

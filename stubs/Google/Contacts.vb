@@ -11,7 +11,6 @@ Namespace Google.GData.Contacts
         Public Const IsOther As String = "http://schemas.google.com/g/2005#other"
         Public Const IsMobile As String = "http://schemas.google.com/g/2005#mobile"
         Public Const IsFax As String = "http://schemas.google.com/g/2005#fax"
-        Public Const IsWorkFax As String = "http://schemas.google.com/g/2005#work_fax"
         Public Const IsHomeFax As String = "http://schemas.google.com/g/2005#home_fax"
     End Class
 

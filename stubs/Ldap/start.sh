@@ -1,13 +1,13 @@
 #!/bin/bash
 # Stand-in for the domain controller of 005_InstallationSQLServer2014 (the directory where the
 # installer creates the SQL Server service account): Debian's slapd on 127.0.0.1:3389, with its
-# own configuration under .run/ldap and the base dc=valnenia,dc=local. No bind is asked, as the
+# own configuration under .run/ldap and the base dc=exemple,dc=local. No bind is asked, as the
 # logged-on administrator needs none on the domain. Idempotent: returns at once when it answers.
 set -u
 cd "$(dirname "$0")/../.."
 run=$PWD/.run/ldap
 url=ldap://127.0.0.1:3389/
-base=dc=valnenia,dc=local
+base=dc=exemple,dc=local
 answers() { ldapsearch -x -H "$url" -b "$base" -s base >/dev/null 2>&1; }
 answers && exit 0
 mkdir -p "$run/data"
@@ -30,7 +30,7 @@ answers || ldapadd -x -H "$url" >/dev/null <<LDIF
 dn: $base
 objectClass: dcObject
 objectClass: organization
-dc: valnenia
-o: valnenia
+dc: exemple
+o: exemple
 LDIF
 answers

@@ -1,6 +1,6 @@
 """SMTP server of the mail stand-in (started by start.sh; Debian's python3-aiosmtpd).
 Accepts every recipient and stores each message in a Maildir that Dovecot serves over IMAP and POP3:
-recipients of a local domain (valnenia.local and those of the passwd file) in
+recipients of a local domain (exemple.local and those of the passwd file) in
 <mail folder>/<domain>/<user>/Maildir; the others in <mail folder>/relayed/Maildir, sent no further.
 AUTH PLAIN and LOGIN are offered without TLS, checked against Dovecot's passwd file, not required.
 Usage: smtp.py <port> <mail folder> <passwd file>"""
@@ -12,7 +12,7 @@ import sys
 from aiosmtpd.smtp import SMTP, AuthResult, LoginPassword
 
 port, root, passwd = int(sys.argv[1]), sys.argv[2], sys.argv[3]
-DOMAIN = 'valnenia.local'
+DOMAIN = 'exemple.local'
 
 
 def users():

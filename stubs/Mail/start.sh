@@ -4,13 +4,13 @@
 # /etc/dovecot is not read), and SMTP 2525 (smtp.py, Debian's python3-aiosmtpd) delivering into
 # the Dovecot Maildirs. Everything lives under .run/mail: dovecot.conf, passwd, logs, and the
 # mailboxes mail/<domain>/<user>/Maildir (folders Sent and Trash made at the first login).
-# Users: test1@valnenia.local and test2@valnenia.local, password motdepasse (the bare name
-# "test1" logs in too). To add one, add "name@valnenia.local:password" to USERS below and run
+# Users: test1@exemple.local and test2@exemple.local, password motdepasse (the bare name
+# "test1" logs in too). To add one, add "name@exemple.local:password" to USERS below and run
 # this script again: it rewrites .run/mail/passwd, which both servers reread at each login.
 # Runs as root; the mailboxes belong to the system user "mail". Idempotent: returns at once
 # when the three ports answer.
 set -u
-USERS="test1@valnenia.local:motdepasse test2@valnenia.local:motdepasse"
+USERS="test1@exemple.local:motdepasse test2@exemple.local:motdepasse"
 here=$(cd "$(dirname "$0")" && pwd)
 run=$(cd "$here/../.." && pwd)/.run/mail
 up() { (exec 3<>"/dev/tcp/127.0.0.1/$1") 2>/dev/null; }
@@ -29,7 +29,7 @@ listen = 127.0.0.1
 ssl = no
 disable_plaintext_auth = no
 auth_mechanisms = plain login
-auth_default_realm = valnenia.local
+auth_default_realm = exemple.local
 first_valid_uid = $(id -u mail)
 mail_location = maildir:~/Maildir:LAYOUT=fs
 namespace inbox {

@@ -6,11 +6,6 @@
 Namespace Microsoft.Office.Interop.Outlook
 
     Public Enum OlDefaultFolders
-        olFolderDeletedItems = 3
-        olFolderOutbox = 4
-        olFolderSentMail = 5
-        olFolderInbox = 6
-        olFolderCalendar = 9
         olFolderContacts = 10
     End Enum
 

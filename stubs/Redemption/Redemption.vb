@@ -8,15 +8,10 @@ Imports System.Globalization
 Namespace Redemption
 
     Public Enum rdoUserPropertyType
-        olOutlookInternal = 0
         olText = 1
-        olNumber = 3
-        olDateTime = 5
-        olYesNo = 6
     End Enum
 
     Public Enum rdoSensitivity
-        olNormal = 0
         olPersonal = 1
         olPrivate = 2
         olConfidential = 3
@@ -61,7 +56,7 @@ Namespace Redemption
             End Get
         End Property
         Public Function Add(Optional ByVal Type As Object = Nothing) As RDOContactItem
-            Return New RDOContactItem(mChemin) With {.MessageClass = If(Type Is Nothing, "IPM.Contact", CStr(Type))}
+            Return New RDOContactItem(mChemin)
         End Function
         Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
             Return Directory.GetFiles(mChemin, "*.xml").OrderBy(Function(f) f).Select(Function(f) RDOContactItem.Charger(f)).ToList().GetEnumerator()
@@ -127,7 +122,6 @@ Namespace Redemption
         End Sub
 
         Public Property EntryID As String
-        Public Property MessageClass As String
         Public Property LastModificationTime As Date
         Public Property FileAs As String
         Public Property LastName As String

@@ -6,7 +6,6 @@ Imports System.Data.SqlClient
 Namespace Microsoft.SqlServer.Management.Common
     Public Class ServerConnection
         Public Property ConnectionString As String = ""
-        Public Property DatabaseName As String = ""
         Public Sub Disconnect()
         End Sub
         Friend Function Open(database As String) As SqlConnection

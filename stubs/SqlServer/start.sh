@@ -1,7 +1,7 @@
 #!/bin/bash
 # Starts the SQL Server stand-in (TDS on 127.0.0.1, catalogs in SQLite files) in the background
 # and applies each sql/<Catalog>.sql to its catalog when that catalog is not there yet.
-#   start.sh [datadir] [port]   default: a fresh /work/main/.run/sqldata (under the repo), port 1433
+#   start.sh [datadir] [port]   default: a fresh .run/sqldata under the repo, port 1433
 set -u
 here=$(cd "$(dirname "$0")" && pwd)
 root=$(cd "$here/../.." && pwd)

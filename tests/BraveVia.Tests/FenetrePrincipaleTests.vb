@@ -4,7 +4,7 @@ Imports DevExpress.XtraGrid
 Imports DevExpress.XtraGrid.Views.Grid
 Imports ICSharpCode.SharpZipLib.Zip
 
-''' <summary>Jobs 5 to 8: the main window's list and notes, the installation from the shared folder, the
+''' <summary>The main window's list and notes, the installation from the shared folder, the
 ''' library update, the download. The tests begin behind the maintenance check (the site's stand-in
 ''' always refuses): they hand the window a verification as Main.b does for a verified shared folder.</summary>
 Public Class FenetrePrincipaleTests
@@ -32,9 +32,13 @@ Public Class FenetrePrincipaleTests
         Return exe
     End Function
 
+    ''' <summary>Ticks a row as the user does: a click on its check cell (not so soon after another that it makes a double click).</summary>
     Private Shared Sub Cocher(ByVal f As frm_Principal, ByVal ligne As Integer)
-        Dim vue = Champ(Of GridView)(f, "GridViewMAJ")
-        vue.SetRowCellValue(ligne, Champ(Of GridCheckMarksSelection)(f, "selection").CheckMarkColumn, True)
+        Dim grille = Champ(Of GridControl)(f, "GridControl1"), selection = Champ(Of GridCheckMarksSelection)(f, "selection")
+        Dim p As Point = grille.PointToScreen(Centre(grille, selection.CheckMarkColumn, ligne))
+        Thread.Sleep(SystemInformation.DoubleClickTime)
+        Process.Start("xdotool", "mousemove " & p.X & " " & p.Y & " click 1").WaitForExit()
+        Attendre(Function() selection.SelectedCount > 0, 5)
     End Sub
 
     <Fact>
@@ -61,10 +65,12 @@ Public Class FenetrePrincipaleTests
             ' The rows without maintenance are struck out (the format condition on [Maintenance] == False).
             Dim barre As New Dictionary(Of Integer, Boolean)
             AddHandler vue.RowCellStyle, Sub(s, e) barre(e.RowHandle) = e.Appearance.Font IsNot Nothing AndAlso e.Appearance.Font.Strikeout
-            Dim affichage = Champ(Of GridControl)(f, "GridControl1").DataGridView
-            For Each i In lignes
-                Dim formate = affichage.Rows(i).Cells(affichage.ColumnCount - 1).FormattedValue
-            Next
+            ' Drawn, each row's pictures tell paid from not paid and local from web (the rows compared not focused).
+            Dim grille = Champ(Of GridControl)(f, "GridControl1")
+            Dim maintenance = Champ(Of Columns.GridColumn)(f, "GridColumnMaintenance"), origine = Champ(Of Columns.GridColumn)(f, "GridColumnOrigine")
+            vue.FocusedRowHandle = bib(1)
+            Assert.NotEqual(Couleurs(grille, maintenance, web), Couleurs(grille, maintenance, bib(0)))
+            Assert.NotEqual(Couleurs(grille, origine, web), Couleurs(grille, origine, local))
             Assert.All(lignes, Sub(i) Assert.Equal(bib.Contains(i), barre(i)))
 
             ' The notes of the focused row: Mono's WebBrowser has no engine (its Url reads back Nothing), so

@@ -1,7 +1,7 @@
 Imports DevExpress.XtraEditors
 Imports Microsoft.Win32
 
-''' <summary>Jobs 3 and 4: the maintenance check (the site's stand-in always refuses), "Mon compte", the connection options.</summary>
+''' <summary>The maintenance check (the site's stand-in always refuses), "Mon compte", the connection options.</summary>
 Public Class MaintenanceTests
 
     Private Shared ReadOnly UneMaj As New List(Of tResultatUpdate) From {
@@ -108,6 +108,15 @@ Public Class MaintenanceTests
             Assert.Equal({"Multidoc", "Bibliothèque Bati-C", "Valnenia"}, etat.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("Logiciel"))).ToArray)
             ' The site refused the login: no maintenance for any product.
             Assert.All(etat.Rows.Cast(Of DataRow), Sub(r) Assert.False(CBool(r("Maintenance"))))
+            ' Behind the check: a paid MultiDoc and Valnenia beside the unpaid library, each drawn by its picture.
+            Using p As New frm_Principal(New tVerification With {.PeutTelecharger = True, .Maintenance = tMaintenance.MultiDoc Or tMaintenance.ValneNia}, UneMaj),
+                  e As New frmEtatMaintenance(p)
+                e.ChargerInfos()
+                e.Show()
+                Dim grille = Controle(Of DevExpress.XtraGrid.GridControl)(e, "GridControl1")
+                Dim colonne = Champ(Of DevExpress.XtraGrid.Columns.GridColumn)(e, "GridColumnMaintenance")
+                Assert.NotEqual(Couleurs(grille, colonne, 1), Couleurs(grille, colonne, 2))
+            End Using
             m_blnForcerFermeture = True
             f.Close()
         End Using

@@ -1,6 +1,6 @@
 Imports DevExpress.XtraEditors
 
-''' <summary>Jobs 1 and 2: the search for updates (site, local library config, shared folder) and their announcement.</summary>
+''' <summary>The search for updates (site, local library config, shared folder) and their announcement.</summary>
 Public Class RechercheTests
 
     Private Shared ReadOnly Bits As String = If(Environment.Is64BitProcess, "x64", "x86")

@@ -1,47 +1,42 @@
-' Calendar invitations of part 003 (group G): an invitation shown in the preview, accepted, accepted
+' Calendar invitations of part 003: an invitation shown in the preview, accepted, accepted
 ' tentatively, declined, answered with another time; the link of an accepted meeting to the host's
-' calendar (MESSAGE_CALENDRIER) that a cancellation uses. The replies go to test2 of the mail servers.
+' calendar (MESSAGE_CALENDRIER) that a cancellation uses. The replies are checked as composed: their send stops at
+' Chilkat's licence check.
 Imports System.Reflection
 Imports Messages
 
 Public Class CalendrierTests
-    Private Const Uid As String = "g-reunion@valnenia.local"
+    Private Const Uid As String = "g-reunion@exemple.local"
 
-    Private Shared Function Invitation(methode As String, partstat As String, rsvp As Boolean, Optional statut As String = "CONFIRMED") As String
+    Private Shared Function Invitation(methode As String, partstat As String, rsvp As Boolean, Optional statut As String = "CONFIRMED", Optional debut As String = "DTSTART:20261217T090000") As String
         Return String.Join(vbCrLf, {"BEGIN:VCALENDAR", "VERSION:2.0", "PRODID:-//Tests//G//FR", "METHOD:" & methode, "BEGIN:VEVENT", "UID:" & Uid,
-            "DTSTART:20261217T090000", "DTEND:20261217T103000", "SUMMARY:Réunion de chantier", "LOCATION:Bureau\, salle 2", "STATUS:" & statut,
-            "ORGANIZER;CN=""Luc Bernard"":mailto:test2@valnenia.local",
+            debut, "DTEND:20261217T103000", "SUMMARY:Réunion de chantier", "LOCATION:Bureau\, salle 2", "STATUS:" & statut,
+            "ORGANIZER;CN=""Luc Bernard"":mailto:test2@exemple.local",
             "ATTENDEE;CN=""Claire Martin"";PARTSTAT=" & partstat & ";RSVP=" & If(rsvp, "TRUE", "FALSE") & ":mailto:demo@messages.local", "END:VEVENT", "END:VCALENDAR"})
     End Function
 
-    ''' <summary>The invitation (or answer) in demo's inbox, from test2; demo sends through the local SMTP server.</summary>
+    ''' <summary>The state the receive must give the invitation sent last (Ouvrir).</summary>
+    Private Shared sEtat As Integer
+
+    ''' <summary>The invitation (or answer) test2 sends to demo by SMTP, and the state its receive must give it; demo sends
+    ''' through the local SMTP server.</summary>
     Private Shared Function Ouvrir(etat As Integer, ical As String) As MesMessages
-        Using c As New SqlConnection(Banc.Connexion(Banc.CatalogueMessages))
-            c.Open()
-            Dim cmd As New SqlCommand("INSERT INTO [MESSAGE] ([DateAjout], [MessageLu], [Flag], [DateReception], [Objet], [Message], [Importance], [PieceJointe], [LoginA], [LoginDe], [LoginDePlus], [Mail_De], [MessageInterne], [ListeDestinataire], [IdClassement], [Compte], [EstLu], [TypeBody], [MailEnvoi], [CalendrierRecu], [IdCalendrier]) " &
-                                      "VALUES (@d, @etat, 0, @d, N'Réunion de chantier', N'Jeudi 9 h.', 1, 0, 'demo', '', N'Luc Bernard', 'test2@valnenia.local', 0, 'demo@messages.local', -1, 'demo@messages.local', 0, 2, 0, @ical, 0)", c)
-            cmd.Parameters.AddWithValue("@d", New Date(2026, 12, 15, 8, 0, 0))
-            cmd.Parameters.AddWithValue("@etat", etat)
-            cmd.Parameters.AddWithValue("@ical", ical)
-            cmd.ExecuteNonQuery()
-        End Using
+        sEtat = etat
+        Dim calendrier As New MimeKit.TextPart("calendar") With {.Text = ical}
+        calendrier.ContentType.Parameters.Add("method", ical.Split({vbCrLf}, StringSplitOptions.None).First(Function(l) l.StartsWith("METHOD:")).Substring(7))
+        ReceptionTests.Envoyer("Réunion de chantier", New MimeKit.Multipart("alternative") From {New MimeKit.TextPart("plain") With {.Text = "Jeudi 9 h."}, calendrier})
         Banc.Executer(Banc.Catalogue, "UPDATE [UTILISATEURS] SET [PortSortant] = 2525 WHERE [Login] = 'demo'")
         Return New MesMessages(Banc.Serveur, Banc.Catalogue, "demo")
     End Function
 
-    ''' <summary>The host's part (tree, list and its preview), the invitation shown in the preview.</summary>
-    Private Shared Function Monter(banc As Banc, m As MesMessages) As (Liste As Liste_Message.Liste_Message, Apercu As Object, Invite As MyMessage)
-        Dim arbre As New Arbre_Dossier
-        Dim liste As New Liste_Message.Liste_Message
-        banc.Afficher(arbre, liste)
-        arbre.Messages = m
-        liste.Messages = m
-        liste.Arbre_Dossiers = arbre
-        liste.Initialiser()
-        arbre.GenererDossier()
-        Banc.Attendre()
+    ''' <summary>The host's part (tree, list and its preview); the invitation received (fetched behind Chilkat's licence check, handed
+    ''' to the POP receive's storing) with the state its calendar gives, and shown in the preview.</summary>
+    Private Shared Function AfficherInvitation(banc As Banc, m As MesMessages) As (Liste As Liste_Message.Liste_Message, Apercu As Object, Invite As MyMessage)
+        Dim liste = banc.Monter(m).Liste
+        ReceptionTests.Stocker(liste, ReceptionTests.Recu("Réunion de chantier"))
         Dim source = CType(Banc.Champ(liste, "XpServerCollectionSource_Messages"), DevExpress.Xpo.XPServerCollectionSource)
         Dim invite = source.GetList.Cast(Of MyMessage).First(Function(x) x.Objet = "Réunion de chantier")
+        Assert.Equal(sEtat, invite.MessageLu)
         Dim apercu = Banc.Champ(liste, "Apercu_Message")
         apercu.GetType.GetMethod("AfficherMessage", BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public, Nothing, {GetType(Object)}, Nothing).Invoke(apercu, {invite})
         Banc.Attendre()
@@ -75,30 +70,16 @@ Public Class CalendrierTests
         Return CStr(Banc.Lire(Banc.CatalogueMessages, "SELECT [CalendrierRecu] FROM [MESSAGE] WHERE [Objet] = N'Réunion de chantier'"))
     End Function
 
-    ''' <summary>The calendar part of the mail that reached test2 with this subject (waits for the send thread), Nothing if none.</summary>
-    Private Shared Function RecuParOrganisateur(objet As String) As String
-        Dim racine As String = Path.GetDirectoryName(GetType(CalendrierTests).Assembly.Location)
-        While Not Directory.Exists(Path.Combine(racine, ".run"))
-            racine = Path.GetDirectoryName(racine.TrimEnd(Path.DirectorySeparatorChar))
-        End While
-        Dim dossier = Path.Combine(racine, ".run", "mail", "mail", "valnenia.local", "test2", "Maildir", "new")
-        Dim depuis = Now.AddSeconds(-2)
-        For i = 1 To 100
-            If Directory.Exists(dossier) Then
-                For Each f In New DirectoryInfo(dossier).GetFiles.Where(Function(x) x.LastWriteTime >= depuis)
-                    Dim mail = MimeKit.MimeMessage.Load(f.FullName)
-                    If mail.Subject = objet Then Return mail.BodyParts.OfType(Of MimeKit.TextPart).Single(Function(x) x.ContentType.MediaSubtype = "calendar").Text
-                Next
-            End If
-            Banc.Attendre()
-        Next
-        Return Nothing
+    ''' <summary>The mail the module composes for a message, behind Chilkat's licence check (the test hands it a MailMan), and its calendar part.</summary>
+    Private Shared Function Composer(m As MesMessages, message As MyMessage) As (Mail As Chilkat.Email, Calendrier As String)
+        Dim mail = CType(GetType(MesMessages).GetMethod("Creer_Mail", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(m, {message, False, New Chilkat.MailMan With {.SmtpHost = "127.0.0.1", .SmtpPort = 2525}}), Chilkat.Email)
+        Return (mail, Enumerable.Range(0, mail.NumAlternatives).Where(Function(i) mail.GetAlternativeContentType(i) = "text/calendar").Select(AddressOf mail.GetAlternativeBody).Single)
     End Function
 
     <Fact>
     Public Sub Apercu_MontreLInvitationEtSesReponses()
         Using banc As New Banc, m = Ouvrir(MyMessage.tEtatMessage.Calendrier_Recu, Invitation("REQUEST", "NEEDS-ACTION", True))
-            Dim vue = Monter(banc, m)
+            Dim vue = AfficherInvitation(banc, m)
             Assert.True(CType(Banc.Champ(vue.Apercu, "BarCalendrier"), DevExpress.XtraBars.Bar).Visible)
             Assert.True(CType(Banc.Champ(vue.Apercu, "pan_Calendrier"), Control).Visible)
             Assert.Equal(DevExpress.XtraBars.BarItemVisibility.Always, Bouton(vue.Apercu, "btn_Calendrier_PropositionNouvelHoraire").Visibility)
@@ -112,7 +93,7 @@ Public Class CalendrierTests
     <Fact>
     Public Sub Accepter_EnvoieLaReponseEtPlaceLaReunionAuCalendrier()
         Using banc As New Banc, m = Ouvrir(MyMessage.tEtatMessage.Calendrier_Recu, Invitation("REQUEST", "NEEDS-ACTION", True))
-            Dim vue = Monter(banc, m)
+            Dim vue = AfficherInvitation(banc, m)
             Dim places As New List(Of MyMessage)
             AddHandler vue.Liste.Creer_Nouveau_RDV, Sub(x) places.Add(x)
             Repondre(frm_CalendrierRepondre.tReponse.NePasModifier)
@@ -120,19 +101,15 @@ Public Class CalendrierTests
             Banc.Attendre()
             Assert.Same(vue.Invite, places.Single)
             Assert.Contains("PARTSTAT=ACCEPTED", CalendrierEnBase())
-            Dim reponse = RecuParOrganisateur("Accepté : Réunion de chantier")
-            Assert.NotNull(reponse)
-            Assert.Contains("METHOD:REPLY", reponse)
-            Assert.Contains("PARTSTAT=ACCEPTED", reponse)
-            Assert.Contains("UID:" & Uid, reponse)
-            Assert.Empty(banc.Erreurs)
+            ' The reply's send stops at Chilkat's licence check, with the module's message.
+            Assert.True(Banc.Attendre(Function() banc.Erreurs.Contains("Impossible de se connecter au serveur SMTP: UnlockComponent: no Chilkat licence is available; the component stays locked.")))
         End Using
     End Sub
 
     <Fact>
     Public Sub Provisoire_SansReponseDemandee_NOuvrePasDeFenetreEtNEnvoieRien()
         Using banc As New Banc, m = Ouvrir(MyMessage.tEtatMessage.Calendrier_Recu, Invitation("REQUEST", "NEEDS-ACTION", False))
-            Dim vue = Monter(banc, m)
+            Dim vue = AfficherInvitation(banc, m)
             Assert.Equal(DevExpress.XtraBars.BarItemVisibility.Never, Bouton(vue.Apercu, "btn_Calendrier_PropositionNouvelHoraire").Visibility)
             Dim places As New List(Of MyMessage)
             AddHandler vue.Liste.Creer_Nouveau_RDV, Sub(x) places.Add(x)
@@ -150,8 +127,8 @@ Public Class CalendrierTests
 
     <Fact>
     Public Sub Refuser_AModifier_OuvreLaReponseDansUneFenetre_EtAnnuler_NeChangeRien()
-        Using banc As New Banc, m = Ouvrir(MyMessage.tEtatMessage.Calendrier_Recu, Invitation("REQUEST", "NEEDS-ACTION", True))
-            Dim vue = Monter(banc, m)
+        Using banc As New Banc, m = Ouvrir(MyMessage.tEtatMessage.Calendrier_Recu, Invitation("REQUEST", "NEEDS-ACTION", True, debut:="DTSTART;TZID=Europe/Paris:20261217T090000"))
+            Dim vue = AfficherInvitation(banc, m)
             Dim places As New List(Of MyMessage)
             AddHandler vue.Liste.Creer_Nouveau_RDV, Sub(x) places.Add(x)
             Repondre(frm_CalendrierRepondre.tReponse.Modifier, valider:=False)
@@ -171,9 +148,17 @@ Public Class CalendrierTests
                 Assert.Equal(MyMessage.tEtatMessage.Calendrier_Refuse, CType(reponse.MessageLu, MyMessage.tEtatMessage))
                 Assert.Contains("PARTSTAT=DECLINED", CalendrierEnBase())
                 Assert.Empty(places)
+                ' The reply as composed: 09:00 in Paris is 08:00 UTC in winter; low importance gives X-Priority 5.
+                Dim mail = Composer(m, reponse)
+                Assert.Equal("5", mail.Mail.GetHeaderField("X-Priority"))
+                Assert.Contains("METHOD:REPLY", mail.Calendrier)
+                Assert.Contains("UID:" & Uid, mail.Calendrier)
+                Assert.Contains("DTSTART:20261217T080000Z", mail.Calendrier)
             Finally
                 fenetre.Close()
             End Try
+            ' The declined invitation is in "Éléments supprimés" (-4).
+            Assert.Equal(-4, CInt(Banc.Lire(Banc.CatalogueMessages, "SELECT [IdClassement] FROM [MESSAGE] WHERE [Objet] = N'Réunion de chantier'")))
             Assert.Empty(banc.Erreurs)
         End Using
     End Sub
@@ -181,7 +166,7 @@ Public Class CalendrierTests
     <Fact>
     Public Sub ProposerUnNouvelHoraire_EnvoieLaContrePropositionALOrganisateur()
         Using banc As New Banc, m = Ouvrir(MyMessage.tEtatMessage.Calendrier_Recu, Invitation("REQUEST", "NEEDS-ACTION", True))
-            Dim vue = Monter(banc, m)
+            Dim vue = AfficherInvitation(banc, m)
             QuandFenetre(Of frm_Calendrier_ProposerNouvelHoraire)(
                 Sub(f)
                     Dim debut = CType(Banc.Champ(f, "DateHeure_Debut"), MyDateEdit), fin = CType(Banc.Champ(f, "DateHeure_Fin"), MyDateEdit)
@@ -196,9 +181,8 @@ Public Class CalendrierTests
             Banc.Attendre()
             Assert.Single(banc.Erreurs, Function(x) x.Contains("La date de fin a lieu avant la date de début"))
             Dim fenetre = Application.OpenForms.OfType(Of frm_Message).Single
-            fenetre.Envoyer()
-            Dim reponse = RecuParOrganisateur("Nouvel horaire proposé : Réunion de chantier")
-            Assert.NotNull(reponse)
+            Dim reponse = Composer(m, CType(Banc.Champ(fenetre, "m_Message"), MyMessage)).Calendrier
+            fenetre.Close()
             Assert.Contains("METHOD:COUNTER", reponse)
             Assert.Contains("DTSTART:" & New Date(2026, 12, 18, 14, 0, 0).ToUniversalTime.ToString("yyyyMMdd'T'HHmmss'Z'"), reponse)
             Assert.Single(vue.Invite.Calendrier.Events)
@@ -211,7 +195,7 @@ Public Class CalendrierTests
             ' The host linked the accepted meeting to its appointment 42.
             Banc.Executer(Banc.CatalogueMessages, "DELETE FROM [MESSAGE_CALENDRIER]")
             m.CreerCalendrier(Uid, 42)
-            Dim vue = Monter(banc, m)
+            Dim vue = AfficherInvitation(banc, m)
             Assert.True(CType(Banc.Champ(vue.Apercu, "BarCalendrier"), DevExpress.XtraBars.Bar).Visible)
             Assert.Equal(DevExpress.XtraBars.BarItemVisibility.Always, Bouton(vue.Apercu, "btn_Calendrier_Supprimer").Visibility)
             Assert.Equal(DevExpress.XtraBars.BarItemVisibility.Never, Bouton(vue.Apercu, "btn_Calendrier_Accepter").Visibility)
@@ -225,6 +209,11 @@ Public Class CalendrierTests
             AddHandler vue.Liste.AfficherCalendrier, Sub(d) jours.Add(d)
             Bouton(vue.Apercu, "btn_Calendrier_Calendrier").PerformClick()
             Assert.Equal({New Date(2026, 12, 17, 9, 0, 0)}, jours)
+            ' The host's calendar deletes the meeting with its link: the invitation no longer offers the deletion.
+            Assembly.Load("MessagesDemarrage").GetType("MessagesDemarrage.Calendrier_Hote").GetMethod("Brancher").Invoke(Nothing, {vue.Liste, m})
+            Bouton(vue.Apercu, "btn_Calendrier_Supprimer").PerformClick()
+            Assert.Equal(0, CInt(Banc.Lire(Banc.CatalogueMessages, "SELECT COUNT(*) FROM [MESSAGE_CALENDRIER]")))
+            Assert.False(CType(Banc.Champ(vue.Apercu, "BarCalendrier"), DevExpress.XtraBars.Bar).Visible)
             Assert.Empty(banc.Erreurs)
         End Using
     End Sub
@@ -232,7 +221,7 @@ Public Class CalendrierTests
     <Fact>
     Public Sub ReponseRecue_DitLaReponseDeLInviteSansBarre()
         Using banc As New Banc, m = Ouvrir(MyMessage.tEtatMessage.Calendrier_Accepte, Invitation("REPLY", "ACCEPTED", False))
-            Dim vue = Monter(banc, m)
+            Dim vue = AfficherInvitation(banc, m)
             Assert.False(CType(Banc.Champ(vue.Apercu, "BarCalendrier"), DevExpress.XtraBars.Bar).Visible)
             Assert.EndsWith(" a accepté.", CType(Banc.Champ(vue.Apercu, "lbl_Calendrier"), Control).Text)
             Assert.Empty(banc.Erreurs)

@@ -1,4 +1,4 @@
-' Folder tree jobs of part 003 (PLAN.md), from the tree's menu, popups and dialog: create, rename, delete, move,
+' Folder tree jobs of part 003, from the tree's menu, popups and dialog: create, rename, delete, move,
 ' up/down, mark all read, empty the bin (SQL Server stand-in); copy: an IMAP folder moved with its messages.
 Imports DevExpress.XtraBars
 Imports DevExpress.XtraEditors
@@ -71,31 +71,6 @@ Public Class DossiersTests
         Return Nothing
     End Function
 
-    ''' <summary>The module of the bench's user, its tree (built) and list shown.</summary>
-    Private Shared Function Monter(banc As Banc, Optional imap As Chilkat.Imap = Nothing) As (Arbre As Arbre_Dossier, Liste As Liste_Message.Liste_Message)
-        Dim m As New MesMessages(Banc.Serveur, Banc.Catalogue, "demo")
-        If imap IsNot Nothing Then m.ConnexionIMAP = imap
-        Dim arbre As New Arbre_Dossier
-        Dim liste As New Liste_Message.Liste_Message
-        banc.Afficher(arbre, liste)
-        arbre.Messages = m
-        liste.Messages = m
-        liste.Arbre_Dossiers = arbre
-        liste.Initialiser()
-        arbre.GenererDossier()
-        Assert.True(Attendre(Function() arbre.Arbre.Nodes.Count > 0 AndAlso (imap IsNot Nothing OrElse Noeud(arbre, banc.IdDossier) IsNot Nothing)))
-        Banc.Attendre()
-        Return (arbre, liste)
-    End Function
-
-    Private Shared Function Attendre(condition As Func(Of Boolean)) As Boolean
-        For i = 1 To 150
-            If condition() Then Return True
-            Banc.Attendre()
-        Next
-        Return condition()
-    End Function
-
     Private Shared Function Noeud(arbre As Arbre_Dossier, tag As Object) As TreeListNode
         Return arbre.RechercherDossierParTag(CStr(tag), Nothing)
     End Function
@@ -119,38 +94,38 @@ Public Class DossiersTests
         GetType(Arbre_Dossier).GetMethod("monTree_DossierBAL_" & nom, CType(36, Reflection.BindingFlags)).Invoke(arbre, {arbre.Arbre, e})
     End Sub
 
-    Private Shared Function Valeur(sql As String) As Object
-        Return Banc.Lire(Banc.CatalogueMessages, sql)
+    Private Shared Function Valeur(sql As String, ParamArray valeurs As Object()) As Object
+        Return Banc.Lire(Banc.CatalogueMessages, sql, valeurs)
     End Function
 
-    Private Shared Function Sql(colonne As String, id As Integer) As String
-        Return "SELECT [" & colonne & "] FROM [MESSAGE_CLASSEMENT] WHERE [IdClassement] = " & id
+    Private Shared Function Colonne(nom As String, id As Integer) As Object
+        Return Valeur("SELECT [" & nom & "] FROM [MESSAGE_CLASSEMENT] WHERE [IdClassement] = @p0", id)
     End Function
 
     Private Shared Function Dossier(libelle As String) As Object
-        Return Valeur("SELECT [IdClassement] FROM [MESSAGE_CLASSEMENT] WHERE [Login] = 'demo' AND [Libelle] = N'" & libelle & "'")
+        Return Valeur("SELECT [IdClassement] FROM [MESSAGE_CLASSEMENT] WHERE [Login] = 'demo' AND [Libelle] = @p0", libelle)
     End Function
 
     Private Shared Sub SousDossier(banc As Banc, libelle As String, pere As Integer, ordre As Integer)
-        Banc.Executer(Banc.CatalogueMessages, "INSERT INTO [MESSAGE_CLASSEMENT] ([Login], [Libelle], [IdParent], [Compte], [Imap], [Ordre]) VALUES ('demo', N'" & libelle & "', " & pere & ", 'demo@messages.local', 0, " & ordre & ")")
+        Banc.Executer(Banc.CatalogueMessages, "INSERT INTO [MESSAGE_CLASSEMENT] ([Login], [Libelle], [IdParent], [Compte], [Imap], [Ordre]) VALUES ('demo', @p0, @p1, 'demo@messages.local', 0, @p2)", libelle, pere, ordre)
     End Sub
 
     ''' <summary>A message received in the user's mailbox (Compte), in a folder of the base (POP) or of the IMAP server.</summary>
     Private Shared Sub MessageRecu(objet As String, dossier As Integer, Optional compte As String = "demo@messages.local", Optional classement As String = "", Optional uid As Integer = 0)
         Banc.Executer(Banc.CatalogueMessages, "INSERT INTO [MESSAGE] ([DateAjout], [MessageLu], [Flag], [DateReception], [Objet], [Message], [Importance], [PieceJointe], [LoginA], [LoginDe], [LoginDePlus], [Mail_De], [MessageInterne], [ListeDestinataire], [IdClassement], [Classement], [Uidl], [Compte], [EstLu], [TypeBody], [MailEnvoi]) " &
-                      "VALUES ('2026-12-11 08:00:00', 0, 0, '2026-12-11 08:00:00', N'" & objet & "', N'Bonjour.', 1, 0, 'demo', '', N'Bureau d''études', 'be@cabinet.example', 0, '" & compte & "', " & dossier & ", '" & classement & "', '" & uid & "', '" & compte & "', 0, 0, 0)")
+                      "VALUES ('2026-12-11 08:00:00', 0, 0, '2026-12-11 08:00:00', @p0, N'Bonjour.', 1, 0, 'demo', '', N'Bureau d''études', 'be@cabinet.example', 0, @p1, @p2, @p3, @p4, @p1, 0, 0, 0)", objet, compte, dossier, classement, CStr(uid))
     End Sub
 
     <Fact>
     Public Sub Creer_AjouteLeDossierSousLeDossierChoisi_EtRefuseUnNomDejaPris()
         Using banc As New Banc, r As New Reponses(banc)
-            Dim vue = Monter(banc)
+            Dim vue = banc.Monter(attendu:=CStr(banc.IdDossier))
             Dim pere = Noeud(vue.Arbre, banc.IdDossier)
             For Each essai In {1, 2}
                 Menu(vue.Arbre, "NouveauDossier", pere)
                 Valider(vue.Arbre, "txt_Popup_NouveauDossier", "Factures", "btn_NouveauDossier_Valider")
             Next
-            Assert.Equal(1, CInt(Valeur("SELECT COUNT(*) FROM [MESSAGE_CLASSEMENT] WHERE [Libelle] = N'Factures' AND [IdParent] = " & banc.IdDossier)))
+            Assert.Equal(1, CInt(Valeur("SELECT COUNT(*) FROM [MESSAGE_CLASSEMENT] WHERE [Libelle] = N'Factures' AND [IdParent] = @p0", banc.IdDossier)))
             Dim cree = Noeud(vue.Arbre, Dossier("Factures"))
             Assert.Same(pere, cree.ParentNode)
             Assert.Equal({"Créer dossier: Le nom de dossier existe déjà. Veuillez en saisir un nouveau."}, banc.Erreurs)
@@ -160,10 +135,10 @@ Public Class DossiersTests
     <Fact>
     Public Sub Renommer_ChangeLeLibelleDuDossier()
         Using banc As New Banc, r As New Reponses(banc)
-            Dim vue = Monter(banc)
+            Dim vue = banc.Monter(attendu:=CStr(banc.IdDossier))
             Menu(vue.Arbre, "Renommer", Noeud(vue.Arbre, banc.IdDossier))
             Valider(vue.Arbre, "txt_RenommerDossier", "Chantier Durand", "btn_RenommerDossier_Valider")
-            Assert.True(Attendre(Function() CStr(Valeur(Sql("Libelle", banc.IdDossier))) = "Chantier Durand"))
+            Assert.True(Banc.Attendre(Function() CStr(Colonne("Libelle", banc.IdDossier)) = "Chantier Durand"))
             Assert.Equal("Chantier Durand", Noeud(vue.Arbre, banc.IdDossier).GetDisplayText(0))
             Assert.Empty(banc.Erreurs)
         End Using
@@ -174,7 +149,7 @@ Public Class DossiersTests
         Using banc As New Banc, r As New Reponses(banc)
             SousDossier(banc, "Sous-dossier", banc.IdDossier, 0)
             MessageRecu("Plans du sous-sol", CInt(Dossier("Sous-dossier")))
-            Dim vue = Monter(banc)
+            Dim vue = banc.Monter(attendu:=CStr(banc.IdDossier))
             Menu(vue.Arbre, "Supprimer", Noeud(vue.Arbre, banc.IdDossier))
             Assert.Equal(0, CInt(Valeur("SELECT COUNT(*) FROM [MESSAGE_CLASSEMENT]")))
             Assert.Null(Noeud(vue.Arbre, banc.IdDossier))
@@ -187,16 +162,16 @@ Public Class DossiersTests
     Public Sub Deplacer_MetLeDossierSousLeDossierChoisi_MaisPasSousLuiMeme()
         Using banc As New Banc, r As New Reponses(banc)
             SousDossier(banc, "Sous-dossier", banc.IdDossier, 0)
-            Dim vue = Monter(banc)
+            Dim vue = banc.Monter(attendu:=CStr(banc.IdDossier))
             Dim sous = CInt(Dossier("Sous-dossier"))
             r.Destination = CStr(sous)
             Menu(vue.Arbre, "DeplacerVers", Noeud(vue.Arbre, banc.IdDossier))
             Assert.Equal({"Déplacement impossible: Un dossier ne peut pas être déplacé sur lui même ou dans l'un de ses sous-dossiers."}, banc.Erreurs)
-            Assert.Equal(-1, CInt(Valeur(Sql("IdParent", banc.IdDossier))))
+            Assert.Equal(-1, CInt(Colonne("IdParent", banc.IdDossier)))
             banc.Erreurs.Clear()
             r.Destination = CStr(Archives)
             Menu(vue.Arbre, "DeplacerVers", Noeud(vue.Arbre, banc.IdDossier))
-            Assert.Equal(Archives, CInt(Valeur(Sql("IdParent", banc.IdDossier))))
+            Assert.Equal(Archives, CInt(Colonne("IdParent", banc.IdDossier)))
             Dim deplace = Noeud(vue.Arbre, banc.IdDossier)
             Assert.Equal(CStr(Archives), CStr(deplace.ParentNode.Tag))
             Assert.Equal(CStr(sous), CStr(deplace.Nodes(0).Tag))
@@ -208,12 +183,12 @@ Public Class DossiersTests
     Public Sub MonterDescendre_ChangeLOrdreDesDossiers_SaufAuDessusDesElementsSupprimes()
         Using banc As New Banc, r As New Reponses(banc)
             SousDossier(banc, "Chantier Martin", -1, 1)
-            Dim vue = Monter(banc)
+            Dim vue = banc.Monter(attendu:=CStr(banc.IdDossier))
             Dim dupont = Noeud(vue.Arbre, banc.IdDossier)
             Dim martin = CInt(Dossier("Chantier Martin"))
-            Dim ordre = Function(id As Integer) CInt(Valeur(Sql("Ordre", id)))
+            Dim ordre = Function(id As Integer) CInt(Colonne("Ordre", id))
             Menu(vue.Arbre, "Descendre", dupont)
-            Assert.Same(dupont, dupont.ParentNode.Nodes.LastNode)
+            Assert.Same(dupont, dupont.ParentNode.Nodes.Last())
             Assert.True(ordre(banc.IdDossier) > ordre(martin), "descendu")
             Menu(vue.Arbre, "Monter", dupont)
             Assert.True(ordre(banc.IdDossier) < ordre(martin), "monté")
@@ -235,7 +210,7 @@ Public Class DossiersTests
     <Fact>
     Public Sub MarquerToutCommeLu_MarqueLesMessagesDuDossierSeulement()
         Using banc As New Banc, r As New Reponses(banc)
-            Dim vue = Monter(banc)
+            Dim vue = banc.Monter(attendu:=CStr(banc.IdDossier))
             Dim reception = Noeud(vue.Arbre, CInt(tClassementStandard.BoiteReception))
             vue.Liste.SelectionnerMails(reception)
             Banc.Attendre()
@@ -250,7 +225,7 @@ Public Class DossiersTests
     Public Sub ViderCorbeille_SupprimeLesMessagesDeLaCorbeille()
         Using banc As New Banc, r As New Reponses(banc)
             MessageRecu("Publicité", Corbeille)
-            Dim vue = Monter(banc)
+            Dim vue = banc.Monter(attendu:=CStr(banc.IdDossier))
             Dim bac = Noeud(vue.Arbre, Corbeille)
             vue.Liste.SelectionnerMails(bac)
             Banc.Attendre()
@@ -266,7 +241,7 @@ Public Class DossiersTests
     Public Sub Copier_DeplaceUnDossierImapAvecSesMessagesEtSousDossiers()
         Dim connecter = Function()
             Dim c As New Chilkat.Imap With {.Port = 1143}
-            Assert.True(c.Connect("127.0.0.1") AndAlso c.Login("test2@valnenia.local", "motdepasse"), c.LastErrorText)
+            Assert.True(c.Connect("127.0.0.1") AndAlso c.Login("test2@exemple.local", "motdepasse"), c.LastErrorText)
             Return c
         End Function
         Dim imap As Chilkat.Imap = connecter(), controle As Chilkat.Imap = connecter()
@@ -283,27 +258,32 @@ Public Class DossiersTests
                 For Each b In {source, source & sep & "Sous", destination}
                     Assert.True(imap.CreateMailbox(b), imap.LastErrorText)
                 Next
-                Dim mail As New Chilkat.Email With {.Subject = "Plans du garage", .Body = "Bonjour.", .From = "be@cabinet.example"}
-                mail.AddTo("", "test2@valnenia.local")
-                Assert.True(imap.AppendMail(source, mail), imap.LastErrorText)
-                imap.SelectMailbox(source)
+                Dim mail As New MimeKit.MimeMessage With {.Subject = "Plans du garage", .Body = New MimeKit.TextPart("plain") With {.Text = "Bonjour."}}
+                mail.From.Add(New MimeKit.MailboxAddress("", "be@cabinet.example"))
+                mail.To.Add(New MimeKit.MailboxAddress("", "test2@exemple.local"))
+                Using c As New MailKit.Net.Imap.ImapClient()
+                    c.Connect("127.0.0.1", 1143, MailKit.Security.SecureSocketOptions.None)
+                    c.Authenticate("test2@exemple.local", "motdepasse")
+                    c.GetFolder(source).Append(New MailKit.AppendRequest(mail))
+                End Using
+                Assert.True(imap.SelectMailbox(source), imap.LastErrorText)
                 Dim uid = imap.GetAllUids.GetId(0)
-                Banc.Executer(Banc.Catalogue, "UPDATE [UTILISATEURS] SET [TypeMail] = 2, [Mail] = 'test2@valnenia.local' WHERE [Login] = 'demo'")
-                MessageRecu("Plans du garage", 0, "test2@valnenia.local", source, uid)
-                Dim vue = Monter(banc, imap)
-                Assert.True(Attendre(Function() Noeud(vue.Arbre, destination) IsNot Nothing))
+                Banc.Executer(Banc.Catalogue, "UPDATE [UTILISATEURS] SET [TypeMail] = 2, [Mail] = 'test2@exemple.local' WHERE [Login] = 'demo'")
+                MessageRecu("Plans du garage", 0, "test2@exemple.local", source, uid)
+                Dim vue = banc.Monter(New MesMessages(Banc.Serveur, Banc.Catalogue, "demo") With {.ConnexionIMAP = imap})
+                Assert.True(Banc.Attendre(Function() Noeud(vue.Arbre, destination) IsNot Nothing))
                 ' The inbox's reading closes the connection at its end; the module opens another.
-                Assert.True(Attendre(Function() Not imap.IsConnected))
+                Assert.True(Banc.Attendre(Function() Not imap.IsConnected))
                 imap = connecter()
                 vue.Arbre.Messages.ConnexionIMAP = imap
                 r.Destination = destination
                 Menu(vue.Arbre, "DeplacerVers", Noeud(vue.Arbre, source))
-                Assert.True(Attendre(Function() Not boites().Contains(source)), String.Join(" / ", banc.Erreurs))
+                Assert.True(Banc.Attendre(Function() Not boites().Contains(source)), String.Join(" / ", banc.Erreurs))
                 Assert.Contains(copie & sep & "Sous", boites())
                 Assert.Equal(copie, CStr(Valeur("SELECT [Classement] FROM [MESSAGE] WHERE [Objet] = N'Plans du garage'")))
                 controle.SelectMailbox(copie)
                 Assert.Equal(1, controle.NumMessages)
-                Assert.True(Attendre(Function() Noeud(vue.Arbre, copie) IsNot Nothing AndAlso Noeud(vue.Arbre, source) Is Nothing))
+                Assert.True(Banc.Attendre(Function() Noeud(vue.Arbre, copie) IsNot Nothing AndAlso Noeud(vue.Arbre, source) Is Nothing))
                 Assert.Same(Noeud(vue.Arbre, destination), Noeud(vue.Arbre, copie).ParentNode)
                 Assert.Empty(banc.Erreurs)
             End Using

@@ -1,37 +1,29 @@
-' Jobs of part 003 around the message window (PLAN.md): open a message, open a .mailx, new / reply /
-' forward / send with the sent copy (SMTP through stubs/Mail, internal messages through the base),
+' Jobs of part 003 around the message window: open a message, open a .mailx, new / reply /
+' forward / send with the sent copy (SMTP behind Chilkat's licence check through stubs/Mail, internal messages through the base),
 ' print, export .mailx, the header and signature (frm_Signatures).
 Imports Messages
 
 Public Class FenetreMessageTests
 
-    ''' <summary>The module of demo, its tree and list shown, the folder "Chantier Dupont" (its one message, from collegue) selected.</summary>
-    Private Shared Function Monter(banc As Banc) As (M As MesMessages, Liste As Liste_Message.Liste_Message)
-        Dim m As New MesMessages(Banc.Serveur, Banc.Catalogue, "demo")
-        Dim arbre As New Arbre_Dossier
-        Dim liste As New Liste_Message.Liste_Message
-        banc.Afficher(arbre, liste)
-        arbre.Messages = m
-        liste.Messages = m
-        liste.Arbre_Dossiers = arbre
-        liste.Initialiser()
-        arbre.GenererDossier()
-        Banc.Attendre()
-        liste.SelectionnerMails(arbre.RechercherDossierParTag(CStr(banc.IdDossier), Nothing))
-        Banc.Attendre()
-        Return (m, liste)
-    End Function
-
     Private Shared Function Fenetres() As List(Of frm_Message)
         Return Application.OpenForms.OfType(Of frm_Message).ToList
     End Function
 
+    ''' <summary>A field's text; an address field's recipients, joined by ";".</summary>
     Private Shared Function Texte(f As frm_Message, champ As String) As String
-        Return CType(Banc.Champ(f, champ), Control).Text
+        Dim c = Banc.Champ(f, champ)
+        If TypeOf c Is ChampAdresseDestinataire Then Return String.Join(";", CType(Banc.Champ(c, "Destinataires"), DataTable).Rows.Cast(Of DataRow).Select(Function(r) r("Adresse")))
+        Return CType(c, Control).Text
     End Function
 
+    ''' <summary>Types in a field; in an address field, each address of the ";" list, confirmed as on leaving the field.</summary>
     Private Shared Sub Ecrire(f As frm_Message, champ As String, valeur As String)
-        CType(Banc.Champ(f, champ), Control).Text = valeur
+        Dim c = CType(Banc.Champ(f, champ), Control)
+        If TypeOf c IsNot ChampAdresseDestinataire Then c.Text = valeur : Exit Sub
+        For Each a In valeur.Split(";"c)
+            CType(Banc.Champ(c, "TxtDest"), TextBoxBase).AppendText(a)
+            c.GetType.GetMethod("Valider", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(c, Nothing)
+        Next
     End Sub
 
     Private Shared Sub Cliquer(f As Form, bouton As String)
@@ -39,17 +31,8 @@ Public Class FenetreMessageTests
         Banc.Attendre()
     End Sub
 
-    Private Shared Function Compter(sql As String) As Integer
-        Return CInt(Banc.Lire(Banc.CatalogueMessages, sql))
-    End Function
-
-    ''' <summary>Waits (up to 20 s) for the send thread.</summary>
-    Private Shared Function Attendre(condition As Func(Of Boolean)) As Boolean
-        For i = 1 To 100
-            If condition() Then Return True
-            Banc.Attendre()
-        Next
-        Return condition()
+    Private Shared Function Compter(sql As String, ParamArray valeurs As Object()) As Integer
+        Return CInt(Banc.Lire(Banc.CatalogueMessages, sql, valeurs))
     End Function
 
     Private Shared Sub SansErreur(banc As Banc)
@@ -66,7 +49,7 @@ Public Class FenetreMessageTests
     <Fact>
     Public Sub Ouvrir_MontreLeMessageDansSaFenetreUneSeuleFois()
         Using banc As New Banc
-            Dim vue = Monter(banc)
+            Dim vue = banc.Monter(dossier:=CStr(banc.IdDossier))
             vue.Liste.Ouvrir()
             Banc.Attendre()
             Dim f = Assert.Single(Fenetres())
@@ -92,7 +75,13 @@ Public Class FenetreMessageTests
         Using banc As New Banc
             Banc.Executer(Banc.CatalogueMessages, "UPDATE [MESSAGE] SET [TypeBody] = 2, [ListeDestinataireCc] = 'be@cabinet.example' WHERE [Objet] = N'Plans modifiés'")
             Dim contenu = AjouterPieceJointe()
-            Dim vue = Monter(banc)
+            Dim ms As New MemoryStream
+            Using d As New IO.Compression.DeflateStream(ms, IO.Compression.CompressionMode.Compress)
+                d.Write(contenu, 0, contenu.Length)
+            End Using
+            Banc.Executer(Banc.CatalogueMessages, "UPDATE [FICHIER] SET [Data] = @p0, [IsCompressed] = 1", ms.ToArray)
+            Dim vue = banc.Monter(dossier:=CStr(banc.IdDossier))
+            banc.CompressionDerriereLaLicence()
             Dim dossier = Path.Combine(Path.GetTempPath, "mailx_" & Guid.NewGuid.ToString("N"))
             Directory.CreateDirectory(dossier)
             Assert.True(vue.Liste.Exporter(dossier))
@@ -108,6 +97,10 @@ Public Class FenetreMessageTests
             Assert.Equal("Plans modifiés", Texte(f, "txt_Objet"))
             Assert.Equal("Luc Bernard", Texte(f, "txt_De"))
             Assert.Contains("rez-de-chaussée", Texte(f, "txt_Message"))
+            ' Forwarded from its window: the attachment goes with it.
+            Cliquer(f, "btn_Transferer")
+            Dim t = Fenetres().Single(Function(x) x IsNot f)
+            Assert.Equal({"plan.txt"}, CType(Banc.Champ(t, "lst_PJ"), ListBox).Items.Cast(Of String).ToArray)
             FermerFenetres()
             ' A file that is not an exported message opens no window.
             File.WriteAllText(fichier, "<Note>pas un message</Note>")
@@ -124,19 +117,25 @@ Public Class FenetreMessageTests
     Public Sub Nouveau_EnvoieParSmtpEtGardeLaCopieEnvoyee()
         Using banc As New Banc
             Banc.Executer(Banc.Catalogue, "UPDATE [UTILISATEURS] SET [PortSortant] = 2525 WHERE [Login] = 'demo'")
-            Dim vue = Monter(banc)
+            Dim vue = banc.Monter(dossier:=CStr(banc.IdDossier))
             Dim objet = "Essai " & Guid.NewGuid.ToString("N")
-            vue.Liste.Nouveau("test2@valnenia.local")
+            vue.Liste.Nouveau("test2@exemple.local")
             Banc.Attendre()
             Dim f = Assert.Single(Fenetres())
-            Assert.Equal("test2@valnenia.local", Texte(f, "txt_A"))
+            Assert.Equal("test2@exemple.local", Texte(f, "txt_A"))
             Ecrire(f, "txt_Objet", objet)
             Ecrire(f, "txt_Message", "Première ligne" & vbLf & "Seconde ligne")
             Cliquer(f, "btn_Envoyer")
             Assert.Empty(Fenetres())
-            ' The sent copy in "Éléments envoyés", and the mail in test2's mailbox.
-            Assert.True(Attendre(Function() Compter("SELECT COUNT(*) FROM [MESSAGE] WHERE [Objet] = N'" & objet & "' AND [IdClassement] = -2 AND [LoginA] = 'demo'") = 1), String.Join(" | ", banc.Erreurs))
-            Dim boite = Path.Combine(Path.GetDirectoryName(GetType(FenetreMessageTests).Assembly.Location), "../../../../.run/mail/mail/valnenia.local/test2")
+            ' From the window the send stops at Chilkat's licence check, keeping no copy.
+            Assert.True(Banc.Attendre(Function() banc.Erreurs.Any(Function(e) e.StartsWith("Impossible de se connecter au serveur SMTP") AndAlso e.Contains("locked"))))
+            Assert.Equal(0, Compter("SELECT COUNT(*) FROM [MESSAGE] WHERE [Objet] = @p0", objet))
+            banc.Erreurs.Clear()
+            ' Behind the check, the message the window composed sent through an SMTP session the test opens: the sent
+            ' copy in "Éléments envoyés", and the mail in test2's mailbox.
+            vue.M.Envoyer(f.NouveauMessageEnvoye, ReceptionTests.SessionSmtp())
+            Assert.True(Banc.Attendre(Function() Compter("SELECT COUNT(*) FROM [MESSAGE] WHERE [Objet] = @p0 AND [IdClassement] = -2 AND [LoginA] = 'demo'", objet) = 1), String.Join(" | ", banc.Erreurs))
+            Dim boite = Path.Combine(Path.GetDirectoryName(GetType(FenetreMessageTests).Assembly.Location), "../../../../.run/mail/mail/exemple.local/test2")
             Dim recu = Directory.GetFiles(boite, "*", SearchOption.AllDirectories).Select(Function(x) File.ReadAllText(x)).FirstOrDefault(Function(x) x.Contains(objet))
             Assert.NotNull(recu)
             Assert.Contains("Seconde ligne", recu)
@@ -149,7 +148,7 @@ Public Class FenetreMessageTests
     <Fact>
     Public Sub Repondre_CiteLeMessageEtLEnvoieEnInterne()
         Using banc As New Banc
-            Dim vue = Monter(banc)
+            Dim vue = banc.Monter(dossier:=CStr(banc.IdDossier))
             vue.Liste.Repondre()
             Banc.Attendre()
             Dim f = Assert.Single(Fenetres())
@@ -170,15 +169,17 @@ Public Class FenetreMessageTests
     <Fact>
     Public Sub Imprimer_MontreLApercuDuMessage()
         Using banc As New Banc
-            Dim vue = Monter(banc)
+            Banc.Executer(Banc.CatalogueMessages, "UPDATE [MESSAGE] SET [TypeBody] = 2 WHERE [Objet] = N'Plans modifiés'")
+            Dim vue = banc.Monter(dossier:=CStr(banc.IdDossier))
             vue.Liste.Imprimer()
             Banc.Attendre()
             Dim apercu = Assert.Single(Application.OpenForms.OfType(Of DevExpress.XtraReports.UI.ReportPreviewForm).ToList)
-            Dim lu = String.Join(vbLf, apercu.Lines)
+            Dim lu = String.Join(vbLf, CType(Banc.Champ(Banc.Champ(apercu, "m_Report"), "Lines"), List(Of String)))
             apercu.Close()
             Assert.Contains("Plans modifiés", lu)
             Assert.Contains("Luc Bernard <collegue@messages.local>", lu)
             Assert.Contains("Claire Martin", lu)
+            Assert.Contains("Voici les plans modifiés du rez-de-chaussée.", lu)
             SansErreur(banc)
             vue.M.Dispose()
         End Using
@@ -217,7 +218,7 @@ Public Class FenetreMessageTests
     <Fact>
     Public Sub Enregistrer_GardeLeBrouillonSansEnvoyer()
         Using banc As New Banc
-            Dim vue = Monter(banc)
+            Dim vue = banc.Monter(dossier:=CStr(banc.IdDossier))
             vue.Liste.Nouveau("collegue@messages.local")
             Banc.Attendre()
             Dim f = Assert.Single(Fenetres())
@@ -231,18 +232,72 @@ Public Class FenetreMessageTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' A message to a distribution list (a contact and a user), an outside address and a user: the users get their
+    ''' internal message, the mail built for SMTP goes to the list's contact and the outside address only.
+    ''' </summary>
     <Fact>
-    Public Sub Envoyer_SansServeurSmtpNeGardeAucuneCopie()
+    Public Sub Envoyer_UneListeUneAdresseEtUnUtilisateur()
         Using banc As New Banc
-            Banc.Executer(Banc.Catalogue, "UPDATE [UTILISATEURS] SET [PortSortant] = 2599 WHERE [Login] = 'demo'")
-            Dim vue = Monter(banc)
-            vue.Liste.Nouveau("test2@valnenia.local")
+            Banc.Executer(Banc.Catalogue, "DELETE FROM [CONTACT_LISTE_DIFFUSION]")
+            Banc.Executer(Banc.Catalogue, "INSERT INTO [CONTACT_LISTE_DIFFUSION] ([Libelle], [estPrive], [Login]) VALUES (N'Equipe Dupont', 0, 'demo')")
+            Dim liste = CInt(Banc.Lire(Banc.Catalogue, "SELECT MAX([Id]) FROM [CONTACT_LISTE_DIFFUSION]"))
+            Banc.Executer(Banc.Catalogue, "INSERT INTO [CONTACT_LISTE_DIFFUSION_CONTACTS] ([IdListe], [Type], [Libelle], [Adresse]) VALUES (@p0, 1, N'Paul Durand', 'paul@durand.example')", liste)
+            Banc.Executer(Banc.Catalogue, "INSERT INTO [CONTACT_LISTE_DIFFUSION_CONTACTS] ([IdListe], [Type], [Libelle], [Adresse]) VALUES (@p0, 0, 'collegue', '')", liste)
+            Dim vue = banc.Monter(dossier:=CStr(banc.IdDossier))
+            vue.Liste.Nouveau("")
             Banc.Attendre()
             Dim f = Assert.Single(Fenetres())
-            Ecrire(f, "txt_Objet", "Jamais parti")
+            Ecrire(f, "txt_A", "Equipe Dupont;test2@exemple.local;demo")
+            Ecrire(f, "txt_Objet", "Réunion équipe Dupont")
             Cliquer(f, "btn_Envoyer")
-            Assert.True(Attendre(Function() banc.Erreurs.Any(Function(e) e.Contains("Impossible de se connecter au serveur SMTP"))))
-            Assert.Equal(0, Compter("SELECT COUNT(*) FROM [MESSAGE] WHERE [Objet] = N'Jamais parti'"))
+            Assert.Empty(Fenetres())
+            Assert.Equal("paul@durand.example;test2@exemple.local", f.NouveauMessageEnvoye.Destinataire)
+            Assert.Equal(2, Compter("SELECT COUNT(*) FROM [MESSAGE] WHERE [Objet] = N'Réunion équipe Dupont' AND [LoginA] IN ('collegue', 'demo') AND [MessageInterne] = 1 AND [IdClassement] = -1"))
+            vue.M.Dispose()
+        End Using
+    End Sub
+
+    ' Recipients that are no addresses: the field's address check (Verifier_Mail) refuses them, so only the user is sent to.
+    <Fact>
+    Public Sub Envoyer_RefuseCeQuiNEstPasUneAdresse()
+        Using banc As New Banc
+            Dim vue = banc.Monter(dossier:=CStr(banc.IdDossier))
+            vue.Liste.Nouveau("")
+            Banc.Attendre()
+            Dim f = Assert.Single(Fenetres())
+            Ecrire(f, "txt_A", "pas-une-adresse;atelier.vitrerie.example;collegue")
+            Assert.Equal("collegue", Texte(f, "txt_A"))
+            Cliquer(f, "btn_Envoyer")
+            Assert.Equal("collegue", f.NouveauMessageEnvoye.Destinataire)
+            SansErreur(banc)
+            vue.M.Dispose()
+        End Using
+    End Sub
+
+    ' A draft saved, opened again from "Brouillons", finished and sent: the mail is built for SMTP (the send stops
+    ' at Chilkat's licence check) and the draft leaves "Brouillons".
+    <Fact>
+    Public Sub Brouillon_RouvertTermineEtEnvoye_QuitteLesBrouillons()
+        Using banc As New Banc
+            Dim vue = banc.Monter(dossier:=CStr(banc.IdDossier))
+            vue.Liste.Nouveau("test2@exemple.local")
+            Banc.Attendre()
+            Ecrire(Fenetres.Single, "txt_Objet", "Compte rendu")
+            Cliquer(Fenetres.Single, "btn_Enregistrer")
+            FermerFenetres()
+            vue.Liste.SelectionnerMails(vue.Arbre.RechercherDossierParTag(CStr(CInt(tClassementStandard.Brouillons)), Nothing))
+            Banc.Attendre()
+            vue.Liste.Ouvrir()
+            Banc.Attendre()
+            Dim f = Assert.Single(Fenetres())
+            Assert.Equal("test2@exemple.local", Texte(f, "txt_A"))
+            Ecrire(f, "txt_Message", "Le compte rendu est prêt.")
+            Cliquer(f, "btn_Envoyer")
+            Assert.Equal("test2@exemple.local", f.NouveauMessageEnvoye.Destinataire)
+            Assert.Contains("Le compte rendu est prêt.", f.NouveauMessageEnvoye.Message)
+            Assert.Equal(0, Compter("SELECT COUNT(*) FROM [MESSAGE] WHERE [Objet] = N'Compte rendu' AND [IdClassement] = -5"))
+            FermerFenetres()
             vue.M.Dispose()
         End Using
     End Sub
@@ -251,14 +306,8 @@ Public Class FenetreMessageTests
     Private Shared Function AjouterPieceJointe() As Byte()
         Dim contenu = Text.Encoding.UTF8.GetBytes(String.Concat(Enumerable.Repeat("Plan RDC, cote 2,50 m. ", 200)))
         Dim id = CLng(Banc.Lire(Banc.CatalogueMessages, "SELECT [Id] FROM [MESSAGE] WHERE [Objet] = N'Plans modifiés'"))
-        Banc.Executer(Banc.CatalogueMessages, "UPDATE [MESSAGE] SET [PieceJointe] = 1 WHERE [Id] = " & id)
-        Using c As New SqlConnection(Banc.Connexion(Banc.CatalogueMessages))
-            c.Open()
-            Dim cmd As New SqlCommand("INSERT INTO [FICHIER] ([IdMessage], [Libelle], [Extension], [Data], [IsCompressed], [TypePJ]) VALUES (@Id, N'plan', N'.txt', @Data, 0, 1)", c)
-            cmd.Parameters.AddWithValue("@Id", id)
-            cmd.Parameters.Add("@Data", SqlDbType.VarBinary, -1).Value = contenu
-            cmd.ExecuteNonQuery()
-        End Using
+        Banc.Executer(Banc.CatalogueMessages, "UPDATE [MESSAGE] SET [PieceJointe] = 1 WHERE [Id] = @p0", id)
+        Banc.Executer(Banc.CatalogueMessages, "INSERT INTO [FICHIER] ([IdMessage], [Libelle], [Extension], [Data], [IsCompressed], [TypePJ]) VALUES (@p0, N'plan', N'.txt', @p1, 0, 1)", id, contenu)
         Return contenu
     End Function
 
@@ -267,7 +316,8 @@ Public Class FenetreMessageTests
         Using banc As New Banc
             Banc.Executer(Banc.Catalogue, "UPDATE [UTILISATEURS] SET [InsererSignatureMail] = 1, [SignatureMail] = N'<p>Claire Martin, conductrice de travaux</p>' WHERE [Login] = 'demo'")
             Dim contenu = AjouterPieceJointe()
-            Dim vue = Monter(banc)
+            Dim vue = banc.Monter(dossier:=CStr(banc.IdDossier))
+            banc.CompressionDerriereLaLicence()
             vue.Liste.Transferer()
             Banc.Attendre()
             Dim f = Assert.Single(Fenetres())
@@ -288,7 +338,6 @@ Public Class FenetreMessageTests
                 a.FillByIdMessage(t, id)
                 Assert.Equal(contenu, New PiecesJointe(t.Single).GetData)
             End Using
-            ' (The preview's attachment icons need the Windows shell: that box is the attachments' part, not the window's.)
             Assert.DoesNotContain(banc.Erreurs, Function(e) e.StartsWith("Message ["))
             vue.M.Dispose()
         End Using

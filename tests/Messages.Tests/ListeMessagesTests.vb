@@ -1,4 +1,4 @@
-' Group E of part 003 (PLAN.md), in the message list: delete, move (dialog, drag and drop), flag, read
+' Jobs of part 003 in the message list: delete, move (dialog, drag and drop), flag, read
 ' state; attachments (open, save, copy); the sender's other messages; display options and grid layout.
 Imports System.IO.Compression
 Imports System.Reflection
@@ -9,27 +9,12 @@ Imports Messages
 
 Public Class ListeMessagesTests
 
-    ' The host's part (the tree beside the list), without the preview pane.
-    Private Shared Function Monter(banc As Banc, m As MesMessages) As (Arbre As Arbre_Dossier, Liste As Liste_Message.Liste_Message)
-        Dim arbre As New Arbre_Dossier
-        Dim liste As New Liste_Message.Liste_Message
-        banc.Afficher(arbre, liste)
-        arbre.Messages = m
-        liste.Messages = m
-        liste.Arbre_Dossiers = arbre
-        GetType(Liste_Message.Liste_Message).GetField("Disposition", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(liste, Liste_Message.Liste_Message.tModeDispositionApercu.Aucun)
-        liste.Initialiser()
-        arbre.GenererDossier()
-        Banc.Attendre()
-        Return (arbre, liste)
-    End Function
-
     Private Shared Function Ouvrir() As MesMessages
         Return New MesMessages(Banc.Serveur, Banc.Catalogue, "demo")
     End Function
 
     ' Shows a folder and selects its messages of these subjects, as the user clicks (and Ctrl+clicks) them.
-    Private Shared Sub Choisir(vue As (Arbre As Arbre_Dossier, Liste As Liste_Message.Liste_Message), dossier As Integer, ParamArray objets As String())
+    Private Shared Sub Choisir(vue As (M As MesMessages, Arbre As Arbre_Dossier, Liste As Liste_Message.Liste_Message), dossier As Integer, ParamArray objets As String())
         vue.Liste.SelectionnerMails(vue.Arbre.RechercherDossierParTag(CStr(dossier), Nothing))
         Banc.Attendre()
         Dim grille As Object = CType(Banc.Champ(vue.Liste, "gridControl_Message"), XtraGrid.GridControl).MainView
@@ -47,7 +32,7 @@ Public Class ListeMessagesTests
     End Function
 
     Private Shared Function Colonne(objet As String, nom As String) As Object
-        Return Banc.Lire(Banc.CatalogueMessages, "SELECT [" & nom & "] FROM [MESSAGE] WHERE [Objet] = N'" & objet & "'")
+        Return Banc.Lire(Banc.CatalogueMessages, "SELECT [" & nom & "] FROM [MESSAGE] WHERE [Objet] = @p0", objet)
     End Function
 
     ' Answers the next dialog of type T (the test's own answer, on the window's loop).
@@ -91,7 +76,7 @@ Public Class ListeMessagesTests
     <Fact>
     Public Sub Supprimer_AnnulerPuisDeplacerDansLesElementsSupprimesPuisEffacer()
         Using banc As New Banc, m = Ouvrir()
-            Dim vue = Monter(banc, m)
+            Dim vue = banc.Monter(m, apercu:=False)
             Choisir(vue, Recue, Devis)
             Repondre(Of XtraEditors.XtraMessageBoxForm)(banc, Sub(f) f.DialogResult = DialogResult.Cancel)
             vue.Liste.Supprimer()
@@ -112,7 +97,7 @@ Public Class ListeMessagesTests
     <Fact>
     Public Sub Deplacer_ParLaFenetreDeChoixDuDossier()
         Using banc As New Banc, m = Ouvrir()
-            Dim vue = Monter(banc, m)
+            Dim vue = banc.Monter(m, apercu:=False)
             Choisir(vue, Recue, Devis, Reunion)
             Repondre(Of frm_DeplacerDossier)(banc, Sub(f)
                                                         f.monTree_DossierBAL.FocusedNode = Noeud(f.monTree_DossierBAL.Nodes, CStr(banc.IdDossier))
@@ -129,9 +114,14 @@ Public Class ListeMessagesTests
     <Fact>
     Public Sub Deplacer_ParGlisserDeposerSurUnDossierDeLArbre()
         Using banc As New Banc, m = Ouvrir()
-            Dim vue = Monter(banc, m)
-            Choisir(vue, Recue, Devis)
-            Dim selection = vue.Liste.MessagesEnSelection
+            Dim vue = banc.Monter(m, apercu:=False)
+            Choisir(vue, Recue, Devis, Reunion)
+            ' The press on one of the two selected rows, where the drag starts: the list takes it and both stay selected.
+            Dim d = CType(Banc.Champ(Banc.Champ(vue.Liste, "gridControl_Message"), "Display"), DataGridView)
+            Dim r = d.GetCellDisplayRectangle(2, 0, False)
+            d.GetType.GetMethod("OnMouseDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(d, {New MouseEventArgs(MouseButtons.Left, 1, r.X + 2, r.Y + 2, 0)})
+            Assert.NotNull(Banc.Champ(vue.Liste, "m_HitInfo_DragDrop"))
+            Dim selection = CType(Banc.Champ(vue.Liste, "_Selection_Messages"), List(Of MyMessage)).ToList
             Dim arbre = CType(vue.Arbre.monTree_DossierBAL, Control)
             Dim deposer = Sub(tag As Integer)
                               Dim n = CType(Banc.Champ(vue.Arbre.RechercherDossierParTag(CStr(tag), Nothing), "TreeNode"), TreeNode)
@@ -146,7 +136,7 @@ Public Class ListeMessagesTests
             Assert.Equal(-1, Dossier(Devis))
             deposer(banc.IdDossier)
             Assert.Equal(banc.IdDossier, Dossier(Devis))
-            Assert.Equal(-1, Dossier(Reunion))
+            Assert.Equal(banc.IdDossier, Dossier(Reunion))
             Assert.Empty(banc.Erreurs)
         End Using
     End Sub
@@ -154,7 +144,7 @@ Public Class ListeMessagesTests
     <Fact>
     Public Sub Indicateur_MisEtOteSurLesMessagesChoisis()
         Using banc As New Banc, m = Ouvrir()
-            Dim vue = Monter(banc, m)
+            Dim vue = banc.Monter(m, apercu:=False)
             Choisir(vue, Recue, Devis, Reunion)
             vue.Liste.MettreFlag(True)
             Assert.Equal(1, CInt(Colonne(Devis, "Flag")))
@@ -173,7 +163,7 @@ Public Class ListeMessagesTests
     <Fact>
     Public Sub LuNonLu_DesMessagesChoisisPuisDeToutLeDossier()
         Using banc As New Banc, m = Ouvrir()
-            Dim vue = Monter(banc, m)
+            Dim vue = banc.Monter(m, apercu:=False)
             Choisir(vue, Recue, Devis)
             vue.Liste.MarquerCommeLu(False, False)
             Assert.False(CBool(Colonne(Devis, "EstLu")))
@@ -192,6 +182,7 @@ Public Class ListeMessagesTests
     <Fact>
     Public Sub PiecesJointes_EnregistreesOuvertesEtCopiees()
         Using banc As New Banc, m = Ouvrir()
+            banc.CompressionDerriereLaLicence()
             Dim id = CLng(Colonne(Devis, "Id"))
             Dim texte = Text.Encoding.UTF8.GetBytes("Devis : 12 fenêtres")
             Dim ms As New MemoryStream
@@ -199,14 +190,7 @@ Public Class ListeMessagesTests
                 d.Write(texte, 0, texte.Length)
             End Using
             For Each f In {({"devis", ".txt", ms.ToArray, True}), ({"note", ".courx", texte, False})}
-                Using c As New SqlConnection(Banc.Connexion(Banc.CatalogueMessages))
-                    c.Open()
-                    Dim cmd As New SqlCommand("INSERT INTO [FICHIER] ([IdMessage], [Libelle], [Extension], [Data], [IsCompressed], [TypePJ]) VALUES (@p0, @p1, @p2, @p3, @p4, 1)", c)
-                    For i = 0 To 4
-                        cmd.Parameters.AddWithValue("@p" & i, If(i = 0, id, f(i - 1)))
-                    Next
-                    cmd.ExecuteNonQuery()
-                End Using
+                Banc.Executer(Banc.CatalogueMessages, "INSERT INTO [FICHIER] ([IdMessage], [Libelle], [Extension], [Data], [IsCompressed], [TypePJ]) VALUES (@p0, @p1, @p2, @p3, @p4, 1)", id, f(0), f(1), f(2), f(3))
             Next
             Dim lignes As New dst_Messages.FICHIERDataTable
             Call New dst_MessagesTableAdapters.FICHIERTableAdapter().FillByIdMessage(lignes, id)
@@ -224,11 +208,17 @@ Public Class ListeMessagesTests
             pjNote.Ouvrir(True)
             Assert.NotEqual(dossier, Path.GetDirectoryName(pjNote.CheminComplet))
             Assert.Equal(texte, File.ReadAllBytes(pjNote.CheminComplet))
-            ' Copy: the selected attachments go to the clipboard as files.
-            Dim apercu = Banc.Champ(Monter(banc, m).Liste, "Apercu_Message")
-            CType(Banc.Champ(apercu, "ListViewExPj"), ListView).Items.Add(New ListViewItem("devis.txt") With {.Tag = pjDevis, .Selected = True})
+            ' Copy: the preview lists both attachments; the selected ones go to the clipboard as files.
+            Banc.Executer(Banc.CatalogueMessages, "UPDATE [MESSAGE] SET [PieceJointe] = 1 WHERE [Id] = @p0", id)
+            Dim vue = banc.Monter(m)
+            Choisir(vue, Recue, Devis)
+            Dim apercu = Banc.Champ(vue.Liste, "Apercu_Message")
+            Dim liste = CType(Banc.Champ(apercu, "ListViewExPj"), ListView)
+            Assert.True(Banc.Attendre(Function() liste.Items.Count = 2))
+            Assert.Equal({"devis.txt", "note.courx"}, liste.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).ToArray)
+            liste.Items(1).Selected = True
             apercu.GetType.GetMethod("CopierPJ", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(apercu, Nothing)
-            Assert.Equal({chemin}, CType(Clipboard.GetDataObject.GetData(DataFormats.FileDrop), String()))
+            Assert.Equal(texte, File.ReadAllBytes(Assert.Single(CType(Clipboard.GetDataObject.GetData(DataFormats.FileDrop), String()))))
             Assert.Single(banc.Erreurs)
         End Using
     End Sub
@@ -238,9 +228,9 @@ Public Class ListeMessagesTests
         Using banc As New Banc, m = Ouvrir()
             For Each x In {({"Plan A", "be@cab.fr", "-1"}), ({"Plan B", "be@cab.fr", CStr(banc.IdDossier)}), ({"Plan C", "be@cab.fr", "-4"}), ({"Autre", "x@cab.fr", "-1"})}
                 Banc.Executer(Banc.CatalogueMessages, "INSERT INTO [MESSAGE] ([DateAjout], [DateReception], [Flag], [Objet], [LoginA], [LoginDe], [Mail_De], [MessageInterne], [IdClassement], [Compte], [EstLu], [MessageLu]) " &
-                                                      "VALUES ('2026-12-10', '2026-12-10', 0, N'" & x(0) & "', 'demo', '', '" & x(1) & "', 0, " & x(2) & ", 'demo@messages.local', 1, 1)")
+                                                      "VALUES ('2026-12-10', '2026-12-10', 0, @p0, 'demo', '', @p1, 0, @p2, 'demo@messages.local', 1, 1)", x(0), x(1), CInt(x(2)))
             Next
-            Dim vue = Monter(banc, m)
+            Dim vue = banc.Monter(m, apercu:=False)
             Choisir(vue, Recue, "Plan A")
             Using f As New frm_Mails_Expediteur(vue.Liste.MessagesEnSelection.Single)
                 f.Connexion_SQL = m.Connexion_Valnenia
@@ -249,47 +239,64 @@ Public Class ListeMessagesTests
                 Assert.Equal("Messages de be@cab.fr", f.Text)
                 Dim grille = CType(Banc.Champ(f, "gridView_Mails"), Grid.GridView)
                 Dim objets = Enumerable.Range(0, grille.RowCount).Select(Function(i) CType(grille.GetRow(i), MessageAvecDossier)).ToList
-                Assert.Equal({"Plan B", "Plan C"}, objets.Select(Function(x) x.Objet).OrderBy(Function(x) x))
+                ' The subject cells, as the grid shows them.
+                Assert.Equal({"Plan B", "Plan C"}, Enumerable.Range(0, grille.RowCount).Select(Function(i) grille.GetRowCellDisplayText(i, grille.Columns.ColumnByFieldName("Objet"))).OrderBy(Function(x) x))
                 Assert.Equal("Chantier Dupont", objets.Single(Function(x) x.Objet = "Plan B").Dossier)
             End Using
             Assert.Empty(banc.Erreurs)
         End Using
     End Sub
 
+    ' The display options saved (EnregistrerParametres) are drawn at the next start of the host, in the banded
+    ' list (CustomDrawCell): unread and read messages in their colours, no cell lines.
     <Fact>
-    Public Sub Affichage_LesPolicesDesOptionsVontAuxMessagesLusEtNonLus()
-        Using banc As New Banc, m = Ouvrir()
-            Dim vue = Monter(banc, m)
-            m.AppliquerNouveauxParametres("Arial", 10, New MesMessages.Memorisation_Font With {.Activer = True, .FamilyName = "DejaVu Serif", .Size = 11, .Style = Drawing.FontStyle.Italic, .Color = Drawing.Color.DarkRed},
-                                          New MesMessages.Memorisation_Font With {.Activer = False, .FamilyName = "DejaVu Sans", .Size = 9})
-            For Each nom In {"AdvBandedView_Messages", "GridView_ClassementDossier"}
-                Dim conditions = CType(Banc.Champ(vue.Liste, nom), Grid.GridView).FormatConditions.Cast(Of XtraGrid.StyleFormatCondition)
-                Dim condNonLu = conditions.Single(Function(c) Not CBool(c.Value1)).Appearance
-                Assert.Equal(11.0F, condNonLu.Font.Size)
-                Assert.True(condNonLu.Font.Italic)
-                Assert.Equal(Drawing.Color.DarkRed.ToArgb, condNonLu.ForeColor.ToArgb)
-                ' The read messages' display is not enabled: their condition keeps the designer's font.
-                Assert.NotEqual(9.0F, If(conditions.Single(Function(c) CBool(c.Value1)).Appearance.Font?.Size, 0F))
-            Next
-            Assert.Empty(banc.Erreurs)
+    Public Sub Affichage_LesOptionsEnregistreesSontDessineesAuDemarrageSuivant()
+        Using banc As New Banc
+            Using f = Banc.Demarrer()
+                Dim m = CType(Banc.Champ(f, "m_Messages"), MesMessages)
+                m.AppliquerNouveauxParametres("Arial", 10, New MesMessages.Memorisation_Font With {.Activer = True, .FamilyName = "DejaVu Serif", .Size = 11, .Style = Drawing.FontStyle.Bold, .Color = Drawing.Color.DarkRed},
+                                              New MesMessages.Memorisation_Font With {.Activer = True, .FamilyName = "DejaVu Sans", .Size = 11, .Color = Drawing.Color.SeaGreen})
+                m.EnregistrerParametres()
+            End Using
+            Using f = Banc.Demarrer()
+                f.Width = 800
+                Banc.Attendre()
+                Dim grille = CType(Banc.Champ(Banc.Champ(f, "m_Liste"), "gridControl_Message"), XtraGrid.GridControl)
+                Assert.Equal("AdvBandedView_Messages", grille.MainView.Name)
+                Dim vue As Object = grille.MainView
+                Dim d = CType(Banc.Champ(grille, "Display"), DataGridView)
+                ' The colours drawn in the row of Devis (not the focused row), all messages unread, then all read;
+                ' its last line is no cell line.
+                Dim couleurs = Function(lu As Boolean)
+                                   CType(Banc.Champ(f, "m_Liste"), Liste_Message.Liste_Message).MarquerCommeLu(lu, True)
+                                   Banc.Attendre()
+                                   Dim image As New Drawing.Bitmap(d.Width, d.Height)
+                                   d.DrawToBitmap(image, New Drawing.Rectangle(0, 0, d.Width, d.Height))
+                                   Dim r = d.GetRowDisplayRectangle(Enumerable.Range(0, d.RowCount).First(Function(i) CType(vue.GetRow(i), MyMessage).Objet = Devis), False)
+                                   Return (From y In Enumerable.Range(r.Y, r.Height) From x In Enumerable.Range(0, r.Width) Select image.GetPixel(x, y).ToArgb).ToList
+                               End Function
+                Dim nonLu = couleurs(False)
+                Assert.Contains(Drawing.Color.DarkRed.ToArgb, nonLu)
+                Assert.False(nonLu.Skip(nonLu.Count - 20).All(Function(c) c = d.GridColor.ToArgb))
+                Assert.Contains(Drawing.Color.SeaGreen.ToArgb, couleurs(True))
+            End Using
         End Using
     End Sub
 
+    ' The list's layout, saved when the host closes, comes back at its next start.
     <Fact>
-    Public Sub MiseEnForme_EnregistreeDansLeRegistrePuisRestauree()
-        Using banc As New Banc, m = Ouvrir()
-            Dim vue = Monter(banc, m)
-            Dim tableau = CType(Banc.Champ(vue.Liste, "GridView_ClassementDossier"), Grid.GridView)
-            Dim objet = tableau.Columns.Cast(Of XtraGrid.Columns.GridColumn).Single(Function(c) c.Name = "col_Objet")
-            Dim dateColonne = tableau.Columns.Cast(Of XtraGrid.Columns.GridColumn).Single(Function(c) c.Name = "col_Date")
-            objet.Width = 321
-            vue.Liste.EnregistrerMiseEnForme()
-            objet.Width = 40
-            tableau.ClearSorting()
-            vue.Liste.ChargerMiseEnForme()
-            Assert.Equal(321, objet.Width)
-            Assert.Equal(Data.ColumnSortOrder.Descending, dateColonne.SortOrder)
-            Assert.Empty(banc.Erreurs)
+    Public Sub MiseEnForme_EnregistreeALaFermeturePuisRestaureeAuDemarrage()
+        Using banc As New Banc
+            Dim largeur = 250 + Date.Now.Second
+            Dim objet = Function(f As Form) CType(Banc.Champ(Banc.Champ(f, "m_Liste"), "GridView_ClassementDossier"), Grid.GridView).Columns.Cast(Of XtraGrid.Columns.GridColumn).Single(Function(c) c.Name = "col_Objet")
+            Using f = Banc.Demarrer()
+                objet(f).Width = largeur
+                Banc.Attendre()
+                f.Close()
+            End Using
+            Using f = Banc.Demarrer()
+                Assert.Equal(largeur, objet(f).Width)
+            End Using
         End Using
     End Sub
 End Class

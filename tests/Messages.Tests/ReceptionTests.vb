@@ -1,54 +1,34 @@
-' Receiving in part 003 (group D): POP3, IMAP (behind Chilkat's licence check: the test opens the IMAP session
-' itself), Exchange (its stand-in over the IMAP server) and internal messages, into the messages base, with the
-' UIDLs that keep a second receive from adding duplicates. Mail of test1@valnenia.local on stubs/Mail.
+' Receiving in part 003: POP3 and IMAP (both stop at Chilkat's licence check: behind it the test opens the session
+' itself and hands the module what it fetches), Exchange (its stand-in over the IMAP server), the automatic receive
+' and internal messages, into the messages base. Mail of test1@exemple.local on stubs/Mail.
 Imports Messages
 
 Public Class ReceptionTests
-    Private Const Adresse As String = "test1@valnenia.local"
+    Private Const Adresse As String = "test1@exemple.local"
     Private Const UrlExchange As String = "https://127.0.0.1:1143/EWS/Exchange.asmx?ssl=no&smtp=2525"
 
     ''' <summary>The user testD reading test1 (TypeMail 1 POP, 2 IMAP, 3 Exchange), and an internal message from demo waiting for it.</summary>
-    Private Shared Sub Utilisateur(typeMail As Integer, port As Integer, Optional motDePasse As String = "motdepasse", Optional garder As Boolean = True)
+    Private Shared Sub Utilisateur(typeMail As Integer, port As Integer)
         Banc.Executer(Banc.Catalogue, "INSERT INTO [UTILISATEURS] ([Login], [TypeDroits], [Nom], [Prenom], [Mail], [Desactive], [TypeMail], [Serveur_POP], [Serveur_SMTP], [PortServeur], [PortSortant], [MailTimeout], [Password_Serveur_POP], [GarderMessageServeur], [DateEntree], [DateHeureCreation]) " &
-                                      "VALUES ('testD', 0, 'Test', 'D', '" & Adresse & "', 0, " & typeMail & ", '127.0.0.1', '127.0.0.1', " & port & ", 2525, 1, '" & motDePasse & "', " & If(garder, 1, 0) & ", '2020-01-06', '2020-01-06')")
+                                      "VALUES ('testD', 0, 'Test', 'D', @p0, 0, @p1, '127.0.0.1', '127.0.0.1', @p2, 2525, 1, 'motdepasse', 1, '2020-01-06', '2020-01-06')", Adresse, typeMail, port)
         Banc.Executer(Banc.CatalogueMessages, "DELETE FROM [MESSAGE_UIDL] WHERE [Login] = 'testD'")
-        Banc.Executer(Banc.CatalogueMessages, "INSERT INTO [MESSAGE] ([DateAjout], [MessageLu], [Flag], [Objet], [Message], [Importance], [PieceJointe], [LoginA], [LoginDe], [MessageInterne], [IdClassement], [Classement], [EstLu], [TypeBody], [MailEnvoi]) " &
-                                              "VALUES ('2026-12-15 08:00:00', 0, 0, N'Note interne D', N'Passe au bureau.', 1, 0, 'testD', 'demo', 1, -1, 'INBOX', 0, 2, 0)")
+        Banc.Executer(Banc.CatalogueMessages, "INSERT INTO [MESSAGE] ([DateAjout], [MessageLu], [Flag], [Objet], [Message], [Importance], [PieceJointe], [LoginA], [LoginDe], [LoginDePlus], [Mail_De], [ListeDestinataire], [ListeDestinataireCc], [ListeDestinataireCci], [MessageInterne], [IdClassement], [Classement], [EstLu], [TypeBody], [MailEnvoi]) " &
+                                              "VALUES ('2026-12-15 08:00:00', 0, 0, N'Note interne D', N'Passe au bureau.', 1, 0, 'testD', 'demo', N'Claire Martin', 'demo@messages.local', 'testD', '', '', 1, -1, 'INBOX', 0, 2, 0)")
     End Sub
 
-    ''' <summary>Sends a mail to test1 through the SMTP server; its subject.</summary>
-    Private Shared Function Envoyer() As String
+    ''' <summary>Sends a mail (plain text unless given) from test2 to test1 through the SMTP server; its subject.</summary>
+    Friend Shared Function Envoyer(Optional objet As String = Nothing, Optional corps As MimeKit.MimeEntity = Nothing) As String
         Dim m As New MimeKit.MimeMessage()
-        m.From.Add(New MimeKit.MailboxAddress("Luc Bernard", "test2@valnenia.local"))
+        m.From.Add(New MimeKit.MailboxAddress("Luc Bernard", "test2@exemple.local"))
         m.To.Add(New MimeKit.MailboxAddress("", Adresse))
-        m.Subject = "Réception D " & Guid.NewGuid.ToString("N")
-        m.Body = New MimeKit.TextPart("plain") With {.Text = "Bonjour"}
+        m.Subject = If(objet, "Réception D " & Guid.NewGuid.ToString("N"))
+        m.Body = If(corps, New MimeKit.TextPart("plain") With {.Text = "Bonjour"})
         Using s As New MailKit.Net.Smtp.SmtpClient()
             s.Connect("127.0.0.1", 2525, MailKit.Security.SecureSocketOptions.None)
             s.Send(m)
             s.Disconnect(True)
         End Using
         Return m.Subject
-    End Function
-
-    ''' <summary>The host's part: the module of testD, its tree and list shown, a folder chosen (the tree's own choice, else the tag).</summary>
-    Private Shared Function Monter(banc As Banc, Optional m As MesMessages = Nothing, Optional tag As String = Nothing) As Liste_Message.Liste_Message
-        If m Is Nothing Then m = New MesMessages(Banc.Serveur, Banc.Catalogue, "testD")
-        Dim arbre As New Arbre_Dossier
-        Dim liste As New Liste_Message.Liste_Message
-        banc.Afficher(arbre, liste)
-        arbre.Messages = m
-        liste.Messages = m
-        liste.Arbre_Dossiers = arbre
-        liste.Initialiser()
-        arbre.GenererDossier()
-        For i = 1 To 100
-            Banc.Attendre()
-            If tag Is Nothing OrElse arbre.RechercherDossierParTag(tag, Nothing) IsNot Nothing Then Exit For
-        Next
-        If tag IsNot Nothing Then liste.SelectionnerMails(arbre.RechercherDossierParTag(tag, Nothing))
-        Banc.Attendre()
-        Return liste
     End Function
 
     ''' <summary>
@@ -59,6 +39,29 @@ Public Class ReceptionTests
         Dim imap As New Chilkat.Imap With {.Port = 1143}
         Assert.True(imap.Connect("127.0.0.1") AndAlso imap.Login(Adresse, "motdepasse"), imap.LastErrorText)
         Return imap
+    End Function
+
+    ''' <summary>Behind the licence check (the module's POP session stops there): the newest mail of test1 with that subject,
+    ''' as a POP session the test opens fetches it.</summary>
+    Friend Shared Function Recu(objet As String) As Chilkat.Email
+        Using pop As New Chilkat.MailMan With {.MailHost = "127.0.0.1", .MailPort = 1110, .PopUsername = Adresse, .PopPassword = "motdepasse"}
+            Dim uidls = pop.GetUidls
+            For i = uidls.Count - 1 To 0 Step -1
+                Dim mail = pop.FetchEmail(uidls.GetString(i))
+                If mail.Subject = objet Then Return mail
+            Next
+        End Using
+        Return Nothing
+    End Function
+
+    ''' <summary>Hands a fetched mail to the POP receive's storing (AjouterNouveauMessage: the row, its UIDL, the rules).</summary>
+    Friend Shared Sub Stocker(liste As Liste_Message.Liste_Message, mail As Chilkat.Email)
+        GetType(Liste_Message.Liste_Message).GetMethod("AjouterNouveauMessage", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(liste, {mail, "", True})
+    End Sub
+
+    ''' <summary>Behind the licence check (OuvrirSMTP and the send stop there): an SMTP session of the local server the test opens.</summary>
+    Friend Shared Function SessionSmtp() As Chilkat.MailMan
+        Return New Chilkat.MailMan With {.SmtpHost = "127.0.0.1", .SmtpPort = 2525}
     End Function
 
     ''' <summary>One receive as the host's "Envoyer/Recevoir" starts it (Actualiser), waited for; the states it showed.</summary>
@@ -81,73 +84,72 @@ Public Class ReceptionTests
         Return etats
     End Function
 
-    Private Shared Function Compter(condition As String) As Integer
-        Return CInt(Banc.Lire(Banc.CatalogueMessages, "SELECT COUNT(*) FROM [MESSAGE] WHERE [LoginA] = 'testD' AND " & condition))
+    Private Shared Function Compter(condition As String, ParamArray valeurs As Object()) As Integer
+        Return CInt(Banc.Lire(Banc.CatalogueMessages, "SELECT COUNT(*) FROM [MESSAGE] WHERE [LoginA] = 'testD' AND " & condition, valeurs))
     End Function
 
     Private Shared Function InterneRecu() As Boolean
-        Return Compter("[MessageInterne] = 1 AND [DateReception] IS NOT NULL AND [Compte] = '" & Adresse & "'") = 1
+        Return Compter("[MessageInterne] = 1 AND [DateReception] IS NOT NULL AND [Compte] = @p0", Adresse) = 1
     End Function
 
     <Fact>
-    Public Sub Pop_RecoitLesMailsEtLesMessagesInternes_SansDoublonAuSecondPassage()
+    Public Sub Pop_SArreteAuVerrouDeLicence_RecoitLesInternes_EtRangeLeMailRecuDerriereLeVerrou()
         Using banc As New Banc
             Utilisateur(1, 1110)
             Dim objet = Envoyer()
-            Dim liste = Monter(banc)
-            Assert.Contains("Fin: Tous les dossiers sont à jour.", Recevoir(liste))
-            Dim total = Compter("1 = 1")
-            Assert.Equal(1, Compter("[Objet] = N'" & objet & "' AND [IdClassement] = -1 AND [Mail_De] = 'test2@valnenia.local' AND [TypeBody] = 2"))
+            Dim liste = banc.Monter(login:="testD").Liste
+            Dim etats = Recevoir(liste)
+            Assert.Contains("Erreur: Impossible de se connecter au serveur.", etats)
+            Assert.Contains("Fin: Tous les dossiers sont à jour.", etats)
             Assert.True(InterneRecu())
-            Assert.Equal(total - 1, CInt(Banc.Lire(Banc.CatalogueMessages, "SELECT COUNT(*) FROM [MESSAGE_UIDL] WHERE [Login] = 'testD' AND [Compte] = '" & Adresse & "'")))
-            Recevoir(liste)
-            Assert.Equal(total, Compter("1 = 1"))
+            Assert.Equal(0, Compter("[Objet] = @p0", objet))
+            Stocker(liste, Recu(objet))
+            Assert.Equal(1, Compter("[Objet] = @p0 AND [IdClassement] = -1 AND [Mail_De] = 'test2@exemple.local' AND [TypeBody] = 2", objet))
+            Assert.Equal(1, CInt(Banc.Lire(Banc.CatalogueMessages, "SELECT COUNT(*) FROM [MESSAGE_UIDL] WHERE [Login] = 'testD' AND [Compte] = @p0", Adresse)))
             Assert.Empty(banc.Erreurs)
         End Using
     End Sub
 
     <Fact>
-    Public Sub Pop_ServeurInjoignableOuMauvaisMotDePasse_SignaleLErreurEtRecoitLesInternes()
-        For Each cas In {(Port:=1, MotDePasse:="motdepasse", Erreur:="Erreur: Impossible de se connecter au serveur."),
-                         (Port:=1110, MotDePasse:="faux", Erreur:="Erreur: Erreur d'authentification.")}
-            Using banc As New Banc
-                Utilisateur(1, cas.Port, cas.MotDePasse)
-                Dim etats = Recevoir(Monter(banc))
-                Assert.Contains(cas.Erreur, etats)
-                Assert.Contains("Fin: Tous les dossiers sont à jour.", etats)
-                Assert.True(InterneRecu())
-                Assert.Equal(1, Compter("1 = 1"))
-            End Using
-        Next
-    End Sub
-
-    <Fact>
-    Public Sub Pop_SansGarderLesMessagesSurLeServeur_LesEnRetire()
+    Public Sub Interne_EnvoyeDeLaFenetre_RecuParLeDestinataire_QueSaRegleRange()
         Using banc As New Banc
-            Utilisateur(1, 1110, garder:=False)
-            Dim objet = Envoyer()
-            Recevoir(Monter(banc))
-            Assert.Equal(1, Compter("[Objet] = N'" & objet & "'"))
-            Using pop As New MailKit.Net.Pop3.Pop3Client()
-                pop.Connect("127.0.0.1", 1110, MailKit.Security.SecureSocketOptions.None)
-                pop.Authenticate(Adresse, "motdepasse")
-                Assert.Equal(0, pop.Count)
-            End Using
+            Utilisateur(1, 1110)
+            Banc.Executer(Banc.CatalogueMessages, "INSERT INTO [MESSAGE_CLASSEMENT] ([Login], [Libelle], [IdParent], [Compte], [Imap], [Ordre]) VALUES ('testD', N'Notes', -1, @p0, 0, 0)", Adresse)
+            Dim dossier = CInt(Banc.Lire(Banc.CatalogueMessages, "SELECT [IdClassement] FROM [MESSAGE_CLASSEMENT] WHERE [Login] = 'testD'"))
+            Banc.Executer(Banc.CatalogueMessages, "DELETE FROM [MESSAGE_REGLE]")
+            Banc.Executer(Banc.CatalogueMessages, "INSERT INTO [MESSAGE_REGLE] ([Login], [Compte], [Active], [Libelle], [Condition], [Action], [Action_Valeur], [Ordre]) VALUES ('testD', @p0, 1, N'Notes', '[Objet] = ''Note de chantier''', @p1, @p2, 1)", Adresse, CInt(Editeur_Regle.tTypeAction.Deplacer_Dans_Dossier), CStr(dossier))
+            ' demo writes twice to testD from the message window.
+            Dim demo = banc.Monter().Liste
+            For i = 1 To 2
+                demo.Nouveau("testD")
+                Banc.Attendre()
+                Dim f = Application.OpenForms.OfType(Of frm_Message).Single
+                CType(Banc.Champ(f, "txt_Objet"), Control).Text = "Note de chantier"
+                CType(Banc.Champ(f, "btn_Envoyer"), ToolStripButton).PerformClick()
+                Banc.Attendre()
+            Next
+            Dim liste = banc.Monter(login:="testD").Liste
+            Dim recus As New List(Of String)
+            AddHandler liste.MessageRecieved, Sub(m, d) recus.Add(m.Objet)
+            Recevoir(liste)
+            Assert.Equal(2, Compter("[Objet] = N'Note de chantier' AND [IdClassement] = @p0 AND [Compte] = @p1", dossier, Adresse))
+            Assert.Equal({"Note de chantier", "Note de chantier"}, recus.Where(Function(o) o = "Note de chantier"))
         End Using
     End Sub
 
     <Fact>
-    Public Sub Automatique_AttendLeDelaiDeSynchronisationAvantDeRecevoir()
+    Public Sub Automatique_LanceParLHoteUneFoisLeDossierChoisi_RecoitApresLeDelai()
         Using banc As New Banc
             Utilisateur(1, 1110)
             Banc.Executer(Banc.Catalogue, "UPDATE [UTILISATEURS] SET [Activer_Synchro_Message] = 1, [Temps_Synchro_Message] = 1 WHERE [Login] = 'testD'")
-            Dim liste = Monter(banc)
-            liste.Demarrer_ActualiserMessage()
-            For i = 1 To 15
-                Banc.Attendre()
-            Next
-            liste.Arreter_ActualiserMessage()
-            Assert.False(InterneRecu())
+            Dim liste = banc.Monter(login:="testD").Liste
+            Try
+                ' Nothing before the minute of Temps_Synchro_Message, the internal message after it, with no F9.
+                Assert.False(InterneRecu())
+                Assert.True(Banc.Attendre(AddressOf InterneRecu) OrElse Banc.Attendre(AddressOf InterneRecu))
+            Finally
+                liste.Arreter_ActualiserMessage()
+            End Try
         End Using
     End Sub
 
@@ -155,7 +157,7 @@ Public Class ReceptionTests
     Public Sub Imap_SArreteAuVerrouDeLicence()
         Using banc As New Banc
             Utilisateur(2, 1143)
-            Dim etats = Recevoir(Monter(banc))
+            Dim etats = Recevoir(banc.Monter(login:="testD").Liste)
             Assert.Contains("Erreur: Erreur d'enregistrement de la DLL.", etats)
             Assert.DoesNotContain("Fin: Tous les dossiers sont à jour.", etats)
             Assert.False(InterneRecu())
@@ -169,10 +171,10 @@ Public Class ReceptionTests
             Dim objet = Envoyer()
             Dim m As New MesMessages(Banc.Serveur, Banc.Catalogue, "testD")
             m.ConnexionIMAP = SessionImap()
-            Dim liste = Monter(banc, m)
+            Dim liste = banc.Monter(m).Liste
             m.ConnexionIMAP = SessionImap()
             Assert.Contains("Fin: Tous les dossiers sont à jour.", Recevoir(liste))
-            Assert.Equal(1, Compter("[Objet] = N'" & objet & "' AND [Classement] = 'INBOX' AND [Uidl] IS NOT NULL"))
+            Assert.Equal(1, Compter("[Objet] = @p0 AND [Classement] = 'INBOX' AND [Uidl] IS NOT NULL", objet))
             Assert.Equal(1, Compter("[MessageInterne] = 1 AND [DateReception] IS NOT NULL AND [Classement] = '-7'"))
             Dim total = Compter("1 = 1")
             m.ConnexionIMAP = SessionImap()
@@ -182,25 +184,37 @@ Public Class ReceptionTests
     End Sub
 
     <Fact>
-    Public Sub Exchange_RecoitParLeServeurTrouve_OuSignaleLeServeurIntrouvable()
+    Public Sub Exchange_F9EtLaNotificationAmenentLesNouveauxMails_OuLeServeurIntrouvableEstSignale()
         Try
             Environment.SetEnvironmentVariable("EXCHANGE_URL", UrlExchange)
             Using banc As New Banc
                 Utilisateur(3, 0)
-                Dim objet = Envoyer()
-                Dim liste = Monter(banc, tag:="INBOX")
-                ' The mails of the folder shown come in with its loading (ChangementDeDossier), then the receive.
-                Dim chargement = Banc.Champ(liste, "_SelectionDossier")
-                For i = 1 To 300
-                    If Not CBool(Banc.Champ(chargement, "EnCours")) Then Exit For
-                    Banc.Attendre()
-                Next
+                Dim vue = banc.Monter(login:="testD")
+                Dim liste = vue.Liste
+                Dim arbre As TreeView = vue.Arbre.Arbre
+                Assert.True(Banc.Attendre(Function() arbre.Nodes.Count = 4))
+                Assert.Equal({"Brouillons", "Éléments supprimés", "Éléments envoyés", "INBOX"}, arbre.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text))
+                Assert.Empty(Application.OpenForms.OfType(Of DevExpress.XtraSplashScreen.WaitForm))
+                ' The user's click on the inbox row: one AfterFocusNode, for that row.
+                Dim focus As New List(Of String)
+                AddHandler vue.Arbre.Arbre.AfterFocusNode, Sub(s, e) focus.Add(CStr(e.Node.Tag))
+                Dim inbox = arbre.Nodes(3), p = arbre.PointToScreen(New Drawing.Point(inbox.Bounds.X + 5, inbox.Bounds.Y + inbox.Bounds.Height \ 2))
+                Diagnostics.Process.Start("xdotool", "mousemove " & p.X & " " & p.Y & " click 1").WaitForExit()
+                Assert.True(Banc.Attendre(Function() focus.Count > 0))
+                Banc.Attendre()
+                Assert.Equal({"INBOX"}, focus)
+                ' The mails of the folder shown come in with its loading (ChangementDeDossier); F9 brings the new ones.
+                Assert.True(Banc.Attendre(Function() Not CBool(Banc.Champ(Banc.Champ(liste, "_SelectionDossier"), "EnCours"))))
+                Dim objets = {Envoyer(), Envoyer()}
                 Assert.Contains("Fin: Tous les dossiers sont à jour.", Recevoir(liste))
-                Assert.Equal(1, Compter("[Objet] = N'" & objet & "' AND [Classement] = 'INBOX' AND [MessageID] LIKE 'INBOX|%'"))
+                Assert.True(Banc.Attendre(Function() objets.All(Function(o) Compter("[Objet] = @p0 AND [Classement] = 'INBOX' AND [MessageID] LIKE 'INBOX|%'", o) = 1)))
                 Assert.True(InterneRecu())
+                ' One more, pushed by the streaming notification with no F9.
+                Dim pousse = Envoyer()
+                Assert.True(Banc.Attendre(Function() Compter("[Objet] = @p0 AND [Classement] = 'INBOX'", pousse) = 1))
                 Assert.Empty(banc.Erreurs)
             End Using
-            ' Without the setting, autodiscover looks for the domain valnenia.local, which doesn't resolve.
+            ' Without the setting, autodiscover looks for the domain exemple.local, which doesn't resolve.
             Environment.SetEnvironmentVariable("EXCHANGE_URL", Nothing)
             Using banc As New Banc
                 Utilisateur(3, 0)

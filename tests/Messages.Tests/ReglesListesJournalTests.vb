@@ -1,4 +1,4 @@
-' Jobs of part 003 (group F): the rules (edited in their dialogs, applied to incoming messages, junk
+' Jobs of part 003: the rules (edited in their dialogs, applied to incoming messages, junk
 ' senders), the distribution lists and the choice of recipients, a message filed in the journal
 ' (ACTIONS). The dialogs are worked as a user does, by the driver below.
 Imports System.Reflection
@@ -59,9 +59,12 @@ Public Class ReglesListesJournalTests
     End Function
 
     ''' <summary>The rows of a query, each as its columns joined by "|".</summary>
-    Private Shared Function Lignes(catalog As String, sql As String) As String()
+    Private Shared Function Lignes(catalog As String, sql As String, ParamArray valeurs As Object()) As String()
         Dim t As New DataTable
         Using a As New SqlDataAdapter(sql, Banc.Connexion(catalog))
+            For i = 0 To valeurs.Length - 1
+                a.SelectCommand.Parameters.AddWithValue("@p" & i, valeurs(i))
+            Next
             a.Fill(t)
         End Using
         Return t.Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray)).ToArray
@@ -70,30 +73,13 @@ Public Class ReglesListesJournalTests
     ''' <summary>A message of demo in the inbox, from that sender; returns its Id.</summary>
     Private Shared Function Recu(objet As String, de As String) As Integer
         Banc.Executer(Banc.CatalogueMessages, "INSERT INTO [MESSAGE] ([DateAjout], [MessageLu], [Flag], [Objet], [Importance], [LoginA], [Mail_De], [IdClassement], [Compte]) " &
-                            "VALUES ('2026-12-15 08:00:00', 0, 0, N'" & objet & "', 1, 'demo', '" & de & "', -1, 'demo@messages.local')")
+                            "VALUES ('2026-12-15 08:00:00', 0, 0, @p0, 1, 'demo', @p1, -1, 'demo@messages.local')", objet, de)
         Return CInt(Banc.Lire(Banc.CatalogueMessages, "SELECT MAX([Id]) FROM [MESSAGE]"))
     End Function
 
     Private Shared Sub Regle(ordre As Integer, libelle As String, condition As String, action As Editeur_Regle.tTypeAction, valeur As String, Optional active As Boolean = True)
-        Banc.Executer(Banc.CatalogueMessages, "INSERT INTO [MESSAGE_REGLE] ([Login], [Compte], [Active], [Libelle], [Condition], [Action], [Action_Valeur], [Ordre]) VALUES ('demo', 'demo@messages.local', " & If(active, 1, 0) & ", N'" & libelle & "', N'" & condition.Replace("'", "''") & "', " & CInt(action) & ", " & If(valeur Is Nothing, "NULL", "'" & valeur & "'") & ", " & ordre & ")")
+        Banc.Executer(Banc.CatalogueMessages, "INSERT INTO [MESSAGE_REGLE] ([Login], [Compte], [Active], [Libelle], [Condition], [Action], [Action_Valeur], [Ordre]) VALUES ('demo', 'demo@messages.local', @p0, @p1, @p2, @p3, @p4, @p5)", active, libelle, condition, CInt(action), valeur, ordre)
     End Sub
-
-    ''' <summary>The module of demo, its tree and list shown, the folder "Chantier Dupont" (its one message, from collegue) selected.</summary>
-    Private Shared Function Monter(banc As Banc) As (M As MesMessages, Arbre As Arbre_Dossier, Liste As Liste_Message.Liste_Message)
-        Dim m As New MesMessages(Banc.Serveur, Banc.Catalogue, "demo")
-        Dim arbre As New Arbre_Dossier
-        Dim liste As New Liste_Message.Liste_Message
-        banc.Afficher(arbre, liste)
-        arbre.Messages = m
-        liste.Messages = m
-        liste.Arbre_Dossiers = arbre
-        liste.Initialiser()
-        arbre.GenererDossier()
-        Banc.Attendre()
-        liste.SelectionnerMails(arbre.RechercherDossierParTag(CStr(banc.IdDossier), Nothing))
-        Banc.Attendre()
-        Return (m, arbre, liste)
-    End Function
 
     Private Shared Sub Nettoyer()
         Banc.Executer(Banc.CatalogueMessages, "DELETE FROM [MESSAGE_REGLE]")
@@ -107,7 +93,7 @@ Public Class ReglesListesJournalTests
     Public Sub ListeDistribution_CreeeAvecSesMembresEtEnregistree()
         Using banc As New Banc
             Nettoyer()
-            Dim vue = Monter(banc)
+            Dim vue = banc.Monter(dossier:=CStr(banc.IdDossier))
             Piloter(AddressOf vue.Liste.GererListes,
                 Etape(Of frm_ListeDistribution)(Sub(f) Cliquer(f, "btn_Creer_Liste")),
                 Etape(Of frm_CreerListe)(Sub(f)
@@ -164,7 +150,7 @@ Public Class ReglesListesJournalTests
     Public Sub Regles_CreeesDansLeursFenetresEtEnregistrees()
         Using banc As New Banc
             Nettoyer()
-            Dim vue = Monter(banc)
+            Dim vue = banc.Monter(dossier:=CStr(banc.IdDossier))
             Piloter(AddressOf vue.Liste.GererRegles,
                 Etape(Of frm_FiltreMessage)(Sub(f) Cliquer(f, "btn_Ajouter")),
                 Etape(Of frm_Regles)(Sub(f)
@@ -181,10 +167,19 @@ Public Class ReglesListesJournalTests
                             Saisir(f, "txt_TitreRegle", "Publicité")
                             Cliquer(f, "btn_Valider")
                                      End Sub),
+                Etape(Of frm_FiltreMessage)(Sub(f) Cliquer(f, "btn_Ajouter")),
+                Etape(Of frm_Regles)(Sub(f)
+                            f.Editeur.Filtre = "Contains([Objet], 'Devis')"
+                            f.Editeur.Action = Editeur_Regle.tTypeAction.Transferer
+                            f.Editeur.Action_Valeur = "paul@durand.example"
+                            Saisir(f, "txt_TitreRegle", "Devis")
+                            Cliquer(f, "btn_Valider")
+                                     End Sub),
                 Etape(Of frm_FiltreMessage)(Sub(f) Cliquer(f, "btn_OK")))
             Assert.Empty(banc.Erreurs)
             Assert.Equal({"1|Chantier|demo|demo@messages.local|True|Contains([Objet], 'chantier')|[Objet] LIKE '%chantier%'|0|" & banc.IdDossier,
-                          "2|Publicité|demo|demo@messages.local|True|[Mail_De] = 'pub@spam.example'|[Mail_De] = 'pub@spam.example'|1|"},
+                          "2|Publicité|demo|demo@messages.local|True|[Mail_De] = 'pub@spam.example'|[Mail_De] = 'pub@spam.example'|1|",
+                          "3|Devis|demo|demo@messages.local|True|Contains([Objet], 'Devis')|[Objet] LIKE '%Devis%'|7|paul@durand.example"},
                          Lignes(Banc.CatalogueMessages, "SELECT Ordre, Libelle, Login, Compte, Active, Condition, Condition_SQL, Action, Action_Valeur FROM MESSAGE_REGLE ORDER BY Ordre"))
             vue.M.Dispose()
         End Using
@@ -203,7 +198,7 @@ Public Class ReglesListesJournalTests
             Regle(1, "Chantier", "Contains([Objet], 'chantier')", Editeur_Regle.tTypeAction.Deplacer_Dans_Dossier, CStr(banc.IdDossier))
             Regle(2, "Luc", "[Mail_De] = 'luc@bernard.example'", Editeur_Regle.tTypeAction.Mettre_Importance, "2")
             Regle(3, "Devis", "Contains([Objet], 'Devis')", Editeur_Regle.tTypeAction.Mettre_Dans_Corbeille, Nothing, False)
-            Dim vue = Monter(banc)
+            Dim vue = banc.Monter(dossier:=CStr(banc.IdDossier))
             Dim ids = {Recu("Point chantier", "paul@durand.example"), Recu("Devis toiture", "luc@bernard.example"), Recu("Offre chantier", "pub@spam.example")}
             For Each id In ids
                 Using t As New dst_Messages.MESSAGEDataTable, ta As New dst_MessagesTableAdapters.MESSAGETableAdapter
@@ -212,7 +207,7 @@ Public Class ReglesListesJournalTests
                     ta.Update(t)
                 End Using
             Next
-            Assert.Equal({banc.IdDossier & "|1", "-1|2", "-6|1"}, Lignes(Banc.CatalogueMessages, "SELECT IdClassement, Importance FROM MESSAGE WHERE Id >= " & ids(0) & " ORDER BY Id"))
+            Assert.Equal({banc.IdDossier & "|1", "-1|2", "-6|1"}, Lignes(Banc.CatalogueMessages, "SELECT IdClassement, Importance FROM MESSAGE WHERE Id >= @p0 ORDER BY Id", ids(0)))
             Assert.Empty(banc.Erreurs)
             vue.M.Dispose()
         End Using
@@ -223,7 +218,7 @@ Public Class ReglesListesJournalTests
     Public Sub ExpediteurBloquePuisApprouve()
         Using banc As New Banc
             Nettoyer()
-            Dim vue = Monter(banc)
+            Dim vue = banc.Monter(dossier:=CStr(banc.IdDossier))
             vue.Liste.BloquerExpediteur()
             Banc.Attendre()
             Assert.Equal({"0|collegue@messages.local|[Mail_De] = 'collegue@messages.local'|0|-6"}, Lignes(Banc.CatalogueMessages, "SELECT Ordre, Libelle, Condition, Action, Action_Valeur FROM MESSAGE_REGLE"))
@@ -239,7 +234,7 @@ Public Class ReglesListesJournalTests
 
     ''' <summary>
     ''' The selected message filed in the journal: an ACTIONS row (the mail, its subject, its author, the
-    ''' .mailx exported in the common folder) and its contact; a second filing is refused.
+    ''' PDF exported in the common folder, with the message's text) and its contact; a second filing is refused.
     ''' </summary>
     <Fact>
     Public Sub Journal_MessageClasseUneSeuleFois()
@@ -248,17 +243,22 @@ Public Class ReglesListesJournalTests
         Using banc As New Banc
             Nettoyer()
             Try
-                Banc.Executer(Banc.Catalogue, "UPDATE [CONFIG] SET [REPERTOIRE_ValneNia] = '" & soc & "'")
+                Banc.Executer(Banc.Catalogue, "UPDATE [CONFIG] SET [REPERTOIRE_ValneNia] = @p0", soc)
                 Banc.Executer(Banc.Catalogue, "INSERT INTO [CONTACT] ([Nom], [Affiche_Comme], [Mail_1], [Archive]) VALUES (N'Bernard', N'Luc Bernard', 'collegue@messages.local', 0)")
                 Dim contact = CInt(Banc.Lire(Banc.Catalogue, "SELECT MAX([IdContact]) FROM [CONTACT]"))
-                Banc.Executer(Banc.CatalogueMessages, "UPDATE [MESSAGE] SET [IdContact] = " & contact & ", [MessageID] = '<plans@messages.local>' WHERE [Objet] = N'Plans modifiés'")
+                Banc.Executer(Banc.CatalogueMessages, "UPDATE [MESSAGE] SET [IdContact] = @p0, [MessageID] = '<plans@messages.local>', [TypeBody] = 2 WHERE [Objet] = N'Plans modifiés'", contact)
                 Dim id = CInt(Banc.Lire(Banc.CatalogueMessages, "SELECT [Id] FROM [MESSAGE] WHERE [Objet] = N'Plans modifiés'"))
-                Dim vue = Monter(banc)
-                Piloter(AddressOf vue.Liste.Creer_Evenement_Journal, Etape(Of frm_Envoyer_Journal)(Sub(f) Cliquer(f, "btn_Valider")))
-                Dim fichier = Path.Combine(soc, "Dossier Commun", "Plans modifiés.mailx")
+                Dim vue = banc.Monter(dossier:=CStr(banc.IdDossier))
+                Piloter(AddressOf vue.Liste.Creer_Evenement_Journal, Etape(Of frm_Envoyer_Journal)(Sub(f)
+                            CType(Banc.Champ(Banc.Champ(f, "m_Pre"), "cbo_Format_Mail"), DevExpress.XtraEditors.ImageComboBoxEdit).SelectedIndex = 2
+                            Cliquer(f, "btn_Valider")
+                        End Sub))
+                Dim fichier = Path.Combine(soc, "Dossier Commun", "Plans modifiés.pdf")
                 Assert.Equal({id & "|True|4|Plans modifiés|demo|0|" & fichier & "|" & contact},
                              Lignes(Banc.Catalogue, "SELECT a.IdMail, a.IsMail, a.TypeAction, a.ObjetAction, a.AuteurAction, a.EtatAction, a.PathFichier, c.IdContact FROM ACTIONS a JOIN ACTIONS_CONTACTS c ON c.IdAction = a.IdAction"))
-                Assert.True(File.Exists(fichier))
+                Using pdf = UglyToad.PdfPig.PdfDocument.Open(fichier)
+                    Assert.Contains("Voici les plans modifiés du rez-de-chaussée.", String.Concat(pdf.GetPages.Select(Function(p) p.Text)))
+                End Using
                 Assert.Contains(banc.Erreurs, Function(x) x.Contains("archivé avec succès"))
                 Piloter(AddressOf vue.Liste.Creer_Evenement_Journal)
                 Assert.Contains("déjà été archivé", banc.Erreurs.Last)

@@ -42,7 +42,11 @@ Public Class SmartkeyTests
     Private Function Ouvrir() As Form
         Dim f As New FrmProgrammationSmartkey
         m_Fenetres.Add(f)
-        Repondre(Sub() f.Show())
+        ' The ticks set from the key raise ItemCheck once the load's message is handled.
+        Repondre(Sub()
+                     f.Show()
+                     Application.DoEvents()
+                 End Sub)
         Return f
     End Function
 
@@ -62,7 +66,7 @@ Public Class SmartkeyTests
 
     Private Shared Function Coches(ByVal f As Form) As String
         Dim lst As CheckedListBoxControl = Trouver(Of CheckedListBoxControl)(f, "chk_lst_Modules")
-        Return String.Join(",", From i In Enumerable.Range(0, lst.Items.Count) Where lst.GetItemChecked(i) Select lst.Items(i).Value)
+        Return String.Join(",", From i In Enumerable.Range(0, lst.Items.Count) Where lst.Items(i).CheckState = CheckState.Checked Select lst.Items(i).Value)
     End Function
 
     Private Function Initialiser(ByVal f As Form) As String
@@ -110,21 +114,26 @@ Public Class SmartkeyTests
     Public Sub Somme_SuitLesCoches_EtLesCochesSuiventLaSomme()
         Dim f As Form = Ouvrir()
         Initialiser(f)
-        Dim lst As CheckedListBoxControl = Trouver(Of CheckedListBoxControl)(f, "chk_lst_Modules")
+        Dim lst As CheckedListBox = Trouver(Of CheckedListBox)(f, "chk_lst_Modules")
         Dim somme As TextEdit = Trouver(Of TextEdit)(f, "txt_Resultat_SommeModule")
         lst.SetItemChecked(0, True)
         lst.SetItemChecked(4, True)
         Assert.Equal("2049", somme.Text)
         Assert.True(Trouver(Of SimpleButton)(f, "btn_EcrireCle").Enabled)
         somme.Text = "22"
+        Application.DoEvents()
         Assert.Equal("2,4,16", Coches(f))
+        Assert.Equal("La clé SMARTKEY PR a été écrite avec la somme : 22.", Cliquer(f, "btn_EcrireCle"))
+        Dim g As Form = Ouvrir()
+        Assert.Equal("22", Trouver(Of TextEdit)(g, "txt_Resultat_SommeModule").Text)
+        Assert.True(Trouver(Of SimpleButton)(g, "btn_EcrireCle").Enabled)
     End Sub
 
     <Fact>
     Public Sub Ecrire_PR_LaSommeDesModules_EstRelue_PuisEffacee()
         Dim f As Form = Ouvrir()
         Initialiser(f)
-        Dim lst As CheckedListBoxControl = Trouver(Of CheckedListBoxControl)(f, "chk_lst_Modules")
+        Dim lst As CheckedListBox = Trouver(Of CheckedListBox)(f, "chk_lst_Modules")
         For Each i As Integer In {0, 2, 4}
             lst.SetItemChecked(i, True)
         Next
@@ -145,14 +154,14 @@ Public Class SmartkeyTests
         Assert.Contains("initialisée avec succès", Initialiser(f))
         Assert.True(Smartkey(f).Init)
         Trouver(Of Type_Module.TypeModule)(f, "TypeModule_Estimatif").NombreUser = 3
-        Trouver(Of Type_Module.TypeModule)(f, "TypeModule_CRC").NombreUser = 12
+        Trouver(Of Type_Module.TypeModule)(f, "TypeModule_CRC").NombreUser = 200
         Assert.Equal("Ecriture de la clé terminée avec succès", Cliquer(f, "btn_EcrireCle"))
 
         Dim g As Form = Ouvrir()
         Dim lus As Dictionary(Of Integer, Integer) = Smartkey(g).Users_Per_Modules
-        Assert.Equal(15, lus.Values.Sum())
+        Assert.Equal(203, lus.Values.Sum())
         Assert.Equal(3, lus(2))
-        Assert.Equal(12, lus(4096))
+        Assert.Equal(200, lus(4096))
         Assert.True(Trouver(Of Type_Module.TypeModule)(g, "TypeModule_CRC").Checked)
 
         Assert.Equal("La clé SMARTKEY NET a été effacée avec succès.", Cliquer(g, "btn_EffacerCle"))
@@ -177,7 +186,7 @@ Public Class SmartkeyTests
         Dim f As Form = Ouvrir()
         Assert.Equal("(Clé initialisée avec 'ECIBAT1')", Trouver(Of LabelControl)(f, "lbl_Init").Text)
         Assert.Equal("8", Coches(f))
-        Trouver(Of CheckedListBoxControl)(f, "chk_lst_Modules").SetItemChecked(0, True)
+        Trouver(Of CheckedListBox)(f, "chk_lst_Modules").SetItemChecked(0, True)
         Assert.Equal("La clé SMARTKEY PR n'a pu être écrite.", Cliquer(f, "btn_EcrireCle"))
         Assert.Equal("La clé SMARTKEY n'a pas pu être initialisée.", Initialiser(f))
         Assert.Equal("8", Coches(Ouvrir()))

@@ -144,9 +144,10 @@ Public Class Banc
 
     ''' <summary>
     ''' Clicks the Contacts button of FrmPrincipal (the program's own handler), answers every message
-    ''' box (kept in Messages) and closes the dialog once its synchronisation thread has ended.
+    ''' box (kept in Messages) and closes the dialog once its synchronisation thread has ended (after a
+    ''' click on its log link when asked).
     ''' </summary>
-    Public Sub Synchroniser(Optional ByVal calendrier As Boolean = False)
+    Public Sub Synchroniser(Optional ByVal calendrier As Boolean = False, Optional ByVal journal As Boolean = False)
         Dim vus As New HashSet(Of Form)
         Dim limite As Date = Now.AddMinutes(3)
         Using f As New FrmPrincipal()
@@ -169,7 +170,11 @@ Public Class Banc
                             Dim th As Thread = CType(GetType(Synchronisation_Contact).GetField(champ, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(o), Thread)
                             If (th.ThreadState And ThreadState.Stopped) = ThreadState.Stopped OrElse Now > limite Then
                                 vus.Add(o)
-                                o.BeginInvoke(New MethodInvoker(AddressOf o.Close))
+                                Dim lien As Control = o.Controls.Find("lblInfosActionContacts", True)(0)
+                                o.BeginInvoke(New MethodInvoker(Sub()
+                                                                    If journal Then GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(lien, {EventArgs.Empty})
+                                                                    o.Close()
+                                                                End Sub))
                             End If
                         ElseIf TypeOf o Is Synchronisation_Calendrier AndAlso Not boiteOuverte Then
                             ' The calendar sync runs on this thread: when this tick runs outside a message box, it has ended.

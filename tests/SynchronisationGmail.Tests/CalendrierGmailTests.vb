@@ -1,6 +1,5 @@
 ' Calendar ⇄ Google, run from FrmPrincipal's Calendrier button against the SQL Server and Google stand-ins.
 Imports Google.GData.Calendar
-Imports DevExpress.XtraScheduler
 
 <Collection("009")>
 Public Class CalendrierGmailTests
@@ -9,10 +8,11 @@ Public Class CalendrierGmailTests
     Public Sub PremierPassage_EnvoieLesRendezVousSimplesJourneeEtRecurrents()
         Dim b As New Banc()
         Dim demain As Date = Now.Date.AddDays(1)
-        Dim regle As New RecurrenceInfo With {.Type = RecurrenceType.Weekly, .WeekDays = WeekDays.Tuesday, .Range = RecurrenceRange.OccurrenceCount, .OccurrenceCount = 3, .Start = demain.AddHours(9)}
+        Dim regle As String = "<RecurrenceInfo Type=""Weekly"" Periodicity=""1"" Range=""OccurrenceCount"" OccurrenceCount=""3"" Start=""" & demain.AddHours(9).ToString("s") &
+            """ End=""0001-01-01T00:00:00"" WeekDays=""4"" WeekOfMonth=""None"" DayNumber=""1"" Month=""1"" />"
         Dim reunion As Integer = Banc.AjouterRendezVous("Réunion", demain.AddHours(10), demain.AddHours(11), rappel:="00:15:00")
         Banc.AjouterRendezVous("Séminaire", demain, demain.AddDays(1), journee:=True)
-        Banc.AjouterRendezVous("Point hebdo", demain.AddHours(9), demain.AddHours(10), recurrence:=regle.ToXml())
+        Banc.AjouterRendezVous("Point hebdo", demain.AddHours(9), demain.AddHours(10), recurrence:=regle)
 
         b.Synchroniser(calendrier:=True)
 

@@ -104,6 +104,20 @@ Public Class ContactsGmailTests
     End Sub
 
     <Fact>
+    Public Sub LeLienDuJournal_EcritLeJournalDuPassage()
+        Dim b As New Banc()
+        Banc.AjouterContact("Durand", "Paul", "paul@durand.fr", "0102030405")
+        Dim journal As String = Path.Combine(Path.GetTempPath(), "Log_Sync_Contacts.txt")
+        File.Delete(journal)
+
+        b.Synchroniser(journal:=True)
+
+        Dim texte As String = File.ReadAllText(journal)
+        Assert.Contains("Compte Gmail : " & b.Login, texte)
+        Assert.Contains("Création des contacts Valnenia dans Gmail...", texte)
+    End Sub
+
+    <Fact>
     Public Sub UnMotDePasseVideEstRefuse()
         Dim b As New Banc()
         Banc.Reglage("GmailPassword") = ""

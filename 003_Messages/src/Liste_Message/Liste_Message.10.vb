@@ -99,7 +99,7 @@ Partial Public Class Liste_Message
                         End If
                     End If
                 ' Exchange and Office 365 accounts store nothing here.
-                Case cls_Utilisateur.TtypeMail.Exchange
+                Case cls_Utilisateur.TtypeMail.Exchange, cls_Utilisateur.TtypeMail.Office365
 
             End Select
 

@@ -46,14 +46,9 @@ Partial Public Class Liste_Message
         End Try
     End Function
 
-    ''' <summary>The unread messages of an Exchange folder, with the internal messages when they show there.</summary>
+    ''' <summary>The unread messages of an Exchange folder, counted as those of an IMAP folder.</summary>
     Public Function Compter_NombreMessage_NonLu_Exchange(ByVal _Dossier As String, ByVal _AvecMessagesInternes As Boolean) As Integer
-        Try
-            Return Compter("((Classement = @p0 AND Compte LIKE @Compte)" & If(_AvecMessagesInternes AndAlso _Dossier = "INBOX", " OR MessageInterne = 1", "") & ")", _Dossier)
-        Catch ex As Exception
-            Fonctions.MessageErreur(ex.Message, MSG_TITLE, "Compter_NombreMessage_NonLu_Exchange", MessageBoxIcon.Error)
-            Return 0
-        End Try
+        Return Compter_NombreMessage_NonLu_Imap(_Dossier, _AvecMessagesInternes)
     End Function
 
     ''' <summary>The unread internal messages of the user.</summary>
@@ -186,14 +181,13 @@ Partial Public Class Liste_Message
         RaiseEvent OuvrirAffaireValnenia(_IdAffaire)
     End Sub
 
-    ''' <summary>A message arrived in the Exchange mailbox: the list is read again when it shows that mailbox.</summary>
+    ''' <summary>A message arrived in the Exchange mailbox: the folder shown is loaded again from the server (its new mail stored).</summary>
     Public Sub NouveauMessage(ByVal _Message As Microsoft.Exchange.WebServices.Data.EmailMessage)
         If Me.InvokeRequired Then
             Me.Invoke(Sub() NouveauMessage(_Message))
             Exit Sub
         End If
-        If _Selection_Mode = tModeSelection.Exchange Then Rafraichir_Donnees(False)
-        If _NoeudEnSelection IsNot Nothing Then Arbre_Dossiers.RafraichirDossier(_NoeudEnSelection)
+        If _Selection_Mode = tModeSelection.Exchange AndAlso _NoeudEnSelection IsNot Nothing Then SelectionnerMails(_NoeudEnSelection)
     End Sub
 #End Region
 
@@ -270,6 +264,10 @@ Partial Public Class Liste_Message
                     Exit Sub
                 Case Else
                     If _Message.IdCalendrier > 0 Then RaiseEvent SupprimerCalendrier(_Message.IdCalendrier)
+                    ' Shown again, the preview looks the meeting up by its UID: without the host's link, no deletion is offered.
+                    _Message.IdCalendrier = 0
+                    _Message.Enregistrer()
+                    Apercu_Message.AfficherMessage(CObj(_Message))
                     Exit Sub
             End Select
 
@@ -310,6 +308,8 @@ Partial Public Class Liste_Message
 
             ' An accepted meeting is placed in the calendar by the host (which records it with CreerCalendrier).
             If _Action = Defaut.tAction_Calendrier.Accepter OrElse _Action = Defaut.tAction_Calendrier.AccepterProvisoire Then RaiseEvent Creer_Nouveau_RDV(_Message)
+            ' A declined meeting goes to "Éléments supprimés", as the answer dialog says.
+            If _Action = Defaut.tAction_Calendrier.Refuser Then _Message.Deplacer(Defaut.tClassementStandard.ElementSupprimes)
             Rafraichir_Donnees(True)
             Apercu_Message.AfficherMessage(CObj(_Message))
         Catch ex As Exception

@@ -119,6 +119,23 @@ Partial Public Class Liste_Message
         End Try
     End Sub
 
+    ''' <summary>Draws a text cell of the banded list (sender, subject): its background, then its text in the row's
+    ''' appearance, that is the read / unread fonts and colours of the display options (the format conditions), and
+    ''' no cell lines, as the view shows none. The cells with an editor (icons, flag, date) are left to the grid.</summary>
+    Private Sub AdvBandedView_Messages_CustomDrawCell(sender As Object, e As RowCellCustomDrawEventArgs) Handles AdvBandedView_Messages.CustomDrawCell
+        Try
+            If e.Column.ColumnEdit IsNot Nothing Then Exit Sub
+            Dim Selectionne As Boolean = AdvBandedView_Messages.IsRowSelected(e.RowHandle)
+            Using Fond As New SolidBrush(If(Selectionne, SystemColors.Highlight, If(e.Appearance.BackColor.IsEmpty, SystemColors.Window, e.Appearance.BackColor)))
+                e.Graphics.FillRectangle(Fond, e.Bounds)
+            End Using
+            TextRenderer.DrawText(e.Graphics, e.DisplayText, e.Appearance.Font, e.Bounds, If(Selectionne, SystemColors.HighlightText, e.Appearance.ForeColor), TextFormatFlags.VerticalCenter Or TextFormatFlags.EndEllipsis)
+            e.Handled = True
+        Catch ex As Exception
+            MessageErreur(ex.Message, MSG_TITLE, "AdvBandedView_Messages_CustomDrawCell", MessageBoxIcon.Error)
+        End Try
+    End Sub
+
     ' Indicateur flaguer
     ' ------------------
     Private Sub View_RowCellClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraGrid.Views.Grid.RowCellClickEventArgs) Handles AdvBandedView_Messages.RowCellClick, GridView_ClassementDossier.RowCellClick

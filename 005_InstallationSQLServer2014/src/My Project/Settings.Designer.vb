@@ -55,7 +55,7 @@ Namespace My
 
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.Configuration.DefaultSettingValueAttribute("LDAP://127.0.0.1:3389/dc=valnenia,dc=local")>  _
+         Global.System.Configuration.DefaultSettingValueAttribute("LDAP://127.0.0.1:3389/dc=exemple,dc=local")>  _
         Public ReadOnly Property LDAP_Chemin() As String
             Get
                 Return CType(Me("LDAP_Chemin"),String)

@@ -23,7 +23,7 @@ Namespace My
         End Property
 
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),
-         Global.System.Configuration.DefaultSettingValueAttribute("valnenia.demo@gmail.com")>
+         Global.System.Configuration.DefaultSettingValueAttribute("compte.demo@exemple.local")>
         Public ReadOnly Property GmailLogin() As String
             Get
                 Return CType(Me("GmailLogin"), String)
