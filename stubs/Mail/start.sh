@@ -3,7 +3,7 @@
 # without TLS: Debian's Dovecot (IMAP 1143, POP3 1110) with its own configuration (the system's
 # /etc/dovecot is not read), and SMTP 2525 (smtp.py, Debian's python3-aiosmtpd) delivering into
 # the Dovecot Maildirs. Everything lives under .run/mail: dovecot.conf, passwd, logs, and the
-# mailboxes mail/<domain>/<user>/Maildir (folders Sent and Trash made at the first login).
+# mailboxes mail/<domain>/<user>/Maildir (folders Sent, Trash and Drafts made at the first login).
 # Users: test1@exemple.local and test2@exemple.local, password motdepasse (the bare name
 # "test1" logs in too). To add one, add "name@exemple.local:password" to USERS below and run
 # this script again: it rewrites .run/mail/passwd, which both servers reread at each login.
@@ -41,6 +41,10 @@ namespace inbox {
   }
   mailbox Trash {
     special_use = \Trash
+    auto = subscribe
+  }
+  mailbox Drafts {
+    special_use = \Drafts
     auto = subscribe
   }
 }

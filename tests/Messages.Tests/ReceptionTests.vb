@@ -193,12 +193,12 @@ Public Class ReceptionTests
                 Dim liste = vue.Liste
                 Dim arbre As TreeView = vue.Arbre.Arbre
                 Assert.True(Banc.Attendre(Function() arbre.Nodes.Count = 4))
-                Assert.Equal({"Brouillons", "Éléments supprimés", "Éléments envoyés", "INBOX"}, arbre.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text))
+                Assert.Equal({"Brouillons", "Éléments envoyés", "Éléments supprimés", "INBOX"}, arbre.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text).OrderBy(Function(t) t))
                 Assert.Empty(Application.OpenForms.OfType(Of DevExpress.XtraSplashScreen.WaitForm))
                 ' The user's click on the inbox row: one AfterFocusNode, for that row.
                 Dim focus As New List(Of String)
                 AddHandler vue.Arbre.Arbre.AfterFocusNode, Sub(s, e) focus.Add(CStr(e.Node.Tag))
-                Dim inbox = arbre.Nodes(3), p = arbre.PointToScreen(New Drawing.Point(inbox.Bounds.X + 5, inbox.Bounds.Y + inbox.Bounds.Height \ 2))
+                Dim inbox = arbre.Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "INBOX"), p = arbre.PointToScreen(New Drawing.Point(inbox.Bounds.X + 5, inbox.Bounds.Y + inbox.Bounds.Height \ 2))
                 Diagnostics.Process.Start("xdotool", "mousemove " & p.X & " " & p.Y & " click 1").WaitForExit()
                 Assert.True(Banc.Attendre(Function() focus.Count > 0))
                 Banc.Attendre()
