@@ -1,5 +1,5 @@
 ' Stand-in for DevExpress.XtraGrid (DevExpress WinForms, not served), the members 003_Messages adds to the core
-' stand-in: banded views (bands only group their columns; rows show as in a grid view), row and cell clicks, sort
+' stand-in: banded views (a band's columns on the lines of the row their RowIndex gives), row and cell clicks, sort
 ' info, layout saving (the visible columns' order and widths in the registry), level trees. Grouping options keep
 ' their values: rows show ungrouped.
 Imports DevExpress.Utils
@@ -367,7 +367,8 @@ Namespace DevExpress.XtraGrid.Views.BandedGrid
         Public Property RowIndex As Integer
     End Class
 
-    ''' <summary>A grid view whose columns sit in bands; rows show as in a grid view.</summary>
+    ''' <summary>A grid view whose columns sit in bands, each column on the line of the row its RowIndex gives: the
+    ''' display shows the first line's columns, and the row paints the lines under it (PaintLines).</summary>
     Partial Public Class BandedGridView
         Inherits DevExpress.XtraGrid.Views.Grid.GridView
         Public Sub New()
@@ -376,6 +377,47 @@ Namespace DevExpress.XtraGrid.Views.BandedGrid
             MyBase.New(grid)
         End Sub
         Public ReadOnly Property Bands As New GridBandCollection
+
+        Friend Overrides Function ShownColumns() As IEnumerable(Of Columns.GridColumn)
+            Return Bands.Where(Function(b) b.Visible).OrderBy(Function(b) b.VisibleIndex).SelectMany(Function(b) b.Columns).Where(Function(c) c.Visible).OrderBy(Function(c) c.RowIndex).ToList
+        End Function
+
+        Friend Overrides ReadOnly Property Lines As Integer
+            Get
+                Return 1 + ShownColumns().Cast(Of BandedGridColumn).Select(Function(c) c.RowIndex).DefaultIfEmpty.Max
+            End Get
+        End Property
+
+        ''' <summary>Hides the columns of the lines under the first.</summary>
+        Friend Overrides Sub RebuildDisplay()
+            MyBase.RebuildDisplay()
+            If Display Is Nothing OrElse GridControl.MainView IsNot Me Then Exit Sub
+            For Each dc As DataGridViewColumn In Display.Columns
+                dc.Visible = CType(dc.Tag, BandedGridColumn).RowIndex = 0
+            Next
+            Display.FitColumns()
+        End Sub
+
+        ''' <summary>Paints a row's lines under the first: a band's lines take the width of its first line's columns,
+        ''' where the columns not of fixed width share (ColumnAutoWidth) what the fixed ones leave, as their Width.</summary>
+        Friend Sub PaintLines(g As Graphics, clip As Rectangle, row As Integer, state As DataGridViewElementStates)
+            Dim d = Display, h = d.RowTemplate.Height \ Lines
+            If h = d.RowTemplate.Height OrElse Not IsValidRowHandle(row) Then Exit Sub
+            Dim index = Function(c As BandedGridColumn) d.Columns.Cast(Of DataGridViewColumn).First(Function(dc) dc.Tag Is c).Index
+            For Each band In Bands
+                Dim first = band.Columns.Where(Function(c) c.Visible AndAlso c.RowIndex = 0).Select(Function(c) d.GetCellDisplayRectangle(index(c), row, False)).Where(Function(r) r.Width > 0).ToList
+                For line = 1 To If(first.Count = 0, 0, Lines - 1)
+                    Dim cols = band.Columns.Where(Function(c) c.Visible AndAlso c.RowIndex = line).ToList
+                    Dim x = first.Min(Function(r) r.X), rest = first.Sum(Function(r) r.Width) - cols.Where(Function(c) c.OptionsColumn.FixedWidth).Sum(Function(c) c.Width)
+                    Dim shares = cols.Where(Function(c) Not c.OptionsColumn.FixedWidth).Sum(Function(c) Math.Max(1, c.Width))
+                    For Each c In cols
+                        Dim w = If(c.OptionsColumn.FixedWidth OrElse Not OptionsView.ColumnAutoWidth, c.Width, CInt(rest * Math.Max(1, c.Width) / shares))
+                        d.PaintCell(g, clip, row, index(c), state, New Rectangle(x, first(0).Y + line * h, w, h))
+                        x += w
+                    Next
+                Next
+            Next
+        End Sub
     End Class
 
     Partial Public Class AdvBandedGridView

@@ -950,7 +950,6 @@ Namespace DevExpress.XtraEditors
         Private ReadOnly m_Items As CheckedListBoxItemCollection
         Private m_Silent As Boolean
         Public Shadows Event ItemCheck As ItemCheckEventHandler
-        Public Event ItemChecking As ItemCheckingEventHandler
 
         Public Sub New()
             m_Items = New CheckedListBoxItemCollection(Me)
@@ -1025,13 +1024,6 @@ Namespace DevExpress.XtraEditors
                 ice.NewValue = ice.CurrentValue
                 Exit Sub
             End If
-            Dim checking As New ItemCheckingEventArgs(ice.Index, ice.NewValue, ice.CurrentValue)
-            RaiseEvent ItemChecking(Me, checking)
-            If checking.Cancel Then
-                ice.NewValue = ice.CurrentValue
-                Exit Sub
-            End If
-            ice.NewValue = checking.NewValue
             item.SetStateSilently(ice.NewValue)
             RaiseEvent ItemCheck(Me, New DevExpress.XtraEditors.Controls.ItemCheckEventArgs(ice.Index, ice.NewValue))
         End Sub

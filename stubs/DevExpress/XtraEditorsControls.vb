@@ -329,20 +329,6 @@ Namespace DevExpress.XtraEditors.Controls
 
     Public Delegate Sub ItemCheckEventHandler(sender As Object, e As ItemCheckEventArgs)
 
-    Partial Public Class ItemCheckingEventArgs
-        Inherits CancelEventArgs
-        Public Sub New(index As Integer, newValue As CheckState, oldValue As CheckState)
-            Me.Index = index
-            Me.NewValue = newValue
-            Me.OldValue = oldValue
-        End Sub
-        Public ReadOnly Property Index As Integer
-        Public Property NewValue As CheckState
-        Public ReadOnly Property OldValue As CheckState
-    End Class
-
-    Public Delegate Sub ItemCheckingEventHandler(sender As Object, e As ItemCheckingEventArgs)
-
     ''' <summary>A HyperLinkEdit's link about to open; Handled stops the default opening.</summary>
     Partial Public Class OpenLinkEventArgs
         Inherits EventArgs

@@ -93,7 +93,7 @@ Namespace DevExpress.XtraGrid
             Dim avail = ClientSize.Width - If(RowHeadersVisible, RowHeadersWidth, 0) - 2
             If Rows.GetRowsHeight(DataGridViewElementStates.Visible) + If(ColumnHeadersVisible, ColumnHeadersHeight, 0) > ClientSize.Height Then avail -= SystemInformation.VerticalScrollBarWidth
             Dim flexible As New List(Of DataGridViewColumn)
-            For Each c As DataGridViewColumn In Columns
+            For Each c In Columns.Cast(Of DataGridViewColumn).Where(Function(x) x.Visible)
                 Dim gc = TryCast(c.Tag, DevExpress.XtraGrid.Columns.GridColumn)
                 If gc IsNot Nothing AndAlso gc.OptionsColumn.FixedWidth Then avail -= c.Width Else flexible.Add(c)
             Next
@@ -160,8 +160,36 @@ Namespace DevExpress.XtraGrid
         End Sub
 
         Protected Overrides Sub OnCellPainting(e As DataGridViewCellPaintingEventArgs)
+            Dim h = RowTemplate.Height \ If(View Is Nothing, 1, View.Lines)
+            If e.RowIndex >= 0 AndAlso e.CellBounds.Height > h Then
+                ' A row of several lines (banded view): the cell keeps to the first; the row paints the others.
+                e.PaintBackground(e.CellBounds, (e.State And DataGridViewElementStates.Selected) <> 0)
+                PaintCell(e.Graphics, e.ClipBounds, e.RowIndex, e.ColumnIndex, e.State, New Rectangle(e.CellBounds.Location, New Size(e.CellBounds.Width, h)))
+                e.Handled = True
+                Exit Sub
+            End If
             MyBase.OnCellPainting(e)
             If View IsNot Nothing AndAlso Not e.Handled Then View.DisplayCellPainting(e)
+        End Sub
+
+        Protected Overrides Sub OnRowPostPaint(e As DataGridViewRowPostPaintEventArgs)
+            MyBase.OnRowPostPaint(e)
+            If TypeOf View Is Views.BandedGrid.BandedGridView Then DirectCast(View, Views.BandedGrid.BandedGridView).PaintLines(e.Graphics, e.ClipBounds, e.RowIndex, e.State)
+        End Sub
+
+        ''' <summary>Paints a cell of a hidden column in these bounds as the grid paints its own (value, formatting, CellPainting).</summary>
+        Friend Sub PaintCell(g As Graphics, clip As Rectangle, row As Integer, column As Integer, state As DataGridViewElementStates, bounds As Rectangle)
+            Dim v As New DataGridViewCellValueEventArgs(column, row)
+            OnCellValueNeeded(v)
+            Dim f As New DataGridViewCellFormattingEventArgs(column, row, v.Value, GetType(String), Rows.SharedRow(row).Cells(column).GetInheritedStyle(Nothing, row, True))
+            OnCellFormatting(f)
+            Dim p As New DataGridViewCellPaintingEventArgs(Me, g, clip, bounds, row, column, state, v.Value, f.Value, "", f.CellStyle, AdvancedCellBorderStyle, DataGridViewPaintParts.All)
+            OnCellPainting(p)
+            If p.Handled Then Exit Sub
+            ' Mono centres a check box in the cell's whole row: it is drawn here in the middle of its bounds.
+            Dim check = TypeOf Columns(column) Is DataGridViewCheckBoxColumn
+            p.Paint(bounds, If(check, DataGridViewPaintParts.All Xor DataGridViewPaintParts.ContentForeground, DataGridViewPaintParts.All))
+            If check Then CheckBoxRenderer.DrawCheckBox(g, New Point(bounds.X + (bounds.Width - 13) \ 2, bounds.Y + (bounds.Height - 13) \ 2), If(CBool(v.Value), VisualStyles.CheckBoxState.CheckedNormal, VisualStyles.CheckBoxState.UncheckedNormal))
         End Sub
 
         Protected Overrides Sub OnCurrentCellChanged(e As EventArgs)
@@ -898,14 +926,18 @@ Namespace DevExpress.XtraGrid.Views.Base
         Friend Overridable Sub RebuildDisplay()
         End Sub
 
+        ''' <summary>The columns the display shows, in their order.</summary>
+        Friend Overridable Function ShownColumns() As IEnumerable(Of GridColumn)
+            Return m_Columns.Where(Function(c) c.Visible).OrderBy(Function(c) c.RawVisibleIndex).ToList
+        End Function
+
         Friend Sub BaseRebuildDisplay(showHeaders As Boolean, showIndicator As Boolean, autoWidth As Boolean)
             Dim d = Display
             If d Is Nothing OrElse GridControl.MainView IsNot Me Then Exit Sub
             m_SyncingDisplay = True
             Try
                 d.Columns.Clear()
-                Dim shown = m_Columns.Where(Function(c) c.Visible).OrderBy(Function(c) c.RawVisibleIndex).ToList
-                For Each col In shown
+                For Each col In ShownColumns()
                     Dim dc = CreateDisplayColumn(col)
                     dc.Tag = col
                     dc.Name = If(col.Name <> "", col.Name, col.FieldName)
@@ -1123,20 +1155,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
 
     Public Delegate Sub CustomRowCellEditEventHandler(sender As Object, e As CustomRowCellEditEventArgs)
 
-    Partial Public Class RowCellStyleEventArgs
-        Inherits EventArgs
-        Public Sub New(rowHandle As Integer, column As GridColumn, appearance As AppearanceObject)
-            Me.RowHandle = rowHandle
-            Me.Column = column
-            Me.Appearance = appearance
-        End Sub
-        Public ReadOnly Property RowHandle As Integer
-        Public ReadOnly Property Column As GridColumn
-        Public ReadOnly Property Appearance As AppearanceObject
-    End Class
-
-    Public Delegate Sub RowCellStyleEventHandler(sender As Object, e As RowCellStyleEventArgs)
-
     Public Enum GridHitTest
         None = 0
         RowCell = 1
@@ -1169,7 +1187,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Public Event CustomDrawCell As RowCellCustomDrawEventHandler
         Public Event CustomDrawEmptyForeground As CustomDrawEventHandler
         Public Event CustomRowCellEdit As CustomRowCellEditEventHandler
-        Public Event RowCellStyle As RowCellStyleEventHandler
 
         Public Sub New()
         End Sub
@@ -1198,7 +1215,11 @@ Namespace DevExpress.XtraGrid.Views.Grid
             End Get
         End Property
 
+        ''' <summary>The lines of a row shown.</summary>
+        Friend Overridable ReadOnly Property Lines As Integer = 1
+
         Friend Overrides Sub RebuildDisplay()
+            If Display IsNot Nothing AndAlso GridControl.MainView Is Me Then Display.RowTemplate.Height = Lines * (Display.Font.Height + 9)
             BaseRebuildDisplay(OptionsView.ShowColumnHeaders, OptionsView.ShowIndicator, OptionsView.ColumnAutoWidth)
             Dim d = Display
             If d Is Nothing Then Exit Sub
@@ -1234,7 +1255,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Return info
         End Function
 
-        ''' <summary>Cell style: column appearance, format conditions, then RowCellStyle.</summary>
+        ''' <summary>Cell style: column appearance, then format conditions.</summary>
         Friend Sub DisplayCellFormatting(e As DataGridViewCellFormattingEventArgs)
             Dim col = TryCast(Display.Columns(e.ColumnIndex).Tag, GridColumn)
             If col Is Nothing OrElse Not IsValidRowHandle(e.RowIndex) Then Exit Sub
@@ -1246,7 +1267,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
             For Each cond In FormatConditions
                 If (cond.ApplyToRow OrElse cond.Column Is col) AndAlso ConditionMet(cond, e.RowIndex) Then OverlayInto(app, cond.Appearance)
             Next
-            RaiseEvent RowCellStyle(Me, New RowCellStyleEventArgs(e.RowIndex, col, app))
             If app.FontSet IsNot Nothing Then e.CellStyle.Font = app.FontSet
             If app.ForeColor <> Color.Empty Then e.CellStyle.ForeColor = app.ForeColor
             If app.BackColor <> Color.Empty AndAlso app.BackColor.A > 0 Then e.CellStyle.BackColor = app.BackColor

@@ -64,9 +64,9 @@ Public Class FenetrePrincipaleTests
 
             ' The rows without maintenance are struck out (the format condition on [Maintenance] == False).
             Dim barre As New Dictionary(Of Integer, Boolean)
-            AddHandler vue.RowCellStyle, Sub(s, e) barre(e.RowHandle) = e.Appearance.Font IsNot Nothing AndAlso e.Appearance.Font.Strikeout
             ' Drawn, each row's pictures tell paid from not paid and local from web (the rows compared not focused).
             Dim grille = Champ(Of GridControl)(f, "GridControl1")
+            AddHandler grille.Controls.OfType(Of DataGridView).Single.CellFormatting, Sub(s, e) barre(e.RowIndex) = e.CellStyle.Font IsNot Nothing AndAlso e.CellStyle.Font.Strikeout
             Dim maintenance = Champ(Of Columns.GridColumn)(f, "GridColumnMaintenance"), origine = Champ(Of Columns.GridColumn)(f, "GridColumnOrigine")
             vue.FocusedRowHandle = bib(1)
             Assert.NotEqual(Couleurs(grille, maintenance, web), Couleurs(grille, maintenance, bib(0)))

@@ -248,7 +248,8 @@ Public Class ListeMessagesTests
     End Sub
 
     ' The display options saved (EnregistrerParametres) are drawn at the next start of the host, in the banded
-    ' list (CustomDrawCell): unread and read messages in their colours, no cell lines.
+    ' list (CustomDrawCell): unread and read messages in their colours, no cell lines; the row on two lines, as the
+    ' designer places the columns (the subject under the sender).
     <Fact>
     Public Sub Affichage_LesOptionsEnregistreesSontDessineesAuDemarrageSuivant()
         Using banc As New Banc
@@ -265,6 +266,8 @@ Public Class ListeMessagesTests
                 Assert.Equal("AdvBandedView_Messages", grille.MainView.Name)
                 Dim vue As Object = grille.MainView
                 Dim d = CType(Banc.Champ(grille, "Display"), DataGridView)
+                Dim bornes As New Dictionary(Of String, Drawing.Rectangle)
+                AddHandler CType(vue, Grid.GridView).CustomDrawCell, Sub(s, e) If CType(vue.GetRow(e.RowHandle), MyMessage).Objet = Devis Then bornes(e.Column.Name) = e.Bounds
                 ' The colours drawn in the row of Devis (not the focused row), all messages unread, then all read;
                 ' its last line is no cell line.
                 Dim couleurs = Function(lu As Boolean)
@@ -278,6 +281,8 @@ Public Class ListeMessagesTests
                 Dim nonLu = couleurs(False)
                 Assert.Contains(Drawing.Color.DarkRed.ToArgb, nonLu)
                 Assert.False(nonLu.Skip(nonLu.Count - 20).All(Function(c) c = d.GridColor.ToArgb))
+                Dim ligne = d.GetRowDisplayRectangle(Enumerable.Range(0, d.RowCount).First(Function(i) CType(vue.GetRow(i), MyMessage).Objet = Devis), False)
+                Assert.True(bornes("BCol_Objet").Top >= bornes("BCol_De").Bottom AndAlso ligne.Contains(bornes("BCol_De")) AndAlso ligne.Contains(bornes("BCol_Objet")))
                 Assert.Contains(Drawing.Color.SeaGreen.ToArgb, couleurs(True))
             End Using
         End Using
