@@ -410,6 +410,8 @@ Public Class frm_Message
             MarquerOrigine()
             RaiseEvent MessageEnvoye(Me, _ListeExterne.Count = 0 OrElse UniquementInterne)
             RaiseEvent Ajouter_Message_Journal(Me)
+            ' Under Mono a box of the send thread (SMTP refused) disables every window, and a disabled window does not close.
+            Me.Enabled = True
             Me.Close()
         Catch ex As Exception
             MessageErreur(ex.Message, MSG_TITLE, "Envoyer", MessageBoxIcon.Error)

@@ -297,7 +297,7 @@ Public Class FenetreMessageTests
             Assert.Equal("test2@exemple.local", f.NouveauMessageEnvoye.Destinataire)
             Assert.Contains("Le compte rendu est prêt.", f.NouveauMessageEnvoye.Message)
             Assert.Equal(0, Compter("SELECT COUNT(*) FROM [MESSAGE] WHERE [Objet] = N'Compte rendu' AND [IdClassement] = -5"))
-            FermerFenetres()
+            Assert.Empty(Fenetres())
             vue.M.Dispose()
         End Using
     End Sub
