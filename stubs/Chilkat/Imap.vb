@@ -82,6 +82,7 @@ Namespace Chilkat
     End Class
 
     Public Class Imap
+        Inherits ComposantSousLicence
         Implements IDisposable
 
         Private m_Client As ImapClient
@@ -97,22 +98,12 @@ Namespace Chilkat
         Public Property EnableEvents As Boolean
         Public Property PeekMode As Boolean
         Public Property Tag As Object
-        Public Property LastErrorText As String = ""
-
-        ''' <summary>The licence check: there is no licence.</summary>
-        Public Function UnlockComponent(code As String) As Boolean
-            LastErrorText = "UnlockComponent: no Chilkat licence is available; the component stays locked."
-            m_Verrouille = True
-            Return False
-        End Function
 
         Private ReadOnly m_Verrou As New Object
-        ' Set once UnlockComponent refused: the session then does no work, LastErrorText saying it is locked.
-        Private m_Verrouille As Boolean
 
         ''' <summary>Runs one command; the commands of several threads on one session run one at a time.</summary>
         Private Function Run(Of T)(f As Func(Of T), failed As T) As T
-            If m_Verrouille Then Return failed
+            If Verrouille Then Return failed
             SyncLock m_Verrou
                 Try
                     LastErrorText = ""

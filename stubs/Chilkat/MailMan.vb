@@ -11,6 +11,7 @@ Imports MailKit.Security
 Namespace Chilkat
 
     Public Class MailMan
+        Inherits ComposantSousLicence
         Implements IDisposable
 
         Private m_Smtp As SmtpClient
@@ -34,20 +35,10 @@ Namespace Chilkat
         Public Property ReadTimeout As Integer = 30
         Public Property EnableEvents As Boolean
         Public Property DsnNotify As String = ""
-        Public Property LastErrorText As String = ""
         Public Event OnPercentDone(sender As Object, args As PercentDoneEventArgs)
 
-        ' Set once UnlockComponent refused: the component then does no work, LastErrorText saying it is locked.
-        Private m_Verrouille As Boolean
-
-        Public Function UnlockComponent(code As String) As Boolean
-            LastErrorText = "UnlockComponent: no Chilkat licence is available; the component stays locked."
-            m_Verrouille = True
-            Return False
-        End Function
-
         Private Function Run(Of T)(f As Func(Of T), failed As T) As T
-            If m_Verrouille Then Return failed
+            If Verrouille Then Return failed
             Try
                 LastErrorText = ""
                 Return f()
@@ -208,19 +199,12 @@ Namespace Chilkat
 
     ''' <summary>Reads a zip archive (entries listed and extracted). PasswordProtect tells an encrypted archive.</summary>
     Public Class Zip
+        Inherits ComposantSousLicence
         Private m_Archive As ZipArchive
         Private m_Encrypted As Boolean
-        Public Property LastErrorText As String = ""
-
-        Private m_Verrouille As Boolean
-        Public Function UnlockComponent(code As String) As Boolean
-            LastErrorText = "UnlockComponent: no Chilkat licence is available; the component stays locked."
-            m_Verrouille = True
-            Return False
-        End Function
 
         Private Function Open(s As Stream) As Boolean
-            If m_Verrouille Then Return False
+            If Verrouille Then Return False
             Try
                 m_Archive = New ZipArchive(s, ZipArchiveMode.Read)
                 ' Bit 0 of an entry's general purpose flag marks encryption; read from the local headers.
@@ -236,7 +220,7 @@ Namespace Chilkat
         End Function
 
         Public Function OpenZip(path As String) As Boolean
-            If m_Verrouille Then Return False
+            If Verrouille Then Return False
             If Not File.Exists(path) Then
                 LastErrorText = "File not found: " & path
                 Return False
@@ -273,17 +257,10 @@ Namespace Chilkat
 
     ''' <summary>Deflate compression of bytes.</summary>
     Public Class Compression
-        Public Property LastErrorText As String = ""
-
-        Private m_Verrouille As Boolean
-        Public Function UnlockComponent(code As String) As Boolean
-            LastErrorText = "UnlockComponent: no Chilkat licence is available; the component stays locked."
-            m_Verrouille = True
-            Return False
-        End Function
+        Inherits ComposantSousLicence
 
         Public Function CompressBytes(data As Byte()) As Byte()
-            If m_Verrouille Then Return Nothing
+            If Verrouille Then Return Nothing
             Using ms As New MemoryStream()
                 Using d As New DeflateStream(ms, CompressionMode.Compress, True)
                     d.Write(data, 0, data.Length)
@@ -293,7 +270,7 @@ Namespace Chilkat
         End Function
 
         Public Function DecompressBytes(data As Byte()) As Byte()
-            If m_Verrouille Then Return Nothing
+            If Verrouille Then Return Nothing
             Using input As New MemoryStream(data), d As New DeflateStream(input, CompressionMode.Decompress), output As New MemoryStream()
                 d.CopyTo(output)
                 Return output.ToArray()
