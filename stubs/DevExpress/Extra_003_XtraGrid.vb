@@ -382,14 +382,17 @@ Namespace DevExpress.XtraGrid.Views.BandedGrid
             Return Bands.Where(Function(b) b.Visible).OrderBy(Function(b) b.VisibleIndex).SelectMany(Function(b) b.Columns).Where(Function(c) c.Visible).OrderBy(Function(c) c.RowIndex).ToList
         End Function
 
+        ' The lines of the columns shown, counted when the display is built (read for each cell painted).
+        Private m_Lines As Integer = 1
         Friend Overrides ReadOnly Property Lines As Integer
             Get
-                Return 1 + ShownColumns().Cast(Of BandedGridColumn).Select(Function(c) c.RowIndex).DefaultIfEmpty.Max
+                Return m_Lines
             End Get
         End Property
 
         ''' <summary>Hides the columns of the lines under the first.</summary>
         Friend Overrides Sub RebuildDisplay()
+            m_Lines = 1 + ShownColumns().Cast(Of BandedGridColumn).Select(Function(c) c.RowIndex).DefaultIfEmpty.Max
             MyBase.RebuildDisplay()
             If Display Is Nothing OrElse GridControl.MainView IsNot Me Then Exit Sub
             For Each dc As DataGridViewColumn In Display.Columns
