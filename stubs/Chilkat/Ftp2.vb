@@ -8,7 +8,6 @@ Imports System.Net
 Namespace Chilkat
 
     Public Class Ftp2
-        Inherits ComposantSousLicence
 
         Private m_dir As String = "/"
 
@@ -16,11 +15,21 @@ Namespace Chilkat
         Public Property Port As Integer = 21
         Public Property Username As String = ""
         Public Property Password As String = ""
+        Public ReadOnly Property LastErrorText As String = ""
         Public ReadOnly Property IsConnected As Boolean
+
+        Public Function UnlockComponent(ByVal unlockCode As String) As Boolean
+            _LastErrorText = "UnlockComponent: no licence for this component."
+            m_Verrouille = True
+            Return False
+        End Function
+
+        ' Set once UnlockComponent refused: the component then does no work.
+        Private m_Verrouille As Boolean
 
         ''' <summary>Logs in and checks the root folder can be listed.</summary>
         Public Function Connect() As Boolean
-            If Verrouille Then Return False
+            If m_Verrouille Then Return False
             m_dir = "/"
             _IsConnected = Run(WebRequestMethods.Ftp.ListDirectory, "/")
             Return _IsConnected
@@ -46,7 +55,7 @@ Namespace Chilkat
             If Not IsConnected Then Return False
             Dim local As String = FindLocal(localFilename)
             If local Is Nothing Then
-                LastErrorText = "PutFile: local file not found: " & localFilename
+                _LastErrorText = "PutFile: local file not found: " & localFilename
                 Return False
             End If
             Return Run(WebRequestMethods.Ftp.UploadFile, RemotePath(remoteFilename), File.ReadAllBytes(local))
@@ -81,11 +90,11 @@ Namespace Chilkat
                     Using r As New StreamReader(response.GetResponseStream())
                         r.ReadToEnd()
                     End Using
-                    LastErrorText = response.StatusDescription
+                    _LastErrorText = response.StatusDescription
                 End Using
                 Return True
             Catch ex As Exception
-                LastErrorText = ex.Message
+                _LastErrorText = ex.Message
                 Return False
             End Try
         End Function

@@ -20,7 +20,6 @@ Namespace Chilkat
     End Class
 
     Public Class Http
-        Inherits ComposantSousLicence
         Implements IDisposable
 
         Public Property EnableEvents As Boolean
@@ -30,14 +29,23 @@ Namespace Chilkat
         Public Property ProxyLoginDomain As String = ""
         Public Property ProxyLogin As String = ""
         Public Property ProxyPassword As String = ""
+        Public ReadOnly Property LastErrorText As String = ""
 
         Public Event OnPercentDone(ByVal sender As Object, ByVal args As PercentDoneEventArgs)
         Public Event OnReceiveRate(ByVal sender As Object, ByVal args As DataRateEventArgs)
 
+        Public Function UnlockComponent(ByVal unlockCode As String) As Boolean
+            _LastErrorText = "UnlockComponent: no licence for this component."
+            m_Verrouille = True
+            Return False
+        End Function
+
+        ' Set once UnlockComponent refused: the component then does no work.
+        Private m_Verrouille As Boolean
 
         ''' <summary>Downloads url into the file localPath; False (LastErrorText says why) on failure or abort.</summary>
         Public Function Download(ByVal url As String, ByVal localPath As String) As Boolean
-            If Verrouille Then Return False
+            If m_Verrouille Then Return False
             Try
                 Dim request As HttpWebRequest = CType(WebRequest.Create(url), HttpWebRequest)
                 If ProxyDomain <> "" Then
@@ -65,7 +73,7 @@ Namespace Chilkat
                                     Dim args As New PercentDoneEventArgs With {.PercentDone = pourcent}
                                     RaiseEvent OnPercentDone(Me, args)
                                     If args.Abort Then
-                                        LastErrorText = "Download aborted by the application."
+                                        _LastErrorText = "Download aborted by the application."
                                         Return False
                                     End If
                                 End If
@@ -73,10 +81,10 @@ Namespace Chilkat
                         Loop
                     End Using
                 End Using
-                LastErrorText = ""
+                _LastErrorText = ""
                 Return True
             Catch ex As Exception
-                LastErrorText = ex.Message
+                _LastErrorText = ex.Message
                 Return False
             End Try
         End Function

@@ -1,4 +1,4 @@
-' Stand-in for the licence check that every Chilkat component (not served) carries: UnlockComponent always refuses,
+' Stand-in for the licence check that Chilkat's mail components (not served) carry: UnlockComponent always refuses,
 ' LastErrorText telling there is no licence, and an object that was refused does no work afterwards (Verrouille).
 Namespace Chilkat
 
