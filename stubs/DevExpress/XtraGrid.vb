@@ -508,6 +508,11 @@ Namespace DevExpress.XtraGrid.Views.Base
         End Sub
 
         Private Sub OnSourceListChanged(sender As Object, e As ListChangedEventArgs)
+            ' A list changed on another thread (the parts move messages in parallel) is shown on the display's own thread.
+            If Display IsNot Nothing AndAlso Display.IsHandleCreated AndAlso Display.InvokeRequired Then
+                Display.BeginInvoke(Sub() OnSourceListChanged(sender, e))
+                Exit Sub
+            End If
             m_ConditionCache.Clear()
             Select Case e.ListChangedType
                 Case ListChangedType.ItemChanged
