@@ -74,7 +74,7 @@ Partial Public Class Arbre_Dossier
                     Select Case m_Messages.Connexion_Valnenia.Utilisateur.TypeMail
                         Case cls_Utilisateur.TtypeMail.Pop
                             If IsNumeric(_Noeud.Tag) Then
-                                Exit Select
+                                RafraichirDossier(_Noeud)
                             End If
                         Case cls_Utilisateur.TtypeMail.Exchange
                             Dim monTread As New System.Threading.Thread(AddressOf test)

@@ -222,7 +222,7 @@ Partial Public Class Arbre_Dossier
     ''' <summary>
     ''' Only Pop accounts can move folders, so every other mail type returns False. Moving up needs
     ''' Tag &gt; 0, a parent with more than one child, and a previous sibling whose Tag is not -4.
-    ''' Any exception gives False, for example a node with no parent.
+    ''' Any exception gives False, for example a node with no parent or no previous sibling.
     ''' </summary>
     Private Function PeutMonterOuDescendre(ByVal _nodeActuel As TreeListNode, ByVal BlnCasMonter As Boolean) As Boolean
         Try

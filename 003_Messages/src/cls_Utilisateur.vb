@@ -1201,8 +1201,8 @@ Public Class cls_Utilisateur
                 ' constructor matches no member.
                 Me.m_TypeMail = cls_Utilisateur.TtypeMail.Pop
             Else
-                ' CInt followed by the implicit enum conversion does not validate, so a stored 5
-                ' stays 5 and matches no TtypeMail member.
+                ' CInt followed by the implicit enum conversion does not validate, so a stored 4
+                ' stays 4 and matches no TtypeMail member.
                 Me.m_TypeMail = CInt(dr_User.Item("TypeMail"))
             End If
 

@@ -217,6 +217,8 @@ Public Class DossiersTests
             Menu(vue.Arbre, "ToutLu", reception)
             Assert.Equal(0, CInt(Valeur("SELECT COUNT(*) FROM [MESSAGE] WHERE [IdClassement] = -1 AND [EstLu] = 0")))
             Assert.Equal(0, CInt(Valeur("SELECT [EstLu] FROM [MESSAGE] WHERE [Objet] = N'Plans modifiés'")))
+            ' The tree shows the sub-folder's unread message, counted when the tree was built.
+            Assert.Equal(1, CType(Banc.Champ(vue.Arbre, "m_NonLus"), Dictionary(Of TreeListNode, Integer)).Where(Function(x) x.Key Is Noeud(vue.Arbre, banc.IdDossier)).Sum(Function(x) x.Value))
             Assert.Empty(banc.Erreurs)
         End Using
     End Sub

@@ -173,7 +173,7 @@ Partial Public Class Liste_Message
                     Dim NoeudElementsSupprimes As DevExpress.XtraTreeList.Nodes.TreeListNode = Nothing
                     Dim SuppressionDefinitive As Boolean = False
                     ' For POP the choice depends on the folder the message is in: deletion is
-                    ' permanent only from ElementSupprimes. _Dossier must be numeric; any other
+                    ' permanent only from ELEMENTS_SUPPRIMES. _Dossier must be numeric; any other
                     ' value makes CInt throw into the Catch, which returns False.
                     Select Case CInt(_Dossier)
                         Case Defaut.tClassementStandard.ElementSupprimes
@@ -201,7 +201,7 @@ Partial Public Class Liste_Message
 
                     '-> Mise à jour des données
                     XpServerCollectionSource_Messages.Reload()
-                    ' Compared as integers because POP folder tags are IdClassement numbers. The
+                    ' Compared as integers because POP folder tags are tSysFolders values. The
                     ' server collection has already been reloaded whether or not the shown folder
                     ' is affected.
                     If CInt(_Dossier) = CInt(_NoeudEnSelection.Tag) Then
@@ -302,7 +302,7 @@ Partial Public Class Liste_Message
                         If _NoeudEnSelection IsNot Nothing Then
                             frm.Dossier = _NoeudEnSelection.Tag.ToString
                         Else
-                            ' Without a selected node, POP replies use the BoiteReception standard
+                            ' Without a selected node, POP replies use the MESSAGES_RECUS system
                             ' folder.
                             frm.Dossier = Defaut.tClassementStandard.BoiteReception
                         End If
@@ -621,7 +621,7 @@ Partial Public Class Liste_Message
 
                 Select Case m_Messages.Connexion_Valnenia.Utilisateur.TypeMail
                     ' IMAP drafts go to the folder named "Brouillons" and POP drafts to the
-                    ' Brouillons standard folder. For Exchange, Dossier keeps the form's own value.
+                    ' BROUILLONS system folder. For Exchange, Dossier keeps the form's own value.
                     Case cls_Utilisateur.TtypeMail.Imap
                         frm.Dossier = "Brouillons"
                     Case cls_Utilisateur.TtypeMail.Pop
