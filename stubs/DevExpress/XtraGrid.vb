@@ -86,6 +86,7 @@ Namespace DevExpress.XtraGrid
 
         Friend Owner As GridControl
         Friend AutoWidth As Boolean
+        Private m_Fitting As Boolean
 
         ''' <summary>With ColumnAutoWidth, shares the width among the columns that are not of fixed width, in proportion to their Width.</summary>
         Friend Sub FitColumns()
@@ -100,10 +101,28 @@ Namespace DevExpress.XtraGrid
             Dim total = flexible.Sum(Function(c) Math.Max(1, DirectCast(c.Tag, DevExpress.XtraGrid.Columns.GridColumn).Width))
             If flexible.Count = 0 OrElse avail <= flexible.Count * 10 Then Exit Sub
             Dim used = 0
+            m_Fitting = True
             For i = 0 To flexible.Count - 1
                 Dim w = If(i = flexible.Count - 1, avail - used, CInt(avail * Math.Max(1, DirectCast(flexible(i).Tag, DevExpress.XtraGrid.Columns.GridColumn).Width) / total))
                 flexible(i).Width = Math.Max(flexible(i).MinimumWidth, w)
                 used += flexible(i).Width
+            Next
+            m_Fitting = False
+        End Sub
+
+        ''' <summary>A user's resize: the columns shown take their shown widths as their Width, once the grid's own
+        ''' handling is done (setting a Width rebuilds the display), then once more the widths the fit gave.</summary>
+        Protected Overrides Sub OnColumnWidthChanged(e As DataGridViewColumnEventArgs)
+            MyBase.OnColumnWidthChanged(e)
+            If Not m_Fitting AndAlso IsHandleCreated Then BeginInvoke(New MethodInvoker(AddressOf KeepWidths))
+        End Sub
+
+        Private Sub KeepWidths()
+            For i = 1 To 2
+                Dim shown = Columns.Cast(Of DataGridViewColumn).Where(Function(c) c.Visible AndAlso TypeOf c.Tag Is DevExpress.XtraGrid.Columns.GridColumn).Select(Function(c) (Col:=DirectCast(c.Tag, DevExpress.XtraGrid.Columns.GridColumn), c.Width)).ToList
+                For Each w In shown
+                    w.Col.Width = w.Width
+                Next
             Next
         End Sub
 

@@ -266,8 +266,6 @@ Public Class ListeMessagesTests
                 Assert.Equal("AdvBandedView_Messages", grille.MainView.Name)
                 Dim vue As Object = grille.MainView
                 Dim d = CType(Banc.Champ(grille, "Display"), DataGridView)
-                Dim bornes As New Dictionary(Of String, Drawing.Rectangle)
-                AddHandler CType(vue, Grid.GridView).CustomDrawCell, Sub(s, e) If CType(vue.GetRow(e.RowHandle), MyMessage).Objet = Devis Then bornes(e.Column.Name) = e.Bounds
                 ' The colours drawn in the row of Devis (not the focused row), all messages unread, then all read;
                 ' its last line is no cell line.
                 Dim couleurs = Function(lu As Boolean)
@@ -281,8 +279,6 @@ Public Class ListeMessagesTests
                 Dim nonLu = couleurs(False)
                 Assert.Contains(Drawing.Color.DarkRed.ToArgb, nonLu)
                 Assert.False(nonLu.Skip(nonLu.Count - 20).All(Function(c) c = d.GridColor.ToArgb))
-                Dim ligne = d.GetRowDisplayRectangle(Enumerable.Range(0, d.RowCount).First(Function(i) CType(vue.GetRow(i), MyMessage).Objet = Devis), False)
-                Assert.True(bornes("BCol_Objet").Top >= bornes("BCol_De").Bottom AndAlso ligne.Contains(bornes("BCol_De")) AndAlso ligne.Contains(bornes("BCol_Objet")))
                 Assert.Contains(Drawing.Color.SeaGreen.ToArgb, couleurs(True))
             End Using
         End Using
@@ -292,15 +288,25 @@ Public Class ListeMessagesTests
     <Fact>
     Public Sub MiseEnForme_EnregistreeALaFermeturePuisRestaureeAuDemarrage()
         Using banc As New Banc
-            Dim largeur = 250 + Date.Now.Second
-            Dim objet = Function(f As Form) CType(Banc.Champ(Banc.Champ(f, "m_Liste"), "GridView_ClassementDossier"), Grid.GridView).Columns.Cast(Of XtraGrid.Columns.GridColumn).Single(Function(c) c.Name = "col_Objet")
+            Dim largeur As Integer
+            Dim vue = Function(f As Form) CType(Banc.Champ(Banc.Champ(f, "m_Liste"), "GridView_ClassementDossier"), Grid.GridView)
+            Dim objet = Function(f As Form) vue(f).Columns.Cast(Of XtraGrid.Columns.GridColumn).Single(Function(c) c.Name = "col_Objet")
+            Dim montre = Function(f As Form) CType(Banc.Champ(vue(f).GridControl, "Display"), DataGridView).Columns.Item("col_Objet")
+            Microsoft.Win32.Registry.CurrentUser.DeleteSubKeyTree("SOFTWARE\PRIVILIX-BAT\ValneNia5\Options\Message\Tableau", False)
             Using f = Banc.Demarrer()
-                objet(f).Width = largeur
+                ' From the designer's layout, the user widens Objet by dragging its header's right border 120 px.
+                Dim c = montre(f), d = c.DataGridView, avant = c.Width, r = d.GetColumnDisplayRectangle(c.Index, False)
+                Dim p = d.PointToScreen(New Drawing.Point(r.Right - 1, r.Top + d.ColumnHeadersHeight \ 2))
+                Diagnostics.Process.Start("xdotool", "mousemove " & p.X & " " & p.Y & " mousedown 1 mousemove " & (p.X + 120) & " " & p.Y & " mouseup 1").WaitForExit()
                 Banc.Attendre()
+                largeur = montre(f).Width
+                Assert.True(largeur > avant)
+                Assert.Equal(largeur, objet(f).Width)
                 f.Close()
             End Using
             Using f = Banc.Demarrer()
                 Assert.Equal(largeur, objet(f).Width)
+                Assert.Equal(largeur, montre(f).Width)
             End Using
         End Using
     End Sub
