@@ -12,7 +12,7 @@ passed=0; failed=0
 for dll in tests/*/bin/Release/*.Tests.dll; do
   [ -f "$dll" ] || continue
   xml=.run/$(basename "$dll" .dll).xml; rm -f "$xml"
-  xvfb-run -a -s "-screen 0 1280x1024x24" timeout 1200 mono "$runner" "$dll" -noshadow -parallel none -xml "$xml"
+  xvfb-run -a -s "-screen 0 1280x1024x24" timeout -k 60 1200 mono "$runner" "$dll" -noshadow -parallel none -xml "$xml"
   if [ -f "$xml" ]; then
     p=$(grep -o '<assembly [^>]*' "$xml" | grep -o ' passed="[0-9]*"' | grep -o '[0-9]*' | paste -sd+ | bc)
     f=$(grep -o '<assembly [^>]*' "$xml" | grep -o ' failed="[0-9]*"\| errors="[0-9]*"' | grep -o '[0-9]*' | paste -sd+ | bc)
