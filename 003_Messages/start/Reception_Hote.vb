@@ -36,6 +36,8 @@ Partial Class frm_Demarrage
                      _Liste.Demarrer_ActualiserMessage()
                  End Sub
         AddHandler _Arbre.Arbre.AfterFocusNode, Depart
+        ' The list's window closed (the list disposed), its automatic receive ends: its thread would hold the list to the end.
+        AddHandler _Liste.Disposed, Sub() _Liste.Arreter_ActualiserMessage()
         AddHandler _Liste.SynchroniserDossiers, Sub()
                                                     If _Liste.Messages.Connexion_Valnenia.Utilisateur.TypeMail = Messages.cls_Utilisateur.TtypeMail.Exchange Then _Liste.BeginInvoke(Sub() _Liste.SelectionnerMails(_Arbre.Arbre.FocusedNode))
                                                 End Sub

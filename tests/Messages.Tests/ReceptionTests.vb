@@ -143,13 +143,13 @@ Public Class ReceptionTests
             Utilisateur(1, 1110)
             Banc.Executer(Banc.Catalogue, "UPDATE [UTILISATEURS] SET [Activer_Synchro_Message] = 1, [Temps_Synchro_Message] = 1 WHERE [Login] = 'testD'")
             Dim liste = banc.Monter(login:="testD").Liste
-            Try
-                ' Nothing before the minute of Temps_Synchro_Message, the internal message after it, with no F9.
-                Assert.False(InterneRecu())
-                Assert.True(Banc.Attendre(AddressOf InterneRecu) OrElse Banc.Attendre(AddressOf InterneRecu))
-            Finally
-                liste.Arreter_ActualiserMessage()
-            End Try
+            ' Nothing before the minute of Temps_Synchro_Message, the internal message after it, with no F9.
+            Assert.False(InterneRecu())
+            Assert.True(Banc.Attendre(AddressOf InterneRecu) OrElse Banc.Attendre(AddressOf InterneRecu))
+            ' The window closed, the receive's thread ends.
+            Dim fil = CType(Banc.Champ(liste, "m_Thread_EnvoyerRecevoir"), Threading.Thread)
+            liste.FindForm.Close()
+            Assert.True(fil.Join(10000))
         End Using
     End Sub
 
