@@ -111,18 +111,22 @@ Namespace DevExpress.XtraGrid
         End Sub
 
         ''' <summary>A user's resize: the columns shown take their shown widths as their Width, once the grid's own
-        ''' handling is done (setting a Width rebuilds the display), then once more the widths the fit gave.</summary>
+        ''' handling is done (the display is rebuilt once for all the columns), then once more the widths the fit gave.</summary>
         Protected Overrides Sub OnColumnWidthChanged(e As DataGridViewColumnEventArgs)
             MyBase.OnColumnWidthChanged(e)
             If Not m_Fitting AndAlso IsHandleCreated Then BeginInvoke(New MethodInvoker(AddressOf KeepWidths))
         End Sub
 
         Private Sub KeepWidths()
+            Dim v = View
+            If v Is Nothing Then Exit Sub
             For i = 1 To 2
-                Dim shown = Columns.Cast(Of DataGridViewColumn).Where(Function(c) c.Visible AndAlso TypeOf c.Tag Is DevExpress.XtraGrid.Columns.GridColumn).Select(Function(c) (Col:=DirectCast(c.Tag, DevExpress.XtraGrid.Columns.GridColumn), c.Width)).ToList
-                For Each w In shown
-                    w.Col.Width = w.Width
+                v.m_InInit += 1
+                For Each c In Columns.Cast(Of DataGridViewColumn).Where(Function(x) x.Visible AndAlso TypeOf x.Tag Is DevExpress.XtraGrid.Columns.GridColumn)
+                    DirectCast(c.Tag, DevExpress.XtraGrid.Columns.GridColumn).Width = c.Width
                 Next
+                v.m_InInit -= 1
+                v.RebuildDisplay()
             Next
         End Sub
 
