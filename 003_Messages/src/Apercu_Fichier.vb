@@ -30,6 +30,8 @@ Public Class Apercu_Fichier
     Private Const SHGFI_USEFILEATTRIBUTES As Integer = &H10
 
     Private Declare Auto Function SHGetFileInfo Lib "shell32.dll" (ByVal pszPath As String, ByVal dwFileAttributes As Integer, ByRef psfi As SHFILEINFO, ByVal cbFileInfo As Integer, ByVal uFlags As Integer) As IntPtr
+
+    Private Declare Function DestroyIcon Lib "user32.dll" (ByVal hIcon As IntPtr) As Boolean
     '************************************************************************************************************
 
     Private Const MSG_TITLE As String = "Aperçu des fichiers"
@@ -104,6 +106,11 @@ Public Class Apercu_Fichier
                     Dim Imgs As ImageList = DirectCast(ArborescenceFichiers.SelectImageList, ImageList)
                     Imgs.Images.Clear()
                     Imgs.Dispose()
+                ElseIf CtrlType Is GetType(PictureEdit) Then
+                    Dim pe As PictureEdit = DirectCast(ctrl, PictureEdit)
+                    Dim img As Image = pe.Image
+                    pe.Image = Nothing
+                    If img IsNot Nothing Then img.Dispose()
                 End If
 
                 If MyBase.Controls.Contains(ctrl) Then MyBase.Controls.Remove(ctrl)
@@ -281,7 +288,11 @@ Public Class Apercu_Fichier
 
                         Case ".xml"
 
-                            RichEditControl.LoadDocument(PJ.CheminComplet, DocumentFormat.WordML)
+                            RichEditControl.LoadDocument(PJ.CheminComplet, DocumentFormat.PlainText)
+
+                        Case ".odt"
+
+                            RichEditControl.LoadDocument(PJ.CheminComplet, DocumentFormat.OpenDocument)
 
                     End Select
 
@@ -388,7 +399,7 @@ Public Class Apercu_Fichier
                                         Dim ImageIndex As Integer = 0
                                         If entry.IsDirectory = True Then
                                             Icone = My.Resources.folder2
-                                            CheminFichier = CheminFichier.Trim("\"c)
+                                            CheminFichier = CheminFichier.Trim("\"c, "/"c)
                                             ImageIndex = 0
                                         Else
                                             Dim TypeFichier As String = CheminFichier.Split("."c).Last
@@ -404,21 +415,30 @@ Public Class Apercu_Fichier
 
                                                 Icone = System.Drawing.Icon.FromHandle(shfi.hIcon)
                                                 ExtImgs.Images.Add(TypeFichier, Icone)
+                                                DestroyIcon(shfi.hIcon)
                                             End If
 
                                             ImageIndex = ExtImgs.Images.IndexOfKey(TypeFichier)
 
                                         End If
 
-                                        Dim folders As List(Of String) = CheminFichier.Split("\"c).ToList
+                                        Dim folders As List(Of String) = CheminFichier.Split("\"c, "/"c).ToList
 
                                         folders.Remove(folders.Last)
                                         Dim Noeud As TreeListNode = Nothing
 
                                         For Each fld As String In folders
-                                            Noeud = RechercherNoeud(tlArborescence, fld)
+                                            Dim NoeudsNiveau As TreeListNodes = If(Noeud Is Nothing, tlArborescence.Nodes, Noeud.Nodes)
+                                            Dim NoeudTrouve As TreeListNode = Nothing
+                                            For Each n As TreeListNode In NoeudsNiveau
+                                                If n("Fichier") = fld Then
+                                                    NoeudTrouve = n
+                                                    Exit For
+                                                End If
+                                            Next
+                                            Noeud = NoeudTrouve
                                         Next
-                                        CheminFichier = CheminFichier.Split("\"c).ToList.Last
+                                        CheminFichier = CheminFichier.Split("\"c, "/"c).ToList.Last
 
                                         'ajouter à l'arborescence
 

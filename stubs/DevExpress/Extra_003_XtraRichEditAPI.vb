@@ -183,6 +183,7 @@ Namespace DevExpress.XtraRichEdit
         OpenXml = 4
         Mht = 5
         WordML = 6
+        OpenDocument = 7
         Doc = 9
     End Enum
 
