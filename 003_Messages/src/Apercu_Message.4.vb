@@ -371,6 +371,7 @@ Partial Public Class Apercu_Message
 
                                                         Using _dt As New dst_Messages.MESSAGE_CALENDRIERDataTable
                                                             Using _Ta As New dst_MessagesTableAdapters.MESSAGE_CALENDRIERTableAdapter
+                                                                _Ta.Connection = m_MesMessages.Connexion_Valnenia.Messages_Connection
                                                                 _Ta.FillByUid(_dt, _Uid)
                                                             End Using
 

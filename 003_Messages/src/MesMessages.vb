@@ -1600,7 +1600,6 @@ Partial Public Class MesMessages : Implements IDisposable
     End Function
 
     Public Sub CreerCalendrier(_UidCalendrierMessage As String, _IdCalendrier As Integer)
-        ' This adapter keeps its own configured connection; no Connection is assigned here.
         Try
             Using DT As New dst_Messages.MESSAGE_CALENDRIERDataTable
                 Dim NewRow As dst_Messages.MESSAGE_CALENDRIERRow = DT.NewMESSAGE_CALENDRIERRow
@@ -1609,6 +1608,7 @@ Partial Public Class MesMessages : Implements IDisposable
 
                 DT.AddMESSAGE_CALENDRIERRow(NewRow)
                 Using MessageCalendrier_adapter As New Messages.dst_MessagesTableAdapters.MESSAGE_CALENDRIERTableAdapter
+                    MessageCalendrier_adapter.Connection = m_Connexion_Valnenia.Messages_Connection
                     MessageCalendrier_adapter.Update(DT)
                 End Using
             End Using
