@@ -119,14 +119,14 @@ Partial Public Class Arbre_Dossier
                                 ' Moving up needs a sibling before this node whose tag is not -4,
                                 ' so no folder can be moved above the -4 folder. Root-level nodes
                                 ' never move up.
-                                If leNoeud.Level > 0 And Not leNoeud.ParentNode.Nodes.Count <= 1 Then
+                                If leNoeud.Level > 0 AndAlso Not leNoeud.ParentNode.Nodes.Count <= 1 Then
                                     If leNoeud.PrevNode IsNot Nothing AndAlso leNoeud.PrevNode.Tag <> -4 Then
                                         btn_MenuClassementMessage_Monter.Enabled = True
                                     End If
                                 End If
-                                ' Moving down is allowed for any node that is not last among its
+                                ' Moving down is allowed for any subfolder that is not last among its
                                 ' siblings.
-                                If leNoeud.Index < leNoeud.ParentNode.Nodes.Count - 1 And Not leNoeud.ParentNode.Nodes.Count <= 1 Then
+                                If leNoeud.ParentNode IsNot Nothing AndAlso leNoeud.Index < leNoeud.ParentNode.Nodes.Count - 1 AndAlso Not leNoeud.ParentNode.Nodes.Count <= 1 Then
                                     btn_MenuClassementMessage_Descendre.Enabled = True
                                 End If
                             End If
