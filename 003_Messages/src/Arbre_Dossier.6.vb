@@ -165,7 +165,7 @@ Partial Public Class Arbre_Dossier
                         Dim mboxes As Chilkat.Mailboxes = m_Messages.ConnexionIMAP.ListMailboxes("", "*")
                         Dim bActualiserLaListe As Boolean = True
 
-                        If _Synchroniser = True Then
+                        If _Synchroniser = True AndAlso Not mboxes Is Nothing Then
                             ' This needs a tree that is already built. On an empty tree, Nodes(0)
                             ' throws and ends in the error message in the Catch.
                             Dim listDossierArbre As List(Of String) = ListerTousLesTagsFils(monTree_DossierBAL.Nodes(0))
@@ -221,7 +221,7 @@ Partial Public Class Arbre_Dossier
 
                         If bActualiserLaListe = True Then
                             ' The announced total is the mailbox count plus three.
-                            RaiseEvent RafraichirAvancementMessage("Actualisation des dossiers...", mboxes.Count + 3, tModeRafraichirEtatMessage.Initialisation, "")
+                            RaiseEvent RafraichirAvancementMessage("Actualisation des dossiers...", If(mboxes Is Nothing, 0, mboxes.Count) + 3, tModeRafraichirEtatMessage.Initialisation, "")
 
                             GererTree(tMode_GererDossiers.Vider, Nothing, Nothing, "", 0, 0)
 
@@ -338,7 +338,6 @@ Partial Public Class Arbre_Dossier
                                                     nodeFils.Checked = m_lst_Dossier_Check.Contains(TagDossierCourant)
                                                 End If
                                                 nodeFils = GererTree(tMode_GererDossiers.Ajouter, nodeFils, nodeFEnComplte, strTagRecherche, couleurImage, couleurImageSelected)
-                                                RaiseEvent RafraichirAvancementMessage("Actualisation des dossiers...", 1, tModeRafraichirEtatMessage.Avancement, "")
                                             End If
                                         End If
                                     End If
@@ -404,15 +403,17 @@ Partial Public Class Arbre_Dossier
 
                         ShowWaitForm("Veuillez patienter...", "Connexion au serveur de messagerie.")
 
-                        ' A new empty list replaces the cache before GetAllFolders is called with
-                        ' it. The timestamp is updated only after that call returns.
-                        m_Messages.ListEmailFolders = New List(Of Folder)
+                        Try
+                            ' A new empty list replaces the cache before GetAllFolders is called with
+                            ' it. The timestamp is updated only after that call returns.
+                            m_Messages.ListEmailFolders = New List(Of Folder)
 
-                        MailHelper.MailHelper.GetAllFolders(m_Messages.ConnexionExchange, m_Messages.ListEmailFolders, Nothing)
+                            MailHelper.MailHelper.GetAllFolders(m_Messages.ConnexionExchange, m_Messages.ListEmailFolders, Nothing)
 
-                        m_Messages.m_HeureDerniereSynchronisation = Now
-
-                        CloseWaitForm()
+                            m_Messages.m_HeureDerniereSynchronisation = Now
+                        Finally
+                            CloseWaitForm()
+                        End Try
 
 LoadExchange:
                         Dim bActualiserLaListe As Boolean = True
@@ -450,6 +451,12 @@ LoadExchange:
                                     lstTag_TrouveDansArbre.Add(strTag_flk)
                                 End If
                             Next
+
+                            Dim lstDossier_PasTrouveArbre As List(Of String) = lstDossier_Except.Except(lstTag_TrouveDansArbre).ToList
+
+                            If lstDossier_PasTrouveArbre.Count = 0 Then
+                                bActualiserLaListe = False
+                            End If
 
                         End If
 
@@ -546,7 +553,7 @@ LoadExchange:
 
                                                 Dim nodeFilsSeul As New DevExpress.XtraTreeList.Nodes.TreeListNode
                                                 nodeFilsSeul.Tag = TagDossierCourant_Path.ToString
-                                                If m_Checked_Arbre AndAlso Not nodeFilsSeul.TreeList Is Nothing Then
+                                                If m_Checked_Arbre Then
                                                     nodeFilsSeul.Checked = m_lst_Dossier_Check.Contains(TagDossierCourant_Path.ToString)
                                                 End If
 
@@ -592,7 +599,7 @@ LoadExchange:
 
                                             Dim nodeFilsSeul As New DevExpress.XtraTreeList.Nodes.TreeListNode
                                             nodeFilsSeul.Tag = TagDossierCourant_Path.ToString
-                                            If m_Checked_Arbre = True AndAlso Not nodeFilsSeul.TreeList Is Nothing Then
+                                            If m_Checked_Arbre = True Then
                                                 nodeFilsSeul.Checked = m_lst_Dossier_Check.Contains(TagDossierCourant_Path.ToString)
                                             End If
 

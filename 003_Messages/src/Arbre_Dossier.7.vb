@@ -126,14 +126,16 @@ Partial Public Class Arbre_Dossier
                         ' A parent from another tree (compared by Name) is not used. A node that
                         ' is not already a root of this tree is then appended under its own
                         ' ParentNode.
+                        Dim Coche As Boolean = _Noeud.Checked
                         If Not IsNothing(_NoeudPere) AndAlso Not IsNothing(_NoeudPere.TreeList) AndAlso _NoeudPere.TreeList.Name = Me.monTree_DossierBAL.Name Then
                             ' AppendNode creates a new node that replaces _Noeud. The node passed
-                            ' in only supplies Tag. Callers must use the returned node, as
+                            ' in only supplies Tag and Checked. Callers must use the returned node, as
                             ' DupliquerNoeud does for its children.
                             _Noeud = Me.monTree_DossierBAL.AppendNode(New Object() {_Text}, _NoeudPere, _Noeud.Tag)
                         ElseIf Not Me.monTree_DossierBAL.Nodes.Contains(_Noeud) Then
                             _Noeud = Me.monTree_DossierBAL.AppendNode(New Object() {_Text}, _Noeud.ParentNode, _Noeud.Tag)
                         End If
+                        _Noeud.Checked = Coche
                         _Noeud.ImageIndex = _imgImageIndex
                         _Noeud.SelectImageIndex = _imgSelectImageIndex
 
