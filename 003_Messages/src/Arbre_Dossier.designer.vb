@@ -7,7 +7,8 @@ Partial Class Arbre_Dossier
     'Ne la modifiez pas à l'aide de l'éditeur de code.
     Private Sub InitializeComponent()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Arbre_Dossier))
-        Me.BarManager = New DevExpress.XtraBars.BarManager()
+        Me.components = New System.ComponentModel.Container()
+        Me.BarManager = New DevExpress.XtraBars.BarManager(Me.components)
         Me.barDockControlTop = New DevExpress.XtraBars.BarDockControl()
         Me.barDockControlBottom = New DevExpress.XtraBars.BarDockControl()
         Me.barDockControlLeft = New DevExpress.XtraBars.BarDockControl()
@@ -21,7 +22,7 @@ Partial Class Arbre_Dossier
         Me.btn_MenuClassementMessage_Archiver = New DevExpress.XtraBars.BarButtonItem()
         Me.btn_MenuClassementMessage_Monter = New DevExpress.XtraBars.BarButtonItem()
         Me.btn_MenuClassementMessage_Descendre = New DevExpress.XtraBars.BarButtonItem()
-        Me.pm_MenuClassementMessages = New DevExpress.XtraBars.PopupMenu()
+        Me.pm_MenuClassementMessages = New DevExpress.XtraBars.PopupMenu(Me.components)
         Me.Popup_AjouterDossier = New DevExpress.XtraBars.PopupControlContainer()
         Me.Popup_RenommerDossier = New DevExpress.XtraBars.PopupControlContainer()
         Me.PanelControl1 = New DevExpress.XtraEditors.PanelControl()
@@ -38,7 +39,7 @@ Partial Class Arbre_Dossier
         Me.btn_NouveauDossier_Valider = New DevExpress.XtraEditors.SimpleButton()
         Me.monTree_DossierBAL = New DevExpress.XtraTreeList.TreeList()
         Me.TreeListColumn2 = New DevExpress.XtraTreeList.Columns.TreeListColumn()
-        Me.ImageCollection_Dossier = New DevExpress.Utils.ImageCollection()
+        Me.ImageCollection_Dossier = New DevExpress.Utils.ImageCollection(Me.components)
         Me.SplashScreenManager_Wait = New DevExpress.XtraSplashScreen.SplashScreenManager(Me, GetType(Global.Messages.frm_Wait), True, True, GetType(System.Windows.Forms.UserControl))
         CType(Me.BarManager, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.pm_MenuClassementMessages, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -250,12 +251,12 @@ Partial Class Arbre_Dossier
         'btn_RenommerDossier_Valider
         '
         Me.btn_RenommerDossier_Valider.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.btn_RenommerDossier_Valider.ImageOptions.Image = My.Resources.Resources.ajouter_16
+        Me.btn_RenommerDossier_Valider.ImageOptions.Image = My.Resources.Resources.renommer_16
         Me.btn_RenommerDossier_Valider.Location = New System.Drawing.Point(194, 66)
         Me.btn_RenommerDossier_Valider.Name = "btn_RenommerDossier_Valider"
         Me.btn_RenommerDossier_Valider.Size = New System.Drawing.Size(75, 22)
         Me.btn_RenommerDossier_Valider.TabIndex = 0
-        Me.btn_RenommerDossier_Valider.Text = "Ajouter"
+        Me.btn_RenommerDossier_Valider.Text = "Renommer"
         '
         'Panel_PopupNouveauDossier
         '
