@@ -28,9 +28,10 @@ Partial Class ChampAdresseDestinataire
     'Ne la modifiez pas à l'aide de l'éditeur de code.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(ChampAdresseDestinataire))
         Me.TxtDest = New Messages.MyRichTextBox()
-        Me.BarManager = New DevExpress.XtraBars.BarManager()
+        Me.BarManager = New DevExpress.XtraBars.BarManager(Me.components)
         Me.barDockControlTop = New DevExpress.XtraBars.BarDockControl()
         Me.barDockControlBottom = New DevExpress.XtraBars.BarDockControl()
         Me.barDockControlLeft = New DevExpress.XtraBars.BarDockControl()
@@ -47,8 +48,8 @@ Partial Class ChampAdresseDestinataire
         Me.col_AdresseComplete = New DevExpress.XtraGrid.Columns.GridColumn()
         Me.col_TypeMail = New DevExpress.XtraGrid.Columns.GridColumn()
         Me.ItemComboBox_TypeMail = New DevExpress.XtraEditors.Repository.RepositoryItemImageComboBox()
-        Me.ImageCollection_Type = New DevExpress.Utils.ImageCollection()
-        Me.PopupMenu_Actions = New DevExpress.XtraBars.PopupMenu()
+        Me.ImageCollection_Type = New DevExpress.Utils.ImageCollection(Me.components)
+        Me.PopupMenu_Actions = New DevExpress.XtraBars.PopupMenu(Me.components)
         CType(Me.BarManager, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.Popup_ChoixMail, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.Popup_ChoixMail.SuspendLayout()
