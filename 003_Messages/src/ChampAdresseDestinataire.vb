@@ -703,9 +703,9 @@ Public Class ChampAdresseDestinataire
                 Dim rowSelect As Integer = GridView_ChoixMail.GetSelectedRows(0)
                 GridView_ChoixMail.UnselectRow(rowSelect)
                 If _Inverse Then
-                    rowSelect -= 1
+                    If rowSelect > 0 Then rowSelect -= 1
                 Else
-                    rowSelect += 1
+                    If rowSelect < GridView_ChoixMail.RowCount - 1 Then rowSelect += 1
                 End If
                 GridView_ChoixMail.SelectRow(rowSelect)
                 GridView_ChoixMail.FocusedRowHandle = rowSelect
@@ -793,6 +793,7 @@ Public Class ChampAdresseDestinataire
                                 Else
                                     AjouterAdresseDansTable(_adresseTraitee, tTypeContact.Liste)
                                 End If
+                                adresseAjouter = True
                             End If
                         End Using
                     End Using
@@ -801,6 +802,7 @@ Public Class ChampAdresseDestinataire
             End If
             Return adresseAjouter
         Catch ex As Exception
+            Call Fonctions.MessageErreur(ex.Message, MSG_TITLE, "Ajouter", MessageBoxIcon.Error)
             Return False
         End Try
     End Function
