@@ -137,8 +137,7 @@ Public Module Defaut
     End Structure
 
     ''' <summary>
-    ''' Returns Nothing on any failure. The reason is in GetLastErrorConnexion, except after an
-    ''' exception, where no new error text is recorded.
+    ''' Returns Nothing on any failure. The reason is in GetLastErrorConnexion.
     ''' </summary>
     Friend Function Connecter_Imap(_Connexion As tConnexion, _PeekMode As Boolean) As Chilkat.Imap
 
@@ -177,6 +176,7 @@ Public Module Defaut
             If (Connexion.Login(_Connexion.Utilisateur.Mail, _Connexion.Utilisateur.Password_Serveur_POP) = False) Then
                 m_LastErrorConnexion.Titre = "Impossible de se connecter au serveur IMAP"
                 m_LastErrorConnexion.Contenu = Connexion.LastErrorText
+                Connexion.Disconnect()
                 Return Nothing
             End If
 
@@ -195,6 +195,8 @@ Public Module Defaut
             Return Connexion
 
         Catch ex As Exception
+            m_LastErrorConnexion.Titre = "Impossible de se connecter au serveur IMAP"
+            m_LastErrorConnexion.Contenu = ex.Message
             Return Nothing
         End Try
     End Function
