@@ -37,8 +37,8 @@ Public Class Editeur_Regle
 
             ' GererAffichageAction changes button visibility only when not read-only, so the
             ' buttons hidden here stay hidden across action changes.
-            be_Dossier_Contacts.Properties.Buttons(0).Visible = Not m_LectureSeule
-            be_Dossier_Contacts.Properties.Buttons(1).Visible = Not m_LectureSeule
+            be_Dossier_Contacts.Properties.Buttons(0).Visible = Not m_LectureSeule AndAlso Action = tTypeAction.Transferer
+            be_Dossier_Contacts.Properties.Buttons(1).Visible = Not m_LectureSeule AndAlso (Action = tTypeAction.Deplacer_Dans_Dossier OrElse Action = tTypeAction.Deplacer_Copie_Dans_Dossier)
         End Set
     End Property
 
