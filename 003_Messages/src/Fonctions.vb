@@ -98,7 +98,8 @@ Module Fonctions
             My.Settings("VALNENIA_ConnectionString") = _Connexion.str_Chaine_Connexion
 
         Catch ex As Exception
-            MessageErreur(_Connexion.str_Chaine_Connexion & vbNewLine &
+            If _Connexion.Connection IsNot Nothing Then _Connexion.Connection.Close()
+            MessageErreur(_Connexion.str_Nom_Serveur & " / " & _Connexion.str_Nom_Base_Donnees & vbNewLine &
                           Etape & vbNewLine & ex.Message, "FONCTIONS", "Lire_Table_Config", MessageBoxIcon.Error)
         End Try
     End Sub
