@@ -33,6 +33,7 @@ Public Class GestionPiecesJointes
                                                         ByVal cbFileInfo As Integer,
                                                         ByVal uFlags As Integer
                                                                 ) As IntPtr
+    Private Declare Function DestroyIcon Lib "user32.dll" (ByVal hIcon As IntPtr) As Boolean
 
     <StructLayout(LayoutKind.Sequential)>
     Private Structure SHFILEINFO
@@ -134,6 +135,8 @@ Public Class GestionPiecesJointes
             Dim result As IntPtr = SHGetFileInfo(snapshot, 0, file, Marshal.SizeOf(file), SHGFI_ICON Or SHGFI_SMALLICON Or SHGFI_USEFILEATTRIBUTES)
             IconeFichier = Icon.FromHandle(file.hIcon)
             Me.m_ImageList.Images.Add(IconeFichier)
+            ' The image list keeps its own copy, so the shell handle can be released.
+            DestroyIcon(file.hIcon)
 
             Dim ListItem As New ListViewItem()
             ListItem.Text = _Fichier.NomComplet()
