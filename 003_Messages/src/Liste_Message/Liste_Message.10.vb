@@ -204,9 +204,8 @@ Partial Public Class Liste_Message
 
                 REM Message
                 If _Mail.HasHtmlBody Then
-                    ' The round trip through Windows-1252 replaces every character that code page
-                    ' cannot hold, so the stored HTML keeps only that code page's characters.
-                    myRow.Message = Encoding.GetEncoding(1252).GetString(Encoding.GetEncoding(1252).GetBytes(_Mail.GetHtmlBody()))
+                    ' The HTML body is stored as received.
+                    myRow.Message = _Mail.GetHtmlBody()
                     ' TypeBody 0 is HTML and 2 is plain text. A message with no body is stored as
                     ' empty plain text.
                     myRow.TypeBody = 0
@@ -505,12 +504,13 @@ Partial Public Class Liste_Message
 
                 REM Ajout du message dans la base de données 
                 Try
-                    ' A failed save is ignored and the method carries on.
+                    ' A failed save is passed on and stops the method.
                     Using Tbl_Adapt As New dst_MessagesTableAdapters.MESSAGETableAdapter
                         Tbl_Adapt.Connection = m_Messages.Connexion_Valnenia.Messages_Connection
                         Tbl_Adapt.Update(_MESSAGE_DataTable)
                     End Using
                 Catch ex As Exception
+                    Throw
 
                 End Try
 
@@ -665,13 +665,14 @@ Partial Public Class Liste_Message
 
                             REM Ajouter dans la base de données
                             Try
-                                ' Failures when saving files are ignored. The message row stays
-                                ' saved without its files.
+                                ' Failures when saving files are shown and the method carries on. The
+                                ' message row stays saved without its files.
                                 Using FICHIER_TableAdapter As New dst_MessagesTableAdapters.FICHIERTableAdapter
                                     FICHIER_TableAdapter.Connection = m_Messages.Connexion_Valnenia.Messages_Connection
                                     FICHIER_TableAdapter.Update(_FICHIER_DataTable)
                                 End Using
                             Catch ex As Exception
+                                MessageErreur(ex.Message, MSG_TITLE, "AjouterMailToDataTable", MessageBoxIcon.Hand)
 
                             End Try
 
@@ -683,7 +684,7 @@ Partial Public Class Liste_Message
                 MessageRowToReturn = myRow
             End Using
 
-            ' The row is returned even when one of the saves above failed.
+            ' The row is returned once the message is saved.
             Return MessageRowToReturn
 
         Catch ex As Exception
