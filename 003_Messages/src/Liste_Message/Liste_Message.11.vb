@@ -93,8 +93,8 @@ Namespace Liste_Message
                                                         Case Editeur_Regle.tTypeAction.Deplacer_Dans_Dossier
                                                             Select Case _Selection_Mode
                                                                 Case tModeSelection.Exchange
-                                                                    ' If the bind or move fails, the error is ignored,
-                                                                    ' but the rule still counts as the first move.
+                                                                    ' If the bind or move fails, the error ends the
+                                                                    ' whole run and is reported.
                                                                     Try
 
                                                                         Dim dossier_source As Microsoft.Exchange.WebServices.Data.Folder = Microsoft.Exchange.WebServices.Data.Folder.Bind(m_Messages.ConnexionExchange, Liste_Mail_Condition.Last.Classement)
@@ -103,7 +103,7 @@ Namespace Liste_Message
                                                                         DeplacerMessages_Exchange(dossier_source, dossier_destination)
 
                                                                     Catch ex As Exception
-
+                                                                        Throw
                                                                     End Try
                                                                 Case Else
                                                                     Liste_Mail_Condition.Last.IdClassement = CType(_Regle_Mail.Action_Valeur, Integer)
@@ -132,9 +132,9 @@ Namespace Liste_Message
                                                                     ' In Exchange mode the row's folder is set to the
                                                                     ' rule's Exchange folder id rather than a local
                                                                     ' folder number.
-                                                                    Liste_Mail_Condition.Last.Classement = _Regle_Mail.Action_Valeur
+                                                                    _Mail_Duplique.Classement = _Regle_Mail.Action_Valeur
                                                                 Case Else
-                                                                    Liste_Mail_Condition.Last.IdClassement = CType(_Regle_Mail.Action_Valeur, Integer)
+                                                                    _Mail_Duplique.IdClassement = CType(_Regle_Mail.Action_Valeur, Integer)
                                                             End Select
 
                                                         Case Editeur_Regle.tTypeAction.Mettre_Dans_Corbeille
@@ -188,7 +188,7 @@ Namespace Liste_Message
                                                         DeplacerMessages_Exchange(dossier_source, dossier_destination)
 
                                                     Case Else
-                                                        Liste_Mail_Condition.Last.IdClassement = CType(_Regle_Mail.Action_Valeur, Integer)
+                                                        _Mail_Duplique.IdClassement = CType(_Regle_Mail.Action_Valeur, Integer)
                                                 End Select
 
                                                 ' Queued actions apply to this copy only if a move
