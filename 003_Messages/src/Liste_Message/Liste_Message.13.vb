@@ -88,9 +88,9 @@ Partial Public Class Liste_Message
                         ' reused and committed by CommitChanges below.
                         If Not UnitOfWork_Message.InTransaction Then UnitOfWork_Message.BeginTransaction()
                         If SuppressionDefinitive Then
-                            If Not NewMessage.Supprimer(m_Messages.ConnexionIMAP, False) Then Return False
+                            If Not NewMessage.Supprimer(m_Messages.ConnexionIMAP, False) Then UnitOfWork_Message.RollbackTransaction() : Return False
                         Else
-                            If Not NewMessage.Deplacer(m_Messages.ConnexionIMAP, NoeudElementsSupprimes.Tag.ToString, False) Then Return False
+                            If Not NewMessage.Deplacer(m_Messages.ConnexionIMAP, NoeudElementsSupprimes.Tag.ToString, False) Then UnitOfWork_Message.RollbackTransaction() : Return False
                             Arbre_Dossiers.RafraichirDossier("Éléments supprimés")
                         End If
                     End If
@@ -146,12 +146,12 @@ Partial Public Class Liste_Message
                     If NewMessage IsNot Nothing Then
                         If Not UnitOfWork_Message.InTransaction Then UnitOfWork_Message.BeginTransaction()
                         If SuppressionDefinitive Then
-                            If Not NewMessage.Supprimer(m_Messages.ConnexionExchange, False) Then Return False
+                            If Not NewMessage.Supprimer(m_Messages.ConnexionExchange, False) Then UnitOfWork_Message.RollbackTransaction() : Return False
                         Else
                             ' The tree node only decides move versus delete here. The target is
                             ' the server's well-known Deleted Items folder, bound by an extra EWS
                             ' request on each deletion.
-                            If Not NewMessage.Deplacer(m_Messages.ConnexionExchange, Microsoft.Exchange.WebServices.Data.Folder.Bind(m_Messages.ConnexionExchange, Microsoft.Exchange.WebServices.Data.WellKnownFolderName.DeletedItems), False) Then Return False
+                            If Not NewMessage.Deplacer(m_Messages.ConnexionExchange, Microsoft.Exchange.WebServices.Data.Folder.Bind(m_Messages.ConnexionExchange, Microsoft.Exchange.WebServices.Data.WellKnownFolderName.DeletedItems), False) Then UnitOfWork_Message.RollbackTransaction() : Return False
                             Arbre_Dossiers.RafraichirDossier("Éléments supprimés")
                         End If
                     End If

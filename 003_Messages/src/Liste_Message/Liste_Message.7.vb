@@ -35,6 +35,7 @@ Partial Public Class Liste_Message
                     ' The stored Uidl is used as the Exchange item id to load the server copy.
                     MimeMessage = EmailMessage.Bind(_Message.ExchangeService, New ItemId(_Message.Uidl))
                 Catch ex As Exception
+                    If UnitOfWork_Message.InTransaction Then UnitOfWork_Message.RollbackTransaction()
                     Exit Sub
                 End Try
 
@@ -49,6 +50,7 @@ Partial Public Class Liste_Message
             Next
             UnitOfWork_Message.CommitChanges()
         Catch ex As Exception
+            If UnitOfWork_Message.InTransaction Then UnitOfWork_Message.RollbackTransaction()
             Fonctions.MessageErreur(ex.Message, MSG_TITLE, "DeplacerMessages_Exchange", MessageBoxIcon.Error)
         End Try
     End Sub
@@ -72,7 +74,9 @@ Partial Public Class Liste_Message
                 If UnitOfWork_Message.InTransaction = False Then _
                     UnitOfWork_Message.BeginTransaction()
 
-                Parallel.ForEach(query, Sub(_Message) _Message.Deplacer(Defaut.tClassementStandard.ElementSupprimes))
+                For Each _Message In query
+                    _Message.Deplacer(Defaut.tClassementStandard.ElementSupprimes)
+                Next
 
                 UnitOfWork_Message.CommitChanges()
 
@@ -107,7 +111,9 @@ Partial Public Class Liste_Message
 
                         If UnitOfWork_Message.InTransaction = False Then _
                                 UnitOfWork_Message.BeginTransaction()
-                        Parallel.ForEach(query, Sub(_Message) _Message.Supprimer)
+                        For Each _Message In query
+                            _Message.Supprimer()
+                        Next
 
                         UnitOfWork_Message.CommitChanges()
                         ' The source is reloaded before counting, so the unread count no longer
@@ -262,9 +268,9 @@ Partial Public Class Liste_Message
             If _Noeud.Tag.Equals(_NoeudEnSelection.Tag) Then Exit Sub
             If UnitOfWork_Message.InTransaction = False Then _
                 UnitOfWork_Message.BeginTransaction()
-            Parallel.ForEach(_Mails, Sub(_Mail)
-                                         _Mail.Deplacer(_Noeud.Tag)
-                                     End Sub)
+            For Each _Mail In _Mails
+                _Mail.Deplacer(_Noeud.Tag)
+            Next
             UnitOfWork_Message.CommitChanges()
             XpServerCollectionSource_Messages.Reload()
             gridControl_Message.RefreshDataSource()
