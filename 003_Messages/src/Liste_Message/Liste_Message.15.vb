@@ -72,7 +72,7 @@ Partial Public Class Liste_Message
                         _currentFocusedId = AdvBandedView_Messages.GetRowCellValue(AdvBandedView_Messages.FocusedRowHandle, BCol_Id)
 
                         For Each _Row_Selected In _Rows_Selected
-                            _List_Rows_Selected.Add(AdvBandedView_Messages.GetRowCellValue(_Row_Selected, BCol_Id))
+                            _List_Rows_Selected.Add(AdvBandedView_Messages.GetRowCellValue(AdvBandedView_Messages.GetRowHandle(_Row_Selected), BCol_Id))
                         Next
                     Case GridView_ClassementDossier.Name
                         _Rows_Selected = GridView_ClassementDossier.GetSelectedRows.ToList.ConvertAll(Function(_RowHandle As Integer) GridView_ClassementDossier.GetDataSourceRowIndex(_RowHandle))
@@ -80,7 +80,7 @@ Partial Public Class Liste_Message
                         If GridView_ClassementDossier.IsGroupRow(GridView_ClassementDossier.FocusedRowHandle) Then _currentFocusedRowHandleGroup = GridView_ClassementDossier.FocusedRowHandle
                         _currentFocusedId = GridView_ClassementDossier.GetRowCellValue(GridView_ClassementDossier.FocusedRowHandle, col_Id)
                         For Each _Row_Selected In _Rows_Selected
-                            _List_Rows_Selected.Add(GridView_ClassementDossier.GetRowCellValue(_Row_Selected, col_Id))
+                            _List_Rows_Selected.Add(GridView_ClassementDossier.GetRowCellValue(GridView_ClassementDossier.GetRowHandle(_Row_Selected), col_Id))
                         Next
 
                 End Select
