@@ -126,7 +126,8 @@ Namespace Liste_Message
                         ' because the catch ends the loop.
                         For Each Id_Message As Integer In Tab_Message_ID_Pas_dans_Action
 
-                            Dim _Msg As MyMessage = (From i In MessagesEnSelection Where i.Id = Id_Message).First
+                            Dim _Msg As MyMessage = (From i In MessagesEnSelection Where i.Id = Id_Message).FirstOrDefault
+                            If _Msg Is Nothing Then Continue For
 
                             'Add
                             Using Frm_ajout_journal As New frm_Envoyer_Journal(_Msg)
@@ -251,28 +252,25 @@ Namespace Liste_Message
                         If m_Messages.Connexion_Valnenia.Connection.State <> ConnectionState.Open Then
                             m_Messages.Connexion_Valnenia.Connection.Open()
                         End If
-                        Using _SqlCommand As New SqlCommand("INSERT INTO ACTIONS (" & Champs & ") VALUES (" & Valeurs & ")", m_Messages.Connexion_Valnenia.Connection)
+                        Using _SqlCommand As New SqlCommand("INSERT INTO ACTIONS (" & Champs & ") VALUES (" & Valeurs & "); SELECT CAST(SCOPE_IDENTITY() AS INT)", m_Messages.Connexion_Valnenia.Connection)
                             ' Only the subject and the login go through parameters; every other
                             ' value is written into the SQL text.
                             _SqlCommand.Parameters.AddWithValue("@ObjetAction", Objet)
                             _SqlCommand.Parameters.AddWithValue("@AuteurAction", m_Messages.Connexion_Valnenia.Utilisateur.Login)
-                            _SqlCommand.ExecuteNonQuery()
+                            Dim Id_Nouvelle_Action As Integer = CInt(_SqlCommand.ExecuteScalar)
 
                             ' The contact link is written only when _ListeExterne has entries, and
                             ' it uses _fnt.IdContact.
                             If _fnt._ListeExterne.Count > 0 Then
-                                ' The new action's Id is taken as the highest IDAction in the
-                                ' table, read on the same connection right after the insert.
-                                Using _SqlCommand2 = New SqlCommand("SELECT MAX(IDAction) FROM ACTIONS", m_Messages.Connexion_Valnenia.Connection)
-                                    Dim Id As Integer = CInt(_SqlCommand2.ExecuteScalar)
-                                    Champs = "IdAction,IdContact,"
-                                    Valeurs = Id & "," & _fnt.IdContact & ","
-                                    Champs = Champs.TrimEnd(",")
-                                    Valeurs = Valeurs.TrimEnd(",")
-                                    Using _SqlCommand3 = New SqlCommand("INSERT INTO ACTIONS_CONTACTS (" & Champs & ") VALUES (" & Valeurs & ")", m_Messages.Connexion_Valnenia.Connection)
-                                        _SqlCommand3.ExecuteScalar()
+                                ' The new action's Id is the identity returned by the insert
+                                ' itself, in the same scope.
+                                Champs = "IdAction,IdContact,"
+                                Valeurs = Id_Nouvelle_Action & "," & _fnt.IdContact & ","
+                                Champs = Champs.TrimEnd(",")
+                                Valeurs = Valeurs.TrimEnd(",")
+                                Using _SqlCommand3 = New SqlCommand("INSERT INTO ACTIONS_CONTACTS (" & Champs & ") VALUES (" & Valeurs & ")", m_Messages.Connexion_Valnenia.Connection)
+                                    _SqlCommand3.ExecuteScalar()
 
-                                    End Using
                                 End Using
                             End If
 
