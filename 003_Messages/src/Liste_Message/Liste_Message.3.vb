@@ -209,11 +209,11 @@ Partial Public Class Liste_Message
     Public Function GetMessage(ByVal _IdMessage As Integer) As MyMessage
 
         Try
-            ' First throws when no row has this Id, and the catch turns that into Nothing. Any
-            ' other query failure also returns Nothing, so callers cannot tell a missing message
-            ' from a failed lookup.
-            Return (From _Ligne In New DevExpress.Xpo.XPQuery(Of MyMessage)(UnitOfWork_Message) Where _Ligne.Id = _IdMessage).First
+            ' FirstOrDefault returns Nothing when no row has this Id. Any other query failure is
+            ' reported through MessageErreur and then also returns Nothing.
+            Return (From _Ligne In New DevExpress.Xpo.XPQuery(Of MyMessage)(UnitOfWork_Message) Where _Ligne.Id = _IdMessage).FirstOrDefault
         Catch ex As Exception
+            Fonctions.MessageErreur(ex.Message, MSG_TITLE, "GetMessage", MessageBoxIcon.Hand)
             Return Nothing
         End Try
     End Function
@@ -224,8 +224,9 @@ Partial Public Class Liste_Message
         Try
             ' Same as the Integer overload, but it matches on MessageID in the Imap table. If
             ' several rows share a MessageID, only the first one the query returns comes back.
-            Return (From _Ligne In New DevExpress.Xpo.XPQuery(Of MyMessage_Imap)(UnitOfWork_Message) Where _Ligne.MessageID = _MessageId).First
+            Return (From _Ligne In New DevExpress.Xpo.XPQuery(Of MyMessage_Imap)(UnitOfWork_Message) Where _Ligne.MessageID = _MessageId).FirstOrDefault
         Catch ex As Exception
+            Fonctions.MessageErreur(ex.Message, MSG_TITLE, "GetMessage", MessageBoxIcon.Hand)
             Return Nothing
         End Try
     End Function
