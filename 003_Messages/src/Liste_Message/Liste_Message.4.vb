@@ -210,7 +210,7 @@ Namespace Liste_Message
                                 _ResultatRechargement = True
 
                             End If
-                        ElseIf _NoeudEnSelection.Tag.ToString() = _Fenetre.Dossier.ToString() Then
+                        ElseIf _Fenetre.Dossier IsNot Nothing AndAlso _NoeudEnSelection.Tag.ToString() = _Fenetre.Dossier.ToString() Then
                             _ResultatRechargement = True
                         End If
 
