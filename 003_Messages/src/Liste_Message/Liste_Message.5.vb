@@ -94,7 +94,7 @@ Partial Public Class Liste_Message
                 m_Messages.ConnexionIMAP.SelectMailbox(_MailboxBrouillon)
             End If
 
-            If _NoeudEnSelection.Tag.ToString() = _NoeudDeplace.Tag.ToString() Then
+            If Not _NoeudDeplace Is Nothing AndAlso _NoeudEnSelection.Tag.ToString() = _NoeudDeplace.Tag.ToString() Then
                 Rafraichir_Donnees(True)
                 If (Not _Selection_Messages_Imap Is Nothing AndAlso _Selection_Messages_Imap.Count > 0) Then
                     Dim _MessageSelectionne As MyMessage_Imap = _Selection_Messages_Imap.Find(Function(_Ligne As MyMessage_Imap)
@@ -110,7 +110,7 @@ Partial Public Class Liste_Message
 
             End If
 
-            Arbre_Dossiers.RafraichirDossier(_NoeudDeplace.Tag.ToString())
+            If Not _NoeudDeplace Is Nothing Then Arbre_Dossiers.RafraichirDossier(_NoeudDeplace.Tag.ToString())
         Catch ex As Exception
             MessageErreur(ex.Message, MSG_TITLE, "Message_BrouillonUpdated", MessageBoxIcon.Error)
         End Try
@@ -277,7 +277,7 @@ Partial Public Class Liste_Message
                 _Message.Recuperer_Message_Complet(_Mail)
             End If
 
-            If _NoeudEnSelection.Tag.ToString() = _NoeudDeplace.Tag.ToString() Then
+            If Not _NoeudDeplace Is Nothing AndAlso _NoeudEnSelection.Tag.ToString() = _NoeudDeplace.Tag.ToString() Then
                 Rafraichir_Donnees(True)
                 If (Not _Selection_Messages_Exchange Is Nothing AndAlso _Selection_Messages_Exchange.Count > 0) Then
                     Dim _MessageSelectionne As MyMessage_Exchange = _Selection_Messages_Exchange.Find(Function(_Ligne As MyMessage_Exchange)
@@ -293,7 +293,7 @@ Partial Public Class Liste_Message
 
             End If
 
-            Arbre_Dossiers.RafraichirDossier(_NoeudDeplace.Tag.ToString())
+            If Not _NoeudDeplace Is Nothing Then Arbre_Dossiers.RafraichirDossier(_NoeudDeplace.Tag.ToString())
         Catch ex As Exception
             MessageErreur(ex.Message, MSG_TITLE, "Message_BrouillonUpdated_Exchange", MessageBoxIcon.Error)
         End Try
