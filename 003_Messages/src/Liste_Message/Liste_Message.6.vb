@@ -313,11 +313,13 @@ Partial Public Class Liste_Message
                         End If
 
 
-                        _SelectionDossier.Messages = m_Messages
-                        ' Setting Autoriser here means the next folder selection always builds a
-                        ' fresh ChangementDeDossier for Exchange.
-                        _SelectionDossier.Autoriser = True
-                        _SelectionDossier.Demarrer()
+                        If Not _SelectionDossier Is Nothing Then
+                            _SelectionDossier.Messages = m_Messages
+                            ' Setting Autoriser here means the next folder selection always builds a
+                            ' fresh ChangementDeDossier for Exchange.
+                            _SelectionDossier.Autoriser = True
+                            _SelectionDossier.Demarrer()
+                        End If
                         gridControl_Message.AllowDrop = True
                     End If
             End Select
