@@ -228,10 +228,9 @@ Partial Public Class Liste_Message
                     If UnitOfWork_Message.InTransaction = False Then
                         UnitOfWork_Message.BeginTransaction()
                     End If
-                    Parallel.ForEach(_Selection_Messages,
-                                 Sub(_Message)
-                                     If Definitivement Then _Message.Delete() Else _Message.Deplacer(Defaut.tClassementStandard.ElementSupprimes, False)
-                                 End Sub)
+                    For Each _Message In _Selection_Messages
+                        If Definitivement Then _Message.Delete() Else _Message.Deplacer(Defaut.tClassementStandard.ElementSupprimes, False)
+                    Next
 
                     ' All selected messages are deleted before one commit. If anything throws, the
                     ' Catch rolls back the open transaction.
@@ -297,10 +296,9 @@ Partial Public Class Liste_Message
                     If UnitOfWork_Message.InTransaction = False Then
                         UnitOfWork_Message.BeginTransaction()
                     End If
-                    Parallel.ForEach(_Selection_Messages_Imap,
-                     Sub(_Message)
-                         _Message.Delete(Definitivement, NoeudDelete)
-                     End Sub)
+                    For Each _Message In _Selection_Messages_Imap
+                        _Message.Delete(Definitivement, NoeudDelete)
+                    Next
                     UnitOfWork_Message.CommitChanges()
                     ' Expunge follows the commit and is done only for IMAP; the Exchange path has
                     ' no such step.
@@ -362,10 +360,9 @@ Partial Public Class Liste_Message
                         UnitOfWork_Message.BeginTransaction()
                     End If
 
-                    Parallel.ForEach(_Selection_Messages_Exchange,
-                     Sub(_Message)
-                         _Message.Delete(Definitivement, NoeudDelete)
-                     End Sub)
+                    For Each _Message In _Selection_Messages_Exchange
+                        _Message.Delete(Definitivement, NoeudDelete)
+                    Next
                     UnitOfWork_Message.CommitChanges()
             End Select
 

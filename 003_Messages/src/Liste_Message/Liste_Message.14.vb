@@ -185,12 +185,12 @@ Partial Public Class Liste_Message
                         If UnitOfWork_Message.InTransaction = False Then
                             UnitOfWork_Message.BeginTransaction()
                         End If
-                        ' Parallel.ForEach returns only after every row has been changed and
-                        ' saved, so CommitChanges below always runs after the last Save.
-                        Threading.Tasks.Parallel.ForEach(Query, Sub(_Ligne)
-                                                                    _Ligne.SetFlag(_Valeur, False)
-                                                                    _Ligne.Save()
-                                                                End Sub)
+                        ' Every row is changed and saved in turn, so CommitChanges below runs
+                        ' after the last Save.
+                        For Each _Ligne In Query
+                            _Ligne.SetFlag(_Valeur, False)
+                            _Ligne.Save()
+                        Next
                         UnitOfWork_Message.CommitChanges()
                     Case tModeSelection.Exchange
 
@@ -199,10 +199,10 @@ Partial Public Class Liste_Message
                         If UnitOfWork_Message.InTransaction = False Then
                             UnitOfWork_Message.BeginTransaction()
                         End If
-                        Threading.Tasks.Parallel.ForEach(Query, Sub(_Ligne)
-                                                                    _Ligne.SetFlag(_Valeur, False)
-                                                                    _Ligne.Save()
-                                                                End Sub)
+                        For Each _Ligne In Query
+                            _Ligne.SetFlag(_Valeur, False)
+                            _Ligne.Save()
+                        Next
                         UnitOfWork_Message.CommitChanges()
                     Case tModeSelection.Interne
                         Dim list As List(Of Long) = (From msg In _Selection_Messages Select msg.Id).ToList()
@@ -210,10 +210,10 @@ Partial Public Class Liste_Message
                         If UnitOfWork_Message.InTransaction = False Then
                             UnitOfWork_Message.BeginTransaction()
                         End If
-                        Threading.Tasks.Parallel.ForEach(Query, Sub(_Ligne)
-                                                                    _Ligne.SetFlag(_Valeur, False)
-                                                                    _Ligne.Save()
-                                                                End Sub)
+                        For Each _Ligne In Query
+                            _Ligne.SetFlag(_Valeur, False)
+                            _Ligne.Save()
+                        Next
                         UnitOfWork_Message.CommitChanges()
                 End Select
             End If

@@ -144,6 +144,10 @@ Partial Public Class Liste_Message
             Arbre_Dossiers.RafraichirDossier(_NoeudEnSelection.GetDisplayText(0).ToString)
             RaiseEvent RafraichirAvancementMessage("Déplacement des messages en cours...", -1, Defaut.tModeRafraichirEtatMessage.Fin, "")
         Catch ex As System.Exception
+            If UnitOfWork_Message IsNot Nothing AndAlso UnitOfWork_Message.InTransaction Then
+                UnitOfWork_Message.RollbackTransaction()
+            End If
+            RaiseEvent RafraichirAvancementMessage("Déplacement des messages en cours...", -1, Defaut.tModeRafraichirEtatMessage.Fin, "")
             Fonctions.MessageErreur(ex.Message, Liste_Message.MSG_TITLE, "Deplacer", System.Windows.Forms.MessageBoxIcon.Error)
 
         End Try
@@ -190,11 +194,8 @@ Partial Public Class Liste_Message
                                                      End Sub)
 
                 If res Then
-                    ' Each move runs on its own thread, and the threads are not joined. The
-                    ' commit, reload and folder refresh below do not wait for them. CurrentMail is
-                    ' a per-iteration local, so each thread gets its own message.
-                    Dim threadUtilisateur = New Thread(Sub() CurrentMail.Deplacer(_DossierActuel))
-                    threadUtilisateur.Start()
+                    ' Each move runs in turn, before the commit, reload and folder refresh below.
+                    CurrentMail.Deplacer(_DossierActuel)
                 Else
                     _tout_deplacer = False
                 End If
@@ -224,6 +225,10 @@ Partial Public Class Liste_Message
             Arbre_Dossiers.RafraichirDossier(_NoeudEnSelection.GetDisplayText(0).ToString)
             RaiseEvent RafraichirAvancementMessage("Déplacement des messages en cours...", -1, Defaut.tModeRafraichirEtatMessage.Fin, "")
         Catch ex As System.Exception
+            If UnitOfWork_Message IsNot Nothing AndAlso UnitOfWork_Message.InTransaction Then
+                UnitOfWork_Message.RollbackTransaction()
+            End If
+            RaiseEvent RafraichirAvancementMessage("Déplacement des messages en cours...", -1, Defaut.tModeRafraichirEtatMessage.Fin, "")
             Fonctions.MessageErreur(ex.Message, Liste_Message.MSG_TITLE, "Deplacer", System.Windows.Forms.MessageBoxIcon.Error)
 
         End Try
@@ -267,13 +272,11 @@ Partial Public Class Liste_Message
 
                             ' Only the folder id changes, and Nothing entries in the selection are
                             ' ignored. Open windows are not checked in this branch.
-                            Parallel.ForEach(_Selection_Messages,
-                                             Sub(objet)
-                                                 Dim _mail As MyMessage = objet
-                                                 If _mail IsNot Nothing Then
-                                                     _mail.IdDossier = _DossierActuel
-                                                 End If
-                                             End Sub)
+                            For Each _mail As MyMessage In _Selection_Messages
+                                If _mail IsNot Nothing Then
+                                    _mail.IdDossier = _DossierActuel
+                                End If
+                            Next
 
                             UnitOfWork_Message.CommitChanges()
                             XpServerCollectionSource_Messages.Reload()
@@ -297,7 +300,7 @@ Partial Public Class Liste_Message
             End Using
         Catch ex As System.Exception
             Fonctions.MessageErreur(ex.Message, Liste_Message.MSG_TITLE, "Deplacer", System.Windows.Forms.MessageBoxIcon.Error)
-            ' Only this overload rolls back an open transaction on error.
+            ' This overload also rolls back an open transaction on error.
             If UnitOfWork_Message IsNot Nothing Then
                 If UnitOfWork_Message.InTransaction Then
                     UnitOfWork_Message.RollbackTransaction()
