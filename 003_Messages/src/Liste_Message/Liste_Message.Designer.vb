@@ -266,7 +266,7 @@ Partial Class Liste_Message
         '
         Me.Repository_Flag.AutoHeight = False
         Me.Repository_Flag.GlyphAlignment = DevExpress.Utils.HorzAlignment.Center
-        Me.Repository_Flag.Items.AddRange(New DevExpress.XtraEditors.Controls.ImageComboBoxItem() {New DevExpress.XtraEditors.Controls.ImageComboBoxItem("Rien", True, 5), New DevExpress.XtraEditors.Controls.ImageComboBoxItem("Flag", False, 9)})
+        Me.Repository_Flag.Items.AddRange(New DevExpress.XtraEditors.Controls.ImageComboBoxItem() {New DevExpress.XtraEditors.Controls.ImageComboBoxItem("Flag", True, 5), New DevExpress.XtraEditors.Controls.ImageComboBoxItem("Rien", False, 9)})
         Me.Repository_Flag.Name = "Repository_Flag"
         Me.Repository_Flag.SmallImages = Me.imageList2
         '
