@@ -69,7 +69,7 @@ Partial Public Class Liste_Message
             If gridControl_Message.Size.Width <= 480 Then
                 ' On switch en Banded
                 ' --------------------
-                Dim _ListerGoupeSelectionnee As List(Of Integer) = GridView_ClassementDossier.GetSelectedRows.ToList
+                Dim _ListerGoupeSelectionnee As List(Of Integer) = CType(gridControl_Message.MainView, ColumnView).GetSelectedRows.ToList
                 gridControl_Message.MainView = AdvBandedView_Messages
                 AdvBandedView_Messages.ClearSelection()            ' On enleve toutes les selection (sinon l'ancienne selection est conserve et la nouvelle est ajoutée, du coup je selectionne deux)
                 For Each _GroupeSelectionne As Integer In _ListerGoupeSelectionnee
@@ -303,13 +303,13 @@ Partial Public Class Liste_Message
             End If
             If e.Control AndAlso e.KeyCode = Keys.R Then
                 ' Répondre
-                If GridView_ClassementDossier.SelectedRowsCount = 1 Then
+                If CType(gridControl_Message.MainView, ColumnView).SelectedRowsCount = 1 Then
                     Repondre(e.Shift)
                 End If
             End If
             If e.Control AndAlso e.KeyCode = Keys.F Then
                 ' Transférer
-                If GridView_ClassementDossier.SelectedRowsCount = 1 Then
+                If CType(gridControl_Message.MainView, ColumnView).SelectedRowsCount = 1 Then
                     Transferer()
                 End If
             End If
