@@ -103,6 +103,8 @@ Namespace MailHelper
                 ' without its subfolders.
                 If _folders Is Nothing Then
                     GetAllFolders(service, _folderList)
+                    Dim _inboxId As FolderId = Folder.Bind(service, WellKnownFolderName.Inbox, PropertySet.IdOnly).Id
+                    _folderList.RemoveAll(Function(f) f.Id.Equals(_inboxId))
                 Else
                     _folderList.Add(_folders)
                 End If
@@ -116,7 +118,9 @@ Namespace MailHelper
                     service.LoadPropertiesForItems(_results, PropertySet.FirstClassProperties)
                 End If
                 For Each item In _results.Items
-                    _mailList.Add(CType(item, EmailMessage))
+                    If TypeOf item Is EmailMessage Then
+                        _mailList.Add(CType(item, EmailMessage))
+                    End If
                 Next
                 For Each itm As Folder In _folderList
                     If TypeOf itm Is Folder Then
@@ -159,13 +163,17 @@ Namespace MailHelper
                 Dim _results As FindItemsResults(Of Item) = Nothing
                 If _folderId Is Nothing Then
                     GetAllFolders(service:=service, folders:=_folderList)
+                    Dim _inboxId As FolderId = Folder.Bind(service, WellKnownFolderName.Inbox, PropertySet.IdOnly).Id
+                    _folderList.RemoveAll(Function(f) f.Id.Equals(_inboxId))
                     _itemview.PropertySet = propertySet
                     _results = service.FindItems(WellKnownFolderName.Inbox, _itemview)
                     If _results.Items.Count > 0 Then
                         service.LoadPropertiesForItems(_results, PropertySet.FirstClassProperties)
                     End If
                     For Each item In _results.Items
-                        _mailList.Add(CType(item, EmailMessage))
+                        If TypeOf item Is EmailMessage Then
+                            _mailList.Add(CType(item, EmailMessage))
+                        End If
                     Next
                 Else
                     ' Bind fetches the folder from the server with its default properties, which
@@ -236,7 +244,7 @@ Namespace MailHelper
                 Next
                 Return True
             Catch ex As Exception
-
+                Throw
             End Try
         End Function
 
@@ -274,7 +282,7 @@ Namespace MailHelper
                 Next
                 Return True
             Catch ex As Exception
-
+                Throw
             End Try
         End Function
 
