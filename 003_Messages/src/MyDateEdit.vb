@@ -35,6 +35,9 @@ Public Class MyDateEdit
     ''' </summary>
     Protected Overrides Sub OnSpin(ByVal e As DevExpress.XtraEditors.Controls.SpinEventArgs)
         MyBase.OnSpin(e)
+        If Me.EditValue Is Nothing OrElse IsDBNull(Me.EditValue) Then
+            Return
+        End If
         ' Stays True while EditValue is changed below, so handlers can tell a spin from typing
         ' through DepuisSpin.
         m_bln_DepuisSpin = True
