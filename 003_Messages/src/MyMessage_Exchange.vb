@@ -270,10 +270,9 @@ Public Class MyMessage_Exchange
 
     Public ReadOnly Property Destinataire As String
         Get
-            ' ListeDestinataire must not be Nothing, since Trim is called on it directly. A
-            ' value made only of spaces is returned as "". The Cc and Cci properties below
-            ' follow the same rule.
-            If Me.ListeDestinataire.Trim = "" Then
+            ' Nothing, or a value made only of spaces, is returned as "". The Cc and Cci
+            ' properties below follow the same rule.
+            If Me.ListeDestinataire Is Nothing OrElse Me.ListeDestinataire.Trim = "" Then
                 Return ""
             Else
                 Return Me.ListeDestinataire
@@ -283,7 +282,7 @@ Public Class MyMessage_Exchange
 
     Public ReadOnly Property DestinataireCc As String
         Get
-            If Me.ListeDestinataireCc.Trim = "" Then
+            If Me.ListeDestinataireCc Is Nothing OrElse Me.ListeDestinataireCc.Trim = "" Then
                 Return ""
             Else
                 Return Me.ListeDestinataireCc
@@ -293,7 +292,7 @@ Public Class MyMessage_Exchange
 
     Public ReadOnly Property DestinataireCci As String
         Get
-            If Me.ListeDestinataireCci.Trim = "" Then
+            If Me.ListeDestinataireCci Is Nothing OrElse Me.ListeDestinataireCci.Trim = "" Then
                 Return ""
             Else
                 Return Me.ListeDestinataireCci
@@ -309,7 +308,7 @@ Public Class MyMessage_Exchange
 
     Public ReadOnly Property Message As String
         Get
-            If Me._Message IsNot String.Empty Then
+            If Me._Message <> "" Then
                 Return Me._Message
             Else
                 Return Me._MessageExchange
@@ -360,7 +359,7 @@ Public Class MyMessage_Exchange
     End Sub
 
     Public Sub SetCalendrierRecu(ByVal _Calendrier As String)
-        Me._CalendrierRecu = Nothing
+        Me._CalendrierRecu = _Calendrier
     End Sub
 
     Public ReadOnly Property Calendrier As DDay.iCal.iCalendar
@@ -486,6 +485,18 @@ Public Class MyMessage_Exchange
                                     _ReccurencePattern.ByDay.Add(New WeekDay(DayOfWeek.Saturday))
                                     _ReccurencePattern.ByDay.Add(New WeekDay(DayOfWeek.Sunday))
                             End Select
+                            Select Case _RendezVous.RecurrenceInfo.WeekOfMonth
+                                Case DevExpress.XtraScheduler.WeekOfMonth.First
+                                    _ReccurencePattern.BySetPosition.Add(1)
+                                Case DevExpress.XtraScheduler.WeekOfMonth.Second
+                                    _ReccurencePattern.BySetPosition.Add(2)
+                                Case DevExpress.XtraScheduler.WeekOfMonth.Third
+                                    _ReccurencePattern.BySetPosition.Add(3)
+                                Case DevExpress.XtraScheduler.WeekOfMonth.Fourth
+                                    _ReccurencePattern.BySetPosition.Add(4)
+                                Case DevExpress.XtraScheduler.WeekOfMonth.Last
+                                    _ReccurencePattern.BySetPosition.Add(-1)
+                            End Select
                         End If
 
                     Case DevExpress.XtraScheduler.RecurrenceType.Weekly
@@ -558,15 +569,15 @@ Public Class MyMessage_Exchange
                             End Select
                             Select Case _RendezVous.RecurrenceInfo.WeekOfMonth
                                 Case DevExpress.XtraScheduler.WeekOfMonth.First
-                                    _ReccurencePattern.ByWeekNo.Add(1)
+                                    _ReccurencePattern.BySetPosition.Add(1)
                                 Case DevExpress.XtraScheduler.WeekOfMonth.Second
-                                    _ReccurencePattern.ByWeekNo.Add(2)
+                                    _ReccurencePattern.BySetPosition.Add(2)
                                 Case DevExpress.XtraScheduler.WeekOfMonth.Third
-                                    _ReccurencePattern.ByWeekNo.Add(3)
+                                    _ReccurencePattern.BySetPosition.Add(3)
                                 Case DevExpress.XtraScheduler.WeekOfMonth.Fourth
-                                    _ReccurencePattern.ByWeekNo.Add(4)
+                                    _ReccurencePattern.BySetPosition.Add(4)
                                 Case DevExpress.XtraScheduler.WeekOfMonth.Last
-                                    _ReccurencePattern.ByWeekNo.Add(5)
+                                    _ReccurencePattern.BySetPosition.Add(-1)
                             End Select
                         End If
                 End Select
@@ -597,10 +608,11 @@ Public Class MyMessage_Exchange
                     Dim myTrigger As New Trigger
                     myTrigger.DateTime = New iCalDateTime(_Reminder.AlertTime)
                     myAlarm.Trigger = myTrigger
+                    myEvent.Alarms.Add(myAlarm)
                 Next
             End If
             Dim attendee As New DDay.iCal.Attendee
-            attendee.ParticipationStatus = "NEED-ACTION"
+            attendee.ParticipationStatus = "NEEDS-ACTION"
             attendee.RSVP = True
             attendee.Role = "REQ-PARTICIPANT"
             attendee.CommonName = Me.ListeDestinataire
@@ -650,10 +662,10 @@ Public Class MyMessage_Exchange
 
             SetPropertyValue("ContenuCharge", Me._ContenuCharge, _Valeur)
 
-            Me.m_UnitOfWork.ReloadChangedObjects()
             If _Enregistrer AndAlso (Me.m_UnitOfWork Is Nothing) = False Then
 
                 Me.m_UnitOfWork.CommitChanges()
+                Me.m_UnitOfWork.ReloadChangedObjects()
             End If
         Catch ex As Exception
             Fonctions.MessageErreur(ex.Message, MSG_TITLE, "SetContenuCharge", System.Windows.Forms.MessageBoxIcon.Error)
@@ -672,11 +684,14 @@ Public Class MyMessage_Exchange
     ''' <param name="_Enregistrer"> TRUE pour sauvegarder le changement </param>
     Public Function Supprimer(ByVal _ExchangeService As ExchangeService, Optional ByVal _Enregistrer As Boolean = True) As Boolean
         Try
-            ' The local record is deleted before the mailbox item. MoveToDeletedItems moves
+            ' The local record is deleted only after the mailbox item. MoveToDeletedItems moves
             ' the item to the Deleted Items folder and does not purge it. Any failure is shown
             ' in a dialog and returns False.
-            MyBase.Delete()
             Me.EmailMessage.Delete(Microsoft.Exchange.WebServices.Data.DeleteMode.MoveToDeletedItems)
+            MyBase.Delete()
+            If _Enregistrer AndAlso (Me.m_UnitOfWork Is Nothing) = False Then
+                Me.m_UnitOfWork.CommitChanges()
+            End If
 
             Return True
         Catch ex As Exception
@@ -699,7 +714,11 @@ Public Class MyMessage_Exchange
             ' moved.
             If Me._Email Is Nothing = False Then
                 If _ClassementNew Is Nothing = False Then
-                    Me._Email.Move(_ClassementNew.Id)
+                    Dim _ItemDeplace As Item = Me._Email.Move(_ClassementNew.Id)
+                    If _ItemDeplace IsNot Nothing Then
+                        _ItemDeplace.Load()
+                        Me._Email = CType(_ItemDeplace, Microsoft.Exchange.WebServices.Data.EmailMessage)
+                    End If
 
                     ' Classement changes only after Move succeeds, so a failed move leaves it
                     ' unchanged.
@@ -782,9 +801,9 @@ Public Class MyMessage_Exchange
                     Me._TypeBody = MyMessage.tTypeTexte.Texte
                     Me._MessageExchange = _Mail.Body.Text
                 Else
-                    ' For body types other than HTML and Text, text containing "{rtf/" is
+                    ' For body types other than HTML and Text, text containing "{\rtf" is
                     ' tagged RTF and anything else is tagged plain text.
-                    If _Mail.Body.Text.Contains("{rtf/") Then
+                    If _Mail.Body.Text.Contains("{\rtf") Then
                         Me._TypeBody = MyMessage.tTypeTexte.RTF
                         Me._MessageExchange = _Mail.Body
                     Else
