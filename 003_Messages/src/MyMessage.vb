@@ -369,6 +369,20 @@ Public Class MyMessage
                                         _RecurrencePattern.ByDay.Add(New DDay.iCal.WeekDay(DayOfWeek.Saturday))
                                         _RecurrencePattern.ByDay.Add(New DDay.iCal.WeekDay(DayOfWeek.Sunday))
                                 End Select
+
+                                ' Numéro de la semaine dans le mois.
+                                Select Case _RendezVous.RecurrenceInfo.WeekOfMonth
+                                    Case DevExpress.XtraScheduler.WeekOfMonth.First
+                                        _RecurrencePattern.BySetPosition.Add(1)
+                                    Case DevExpress.XtraScheduler.WeekOfMonth.Second
+                                        _RecurrencePattern.BySetPosition.Add(2)
+                                    Case DevExpress.XtraScheduler.WeekOfMonth.Third
+                                        _RecurrencePattern.BySetPosition.Add(3)
+                                    Case DevExpress.XtraScheduler.WeekOfMonth.Fourth
+                                        _RecurrencePattern.BySetPosition.Add(4)
+                                    Case DevExpress.XtraScheduler.WeekOfMonth.Last
+                                        _RecurrencePattern.BySetPosition.Add(-1)
+                                End Select
                             End If
 
                         Case DevExpress.XtraScheduler.RecurrenceType.Yearly
@@ -417,15 +431,15 @@ Public Class MyMessage
 
                                 Select Case _RendezVous.RecurrenceInfo.WeekOfMonth
                                     Case DevExpress.XtraScheduler.WeekOfMonth.First
-                                        _RecurrencePattern.ByWeekNo.Add(1)
+                                        _RecurrencePattern.BySetPosition.Add(1)
                                     Case DevExpress.XtraScheduler.WeekOfMonth.Second
-                                        _RecurrencePattern.ByWeekNo.Add(2)
+                                        _RecurrencePattern.BySetPosition.Add(2)
                                     Case DevExpress.XtraScheduler.WeekOfMonth.Third
-                                        _RecurrencePattern.ByWeekNo.Add(3)
+                                        _RecurrencePattern.BySetPosition.Add(3)
                                     Case DevExpress.XtraScheduler.WeekOfMonth.Fourth
-                                        _RecurrencePattern.ByWeekNo.Add(4)
+                                        _RecurrencePattern.BySetPosition.Add(4)
                                     Case DevExpress.XtraScheduler.WeekOfMonth.Last
-                                        _RecurrencePattern.ByWeekNo.Add(5)
+                                        _RecurrencePattern.BySetPosition.Add(-1)
                                 End Select
                             End If
 
@@ -468,6 +482,7 @@ Public Class MyMessage
                         Dim _Trigger As New DDay.iCal.Trigger
                         _Trigger.DateTime = New DDay.iCal.iCalDateTime(Reminder.AlertTime)
                         _Alarm.Trigger = _Trigger
+                        _Event.Alarms.Add(_Alarm)
                     Next
                 End If
 
@@ -475,7 +490,7 @@ Public Class MyMessage
                 ' Several addresses joined by ";" through Ajouter_Destinataire end up in this
                 ' single attendee. ListeDestinataire must be filled before this method is called.
                 Dim _Copie As New DDay.iCal.Attendee
-                _Copie.ParticipationStatus = "NEED-ACTION"
+                _Copie.ParticipationStatus = "NEEDS-ACTION"
                 _Copie.RSVP = True
                 _Copie.Role = "REQ-PARTICIPANT"
                 _Copie.CommonName = ListeDestinataire

@@ -256,19 +256,19 @@ Public Class MyMessage_Imap
 
     ReadOnly Property Destinataire As String
         Get
-            If ListeDestinataire.Trim() = "" Then Return "" Else Return ListeDestinataire
+            If ListeDestinataire Is Nothing OrElse ListeDestinataire.Trim() = "" Then Return "" Else Return ListeDestinataire
         End Get
     End Property
 
     ReadOnly Property DestinataireCc As String
         Get
-            If ListeDestinataireCc.Trim() = "" Then Return "" Else Return ListeDestinataireCc
+            If ListeDestinataireCc Is Nothing OrElse ListeDestinataireCc.Trim() = "" Then Return "" Else Return ListeDestinataireCc
         End Get
     End Property
 
     ReadOnly Property DestinataireCci As String
         Get
-            If ListeDestinataireCci.Trim() = "" Then Return "" Else Return ListeDestinataireCci
+            If ListeDestinataireCci Is Nothing OrElse ListeDestinataireCci.Trim() = "" Then Return "" Else Return ListeDestinataireCci
         End Get
     End Property
 
@@ -332,7 +332,7 @@ Public Class MyMessage_Imap
 
     Private _CalendrierRecu As String
     Sub SetCalendrierRecu(ByVal _Calendrier As String)
-        _CalendrierRecu = Nothing
+        _CalendrierRecu = _Calendrier
     End Sub
 
     Private _Calendrier As DDay.iCal.iCalendar
@@ -519,6 +519,20 @@ Public Class MyMessage_Imap
                                     Recurrence_Iclal.ByDay.Add(New DDay.iCal.WeekDay(DayOfWeek.Saturday))
                                     Recurrence_Iclal.ByDay.Add(New DDay.iCal.WeekDay(DayOfWeek.Sunday))
                             End Select
+
+                            ' Numéro de la semaine dans le mois.
+                            Select Case _RendezVous.RecurrenceInfo.WeekOfMonth
+                                Case DevExpress.XtraScheduler.WeekOfMonth.First
+                                    Recurrence_Iclal.BySetPosition.Add(1)
+                                Case DevExpress.XtraScheduler.WeekOfMonth.Second
+                                    Recurrence_Iclal.BySetPosition.Add(2)
+                                Case DevExpress.XtraScheduler.WeekOfMonth.Third
+                                    Recurrence_Iclal.BySetPosition.Add(3)
+                                Case DevExpress.XtraScheduler.WeekOfMonth.Fourth
+                                    Recurrence_Iclal.BySetPosition.Add(4)
+                                Case DevExpress.XtraScheduler.WeekOfMonth.Last
+                                    Recurrence_Iclal.BySetPosition.Add(-1)
+                            End Select
                         End If
 
                     Case DevExpress.XtraScheduler.RecurrenceType.Weekly
@@ -601,15 +615,15 @@ Public Class MyMessage_Imap
                             ' Numéro de la semaine dans le mois.
                             Select Case _RendezVous.RecurrenceInfo.WeekOfMonth
                                 Case DevExpress.XtraScheduler.WeekOfMonth.First
-                                    Recurrence_Iclal.ByWeekNo.Add(1)
+                                    Recurrence_Iclal.BySetPosition.Add(1)
                                 Case DevExpress.XtraScheduler.WeekOfMonth.Second
-                                    Recurrence_Iclal.ByWeekNo.Add(2)
+                                    Recurrence_Iclal.BySetPosition.Add(2)
                                 Case DevExpress.XtraScheduler.WeekOfMonth.Third
-                                    Recurrence_Iclal.ByWeekNo.Add(3)
+                                    Recurrence_Iclal.BySetPosition.Add(3)
                                 Case DevExpress.XtraScheduler.WeekOfMonth.Fourth
-                                    Recurrence_Iclal.ByWeekNo.Add(4)
+                                    Recurrence_Iclal.BySetPosition.Add(4)
                                 Case DevExpress.XtraScheduler.WeekOfMonth.Last
-                                    Recurrence_Iclal.ByWeekNo.Add(5)
+                                    Recurrence_Iclal.BySetPosition.Add(-1)
                             End Select
                         End If
                 End Select
@@ -654,6 +668,7 @@ Public Class MyMessage_Imap
                     _Trigger.DateTime = New DDay.iCal.iCalDateTime(Reminder.AlertTime)
 
                     _Alarme.Trigger = _Trigger
+                    RendezVous.Alarms.Add(_Alarme)
 
                 Next
 
@@ -663,7 +678,7 @@ Public Class MyMessage_Imap
             Dim _Attendee As New DDay.iCal.Attendee
             ' This adds a single attendee whose common name is the whole ListeDestinataire string,
             ' with RSVP requested.
-            _Attendee.ParticipationStatus = "NEED-ACTION"
+            _Attendee.ParticipationStatus = "NEEDS-ACTION"
             _Attendee.RSVP = True
             _Attendee.Role = "REQ-PARTICIPANT"
             _Attendee.CommonName = ListeDestinataire
@@ -882,7 +897,7 @@ Public Class MyMessage_Imap
 
             If _Email IsNot Nothing Then
                 ' The body is chosen in this order: HTML, then plain text, then the raw Body. The
-                ' raw Body is tagged RTF only if it contains "{rtf/".
+                ' raw Body is tagged RTF only if it contains "{\rtf".
                 If _Mail.HasHtmlBody Then
                     _TypeBody = MyMessage.tTypeTexte.Html
                     _MessageImap = _Mail.GetHtmlBody
@@ -891,7 +906,7 @@ Public Class MyMessage_Imap
                         _TypeBody = MyMessage.tTypeTexte.Texte
                         _MessageImap = _Mail.GetPlainTextBody()
                     Else
-                        If _Mail.Body.Contains("{rtf/") Then
+                        If _Mail.Body.Contains("{\rtf") Then
                             _TypeBody = MyMessage.tTypeTexte.RTF
                             _MessageImap = _Mail.Body
                         Else
