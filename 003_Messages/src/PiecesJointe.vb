@@ -240,9 +240,9 @@ Public Class PiecesJointe
     Public Sub New(ByVal _Fichier As String, ByVal RelatedID As String)
         _FichierPhysique = New FileInfo(_Fichier)
         _Extension = _FichierPhysique.Extension
-        ' The file name must contain a dot, because LastIndexOf returns -1 otherwise and Substring
-        ' throws. For "rapport.v2.pdf" this gives Nom "rapport.v2" and Extension ".pdf".
-        _Nom = _FichierPhysique.Name.Substring(0, _FichierPhysique.Name.LastIndexOf("."))
+        ' A name without a dot is kept whole with an empty extension. For "rapport.v2.pdf" this
+        ' gives Nom "rapport.v2" and Extension ".pdf".
+        _Nom = IO.Path.GetFileNameWithoutExtension(_FichierPhysique.Name)
         _Chemin = _FichierPhysique.FullName
         _Data = Defaut.ConvertirFichierEnByte(_Chemin)
         _Mode = tTypePieceJointe.Fichier
@@ -261,19 +261,18 @@ Public Class PiecesJointe
         Try
             If Mail IsNot Nothing Then
 
-                ' Only the first two dot-separated parts are kept, so "rapport.v2.pdf" gives Nom
-                ' "rapport" and Extension ".v2".
+                ' The last dot separates the name from the extension, so "rapport.v2.pdf" gives
+                ' Nom "rapport.v2" and Extension ".pdf".
                 Dim _Tableau() As String = NomSansDossier(_Fichier).Split(CType(".", Char))
 
-                _Nom = _Tableau(0)
+                _Nom = String.Join(".", _Tableau, 0, Math.Max(_Tableau.Length - 1, 1))
 
                 'On passe à la construction de l'extension
                 If _Tableau.Length > 1 Then
-                    _Extension = "." & _Tableau(1)
+                    _Extension = "." & _Tableau(_Tableau.Length - 1)
                 Else
-                    ' A name without a dot ends construction here: no mail, server or index is
-                    ' stored and the mode stays at its default value, Fichier.
-                    Exit Sub
+                    ' A name without a dot keeps an empty extension.
+                    _Extension = ""
                 End If
 
                 If TypeOf (Mail) Is Chilkat.Email Then
@@ -311,9 +310,9 @@ Public Class PiecesJointe
             Else
                 _FichierPhysique = New FileInfo(_Fichier)
                 _Extension = _FichierPhysique.Extension
-                ' The same rule applies here, but the exception is caught below and shown, and the
+                ' The same rule applies here; any exception is caught below and shown, and the
                 ' object keeps the fields already set.
-                _Nom = _FichierPhysique.Name.Substring(0, _FichierPhysique.Name.LastIndexOf("."))
+                _Nom = IO.Path.GetFileNameWithoutExtension(_FichierPhysique.Name)
                 _Chemin = _FichierPhysique.FullName
                 _Data = Defaut.ConvertirFichierEnByte(_Chemin)
                 _Mode = tTypePieceJointe.Fichier
@@ -380,7 +379,17 @@ Public Class PiecesJointe
                     End If
                 Else
                     If _Mode = tTypePieceJointe.Imap Then
-                        _Data = _Imap.FetchAttachmentBytes(_Email, _IndexPJ)
+                        Dim FolderPrecedente As String = _Imap.SelectedMailbox
+                        Try
+                            If FolderPrecedente <> _FolderImap Then
+                                _Imap.SelectMailbox(_FolderImap)
+                            End If
+                            _Data = _Imap.FetchAttachmentBytes(_Email, _IndexPJ)
+                        Finally
+                            If _Imap.SelectedMailbox <> FolderPrecedente Then
+                                _Imap.SelectMailbox(FolderPrecedente)
+                            End If
+                        End Try
                         Return _Data
                     ElseIf _Mode = tTypePieceJointe.Exchange Then
                         Dim PJ As FileAttachment = CType(_EmailExchange.Attachments(_IndexPJ), FileAttachment)
@@ -422,15 +431,18 @@ Public Class PiecesJointe
                             ' so the caller's IMAP session keeps its selection. Selection changes
                             ' only when the folders differ.
                             Dim FolderPrecedente As String = _Imap.SelectedMailbox
-                            If FolderPrecedente <> _FolderImap Then
-                                _Imap.SelectMailbox(_FolderImap)
-                            End If
-                            If _Imap.FetchAttachment(_Email, _IndexPJ, Dossier.FullName) Then
-                                CheminFichier = IO.Path.Combine(Dossier.FullName, NomComplet)
-                            End If
-                            If _Imap.SelectedMailbox <> FolderPrecedente Then
-                                _Imap.SelectMailbox(FolderPrecedente)
-                            End If
+                            Try
+                                If FolderPrecedente <> _FolderImap Then
+                                    _Imap.SelectMailbox(_FolderImap)
+                                End If
+                                If _Imap.FetchAttachment(_Email, _IndexPJ, Dossier.FullName) Then
+                                    CheminFichier = IO.Path.Combine(Dossier.FullName, NomComplet)
+                                End If
+                            Finally
+                                If _Imap.SelectedMailbox <> FolderPrecedente Then
+                                    _Imap.SelectMailbox(FolderPrecedente)
+                                End If
+                            End Try
                         End If
                     End If
                 Case tTypePieceJointe.Base
@@ -479,6 +491,7 @@ Public Class PiecesJointe
                             ' content replaces it.
                             _Chemin = IO.Path.Combine(IO.Path.GetTempPath, NomComplet)
                             If File.Exists(_Chemin) Then
+                                File.SetAttributes(_Chemin, FileAttributes.Normal)
                                 File.Delete(_Chemin)
                             End If
                             Defaut.CreerFichierDepuisByte(_Data, _Chemin)
@@ -562,14 +575,17 @@ Public Class PiecesJointe
                         End If
                     End If
                     Dim FolderPrecedente As String = _Imap.SelectedMailbox
-                    If FolderPrecedente <> _FolderImap Then
-                        _Imap.SelectMailbox(_FolderImap)
-                    End If
-                    _Data = _Imap.FetchAttachmentBytes(_Email, _IndexPJ)
-                    Defaut.CreerFichierDepuisByte(_Data, _CheminComplet)
-                    If _Imap.SelectedMailbox <> FolderPrecedente Then
-                        _Imap.SelectMailbox(FolderPrecedente)
-                    End If
+                    Try
+                        If FolderPrecedente <> _FolderImap Then
+                            _Imap.SelectMailbox(_FolderImap)
+                        End If
+                        _Data = _Imap.FetchAttachmentBytes(_Email, _IndexPJ)
+                        Defaut.CreerFichierDepuisByte(_Data, _CheminComplet)
+                    Finally
+                        If _Imap.SelectedMailbox <> FolderPrecedente Then
+                            _Imap.SelectMailbox(FolderPrecedente)
+                        End If
+                    End Try
                 Case tTypePieceJointe.Base
                     If _NomFichier <> "" Then
                         _CheminComplet = IO.Path.Combine(_CheminDossier, _NomFichier)
