@@ -277,8 +277,10 @@ Public Class Pre_Journal
             cbo_Utilisateurs.SelectedItem = m_User
             If m_Mail IsNot Nothing AndAlso Not m_Mail.IsIdAffaireNull Then
                 GridLookUp_Affaire.EditValue = m_Mail.IdAffaire
+                Call GridLookUp_Affaire_EditValueChanged(GridLookUp_Affaire, EventArgs.Empty)
+            Else
+                GenererLeCrumbBar(m_str_DossierCommun, m_str_DossierCommun)
             End If
-            GenererLeCrumbBar(m_str_DossierCommun, m_str_DossierCommun)
         Catch ex As Exception
             Call MessageErreur(ex.Message, MSG_TITLE, "Charger", MessageBoxIcon.Error)
         End Try
