@@ -378,24 +378,23 @@ Partial Public Class Apercu_Message
 
                 ElseIf _RecurrencePattern.Count > 0 Then
 
-                    ' The end date is derived from Count and the frequency alone. Example: weekly
-                    ' with Count 5 starting 03/02 gives 03/02 + 35 days. Daily adds Count days,
-                    ' monthly Count months, yearly Count years. Other frequencies leave
-                    ' Date.MinValue.
+                    ' The end date is the start plus (Count - 1) intervals of the frequency. Example:
+                    ' weekly with Count 5 and interval 1 starting 03/02 gives 03/02 + 28 days. Other
+                    ' frequencies leave Date.MinValue.
                     Dim _Date_Fin As Date = Date.MinValue
 
                     Select Case _RecurrencePattern.Frequency
                         Case DDay.iCal.FrequencyType.Daily
-                            _Date_Fin = _Evenement.Start.Date.AddDays(_RecurrencePattern.Count)
+                            _Date_Fin = _Evenement.Start.Date.AddDays((_RecurrencePattern.Count - 1) * _RecurrencePattern.Interval)
 
                         Case DDay.iCal.FrequencyType.Weekly
-                            _Date_Fin = _Evenement.Start.Date.AddDays(_RecurrencePattern.Count * 7)
+                            _Date_Fin = _Evenement.Start.Date.AddDays((_RecurrencePattern.Count - 1) * _RecurrencePattern.Interval * 7)
 
                         Case DDay.iCal.FrequencyType.Monthly
-                            _Date_Fin = _Evenement.Start.Date.AddMonths(_RecurrencePattern.Count)
+                            _Date_Fin = _Evenement.Start.Date.AddMonths((_RecurrencePattern.Count - 1) * _RecurrencePattern.Interval)
 
                         Case DDay.iCal.FrequencyType.Yearly
-                            _Date_Fin = _Evenement.Start.Date.AddYears(_RecurrencePattern.Count)
+                            _Date_Fin = _Evenement.Start.Date.AddYears((_RecurrencePattern.Count - 1) * _RecurrencePattern.Interval)
 
                     End Select
 

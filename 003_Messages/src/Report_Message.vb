@@ -603,19 +603,19 @@ Public Class Report_Message
                 If Periodicite.Until.Date > New Date Then
                     LePdfEstVide &= " jusqu'au " & Periodicite.Until.Date.ToShortDateString
                 ElseIf Periodicite.Count > 0 Then
-                    ' The end is estimated as start plus Count periods. For example, weekly with
-                    ' Count 4 gives start plus 28 days. The interval is not applied, and for other
+                    ' The end is estimated as start plus (Count - 1) intervals. For example, weekly
+                    ' with Count 4 and interval 1 gives start plus 21 days. For other
                     ' frequencies the default Date is printed.
                     Dim _Max As New Date
                     Select Case Periodicite.Frequency
                         Case DDay.iCal.FrequencyType.Daily
-                            _Max = _Evenement.Start.Date.AddDays(Periodicite.Count)
+                            _Max = _Evenement.Start.Date.AddDays((Periodicite.Count - 1) * Periodicite.Interval)
                         Case DDay.iCal.FrequencyType.Weekly
-                            _Max = _Evenement.Start.Date.AddDays(Periodicite.Count * 7)
+                            _Max = _Evenement.Start.Date.AddDays((Periodicite.Count - 1) * Periodicite.Interval * 7)
                         Case DDay.iCal.FrequencyType.Monthly
-                            _Max = _Evenement.Start.Date.AddMonths(Periodicite.Count)
+                            _Max = _Evenement.Start.Date.AddMonths((Periodicite.Count - 1) * Periodicite.Interval)
                         Case DDay.iCal.FrequencyType.Yearly
-                            _Max = _Evenement.Start.Date.AddYears(Periodicite.Count)
+                            _Max = _Evenement.Start.Date.AddYears((Periodicite.Count - 1) * Periodicite.Interval)
                     End Select
                     LePdfEstVide &= " jusqu'au " & _Max.ToShortDateString
                 End If
