@@ -448,8 +448,9 @@ Public Class cls_Utilisateur
                     ' is Nothing is treated as not supplied and the command fails.
                     Cmd.Parameters.AddWithValue("@Login", If(Me.Login, ""))
                     ' A DBNull column leaves the cached name unchanged.
-                    If Cmd.ExecuteScalar IsNot DBNull.Value Then
-                        m_NomMachine = Cmd.ExecuteScalar
+                    Dim Resultat As Object = Cmd.ExecuteScalar
+                    If Resultat IsNot Nothing AndAlso Resultat IsNot DBNull.Value Then
+                        m_NomMachine = Resultat
                     Else
                         Return m_NomMachine
                     End If
