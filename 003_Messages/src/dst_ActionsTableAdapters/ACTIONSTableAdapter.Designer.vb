@@ -842,7 +842,7 @@ Namespace dst_ActionsTableAdapters
                 Dim returnValue As Integer = Me.Adapter.Fill(dataTable)
                 Return returnValue
             Catch ex As Exception
-                Return -1
+                Throw
             End Try
 
         End Function
