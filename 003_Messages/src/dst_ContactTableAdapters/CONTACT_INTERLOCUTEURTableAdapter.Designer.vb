@@ -625,7 +625,7 @@ Namespace dst_ContactTableAdapters
                     Return -1
                 End If
             Catch e As Global.System.Exception
-                Return -1
+                Throw
             End Try
         End Function
         
@@ -644,7 +644,7 @@ Namespace dst_ContactTableAdapters
                     Return -1
                 End If
             Catch e As Global.System.Exception
-                Return -1
+                Throw
             End Try
         End Function
         
@@ -662,7 +662,7 @@ Namespace dst_ContactTableAdapters
                     Return -1
                 End If
             Catch e As Global.System.Exception
-                Return -1
+                Throw
             End Try
         End Function
     End Class
