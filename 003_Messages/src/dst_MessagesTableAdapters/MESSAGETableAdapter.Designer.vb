@@ -1277,7 +1277,7 @@ Namespace dst_MessagesTableAdapters
             Dim returnValue As Integer
             Try 
                 Me.Adapter.SelectCommand = New Global.System.Data.SqlClient.SqlCommand("SELECT * FROM MESSAGE WHERE LoginA LIKE '"& _
-                            Fonctions.DoubleQuote(_Login)&"' AND (Mail_De LIKE '"&Fonctions.DoubleQuote(_Expediteur)&"' AND Compte LIKE '"&Fonctions.DoubleQuote(_Compte)&"') OR (LoginDe LIKE '"&Fonctions.DoubleQuote(_Expediteur)&"' AND MessageInterne=1)", Me.Connection)
+                            Fonctions.DoubleQuote(_Login)&"' AND ((Mail_De LIKE '"&Fonctions.DoubleQuote(_Expediteur)&"' AND Compte LIKE '"&Fonctions.DoubleQuote(_Compte)&"') OR (LoginDe LIKE '"&Fonctions.DoubleQuote(_Expediteur)&"' AND MessageInterne=1))", Me.Connection)
                 If (Me.ClearBeforeFill = true) Then
                     dataTable.Clear
                 End If
