@@ -522,7 +522,7 @@ Namespace dst_MessagesTableAdapters
                 Dim returnValue As Integer = Me.Adapter.Fill(dataTable)
                 Return returnValue
             Catch ex As Exception
-                Return -1
+                Throw
             End Try
         End Function
     End Class

@@ -505,7 +505,7 @@ Namespace dst_MessagesTableAdapters
                 Dim returnValue As Integer = Me.Adapter.Fill(dataTable)
                 Return returnValue
             Catch ex As Exception
-                Return -1
+                Throw
             End Try
         End Function
         
@@ -521,7 +521,7 @@ Namespace dst_MessagesTableAdapters
                 Dim returnValue As Integer = Me.Adapter.Fill(dataTable)
                 Return returnValue
             Catch ex As Exception
-                Return -1
+                Throw
             End Try
         End Function
     End Class
