@@ -325,16 +325,16 @@ Public Class frm_Calendrier_ProposerNouvelHoraire
                     ' For any other frequency, dateFin stays at its default value.
                     Select Case regle.Frequency
                         Case FrequencyType.Daily
-                            ' The end is estimated as Count steps of one unit from the start. For
-                            ' example, Weekly with Count 3 from 01/03 adds 3 × 7 = 21 days and
-                            ' shows 22/03.
-                            dateFin = _Evenement.Start.Date.AddDays(regle.Count)
+                            ' The end is estimated as Count - 1 steps of Interval units from the
+                            ' start. For example, Weekly with Count 3 and Interval 1 from 01/03
+                            ' adds 2 × 7 = 14 days and shows 15/03.
+                            dateFin = _Evenement.Start.Date.AddDays((regle.Count - 1) * regle.Interval)
                         Case FrequencyType.Weekly
-                            dateFin = _Evenement.Start.Date.AddDays(regle.Count * 7)
+                            dateFin = _Evenement.Start.Date.AddDays((regle.Count - 1) * regle.Interval * 7)
                         Case FrequencyType.Monthly
-                            dateFin = _Evenement.Start.Date.AddMonths(regle.Count)
+                            dateFin = _Evenement.Start.Date.AddMonths((regle.Count - 1) * regle.Interval)
                         Case FrequencyType.Yearly   'Annuelle
-                            dateFin = _Evenement.Start.Date.AddYears(regle.Count)
+                            dateFin = _Evenement.Start.Date.AddYears((regle.Count - 1) * regle.Interval)
                     End Select
                     texteDescription &= " jusqu'au " & dateFin.ToShortDateString
                 End If
