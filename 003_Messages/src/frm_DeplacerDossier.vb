@@ -295,9 +295,10 @@ Public Class frm_DeplacerDossier
                         Try
                             Dim DossierExchange As New Folder(Me.m_ConexionEXCHANGE)
                             DossierExchange.DisplayName = NomDossier
-                            ' The server save runs on a separate thread, so the node is added and
-                            ' the event raised without waiting for it. The outer Catch only sees
-                            ' errors from building the Folder.
+                            ' The server save runs on a separate thread, and the node is added and
+                            ' the event raised only after it has finished. The outer Catch sees
+                            ' errors from building the Folder and from the save.
+                            Dim ErreurSauvegarde As Exception = Nothing
                             Dim trd As System.Threading.Thread = New System.Threading.Thread(Sub()
                                                                                                  Try
                                                                                                      Dim ListeDossiers As New List(Of Folder)
@@ -311,9 +312,14 @@ Public Class frm_DeplacerDossier
                                                                                                      Dim DossierParent As Folder = ListeDossiers.Find(AddressOf FindFolder)
                                                                                                      DossierExchange.Save(DossierParent.Id)
                                                                                                  Catch ex As Exception
+                                                                                                     ErreurSauvegarde = ex
                                                                                                  End Try
                                                                                              End Sub)
                             trd.Start()
+                            trd.Join()
+                            If ErreurSauvegarde IsNot Nothing Then
+                                Throw ErreurSauvegarde
+                            End If
 
                             Dim NewChild As New TreeListNode
                             NewChild = Me.monTree_DossierBAL.AppendNode(New Object() {Me.txt_Popup_NouveauDossier.Text}, FocusedNode, NomDossier)
