@@ -162,7 +162,7 @@ Public Class frm_Envoyer_Journal
                 str_Values += (CType(_Export.s_etat, Int32)) & ","
                 str_Insert += "DateHeureAction,"
                 str_Values += "@DateHeureAction,"
-                lst_Param.Add(New SqlClient.SqlParameter("@DateHeureAction", _Export.Date.ToString))
+                lst_Param.Add(New SqlClient.SqlParameter("@DateHeureAction", _Export.Date))
                 If _Export.str_Objet.Length > 200 Then
                     str_Insert += "ObjetAction,"
                     str_Values += "@ObjetAction,"
@@ -205,7 +205,7 @@ Public Class frm_Envoyer_Journal
                     ' interlocutor column is added only when its id is also above 0.
                     If _Export.int_IdContact > 0 Then
                         Dim int_Id As Int32
-                        Using Sqlcmd2 As New SqlClient.SqlCommand("SELECT MAX(IDAction) FROM ACTIONS", m_Connexion.Connection)
+                        Using Sqlcmd2 As New SqlClient.SqlCommand("SELECT @@IDENTITY", m_Connexion.Connection)
                             int_Id = CType(Sqlcmd2.ExecuteScalar, Int32)
                             str_Insert = "IdAction,IdContact,"
                             str_Values = int_Id & "," & _Export.int_IdContact & ","
