@@ -167,7 +167,7 @@ Public Class frm_ListeDistribution
                             XtraMessageBox.Show("Il existé déjà une liste de distribution nommée '" & frm.Libelle & "'.", "Modification impossible", MessageBoxButtons.OK, MessageBoxIcon.Error)
                         Else
                             'Il peux y avoir d'autres listes avec le même nom
-                            Dim lignes As List(Of dst_ListeDiffusion.CONTACT_LISTE_DIFFUSION_CONTACTSRow) = Me.m_LISTE_DIFFUSION_CONTACT_DataTable.Select("Libelle LIKE '" & _Ligne.Libelle.Replace("'", "''") & "' AND Type=" & enu_TypeContactListe.Liste).ToList
+                            Dim lignes As List(Of dst_ListeDiffusion.CONTACT_LISTE_DIFFUSION_CONTACTSRow) = Me.m_LISTE_DIFFUSION_CONTACT_DataTable.Select("Libelle = '" & _Ligne.Libelle.Replace("'", "''") & "' AND Type=" & enu_TypeContactListe.Liste).ToList
                             _Ligne.Libelle = frm.Libelle
                             If frm.Prive Then
                                 _Ligne.estPrive = True
@@ -397,6 +397,7 @@ Public Class frm_ListeDistribution
     Private Function Enregistrer() As Boolean
         Try
             Using adp As New dst_ListeDiffusionTableAdapters.CONTACT_LISTE_DIFFUSIONTableAdapter
+                adp.Connection = m_MesMessages.Connexion_Valnenia.Connection
                 'Récupérer ancien ID
                 For Each ligne As dst_ListeDiffusion.CONTACT_LISTE_DIFFUSIONRow In Me.m_LISTE_DIFFUSION_DataTable.Rows
                     If ligne.RowState = Data.DataRowState.Added Then
@@ -419,6 +420,7 @@ Public Class frm_ListeDistribution
             End Using
 
             Using adp As New dst_ListeDiffusionTableAdapters.CONTACT_LISTE_DIFFUSION_CONTACTSTableAdapter
+                adp.Connection = m_MesMessages.Connexion_Valnenia.Connection
                 adp.Update(Me.m_LISTE_DIFFUSION_CONTACT_DataTable)
             End Using
 
