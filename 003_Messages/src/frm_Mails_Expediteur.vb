@@ -113,12 +113,12 @@ Public Class frm_Mails_Expediteur
                             Case MyMessage.tMode.Base
                                 ' The Id is compared without quotes here, whereas the Imap and
                                 ' Exchange filters quote it.
-                                Me.XpServerCollectionSource_Messages.FixedFilterString = "Id <> " & m_Message.MessageId & " AND LoginA LIKE '" & Echapper(m_Connexion_SQL.Utilisateur.Login) & "' AND (Mail_De LIKE '" & Echapper(m_Message.Expediteur_Mail) & "' AND Compte LIKE '" & Echapper(m_Connexion_SQL.Utilisateur.Mail) & "') OR (LoginDe LIKE '" & Echapper(m_Message.Expediteur_Mail) & "' AND MessageInterne=1) AND Classement IS NOT NULL"
+                                Me.XpServerCollectionSource_Messages.FixedFilterString = "Id <> " & m_Message.MessageId & " AND LoginA LIKE '" & Echapper(m_Connexion_SQL.Utilisateur.Login) & "' AND ((Mail_De LIKE '" & Echapper(m_Message.Expediteur_Mail) & "' AND Compte LIKE '" & Echapper(m_Connexion_SQL.Utilisateur.Mail) & "') OR (LoginDe LIKE '" & Echapper(m_Message.Expediteur_Mail) & "' AND MessageInterne=1)) AND Classement IS NOT NULL"
                             Case MyMessage.tMode.Imap, MyMessage.tMode.Exchange
-                                Me.XpServerCollectionSource_Messages.FixedFilterString = "LoginA LIKE '" & Echapper(m_Connexion_SQL.Utilisateur.Login) & "' AND (Mail_De LIKE '" & Echapper(m_Message.Expediteur_Mail) & "' AND Compte LIKE '" & Echapper(m_Connexion_SQL.Utilisateur.Mail) & "') OR (LoginDe LIKE '" & Echapper(m_Message.Expediteur_Mail) & "' AND MessageInterne=1) AND Classement IS NOT NULL"
+                                Me.XpServerCollectionSource_Messages.FixedFilterString = "LoginA LIKE '" & Echapper(m_Connexion_SQL.Utilisateur.Login) & "' AND ((Mail_De LIKE '" & Echapper(m_Message.Expediteur_Mail) & "' AND Compte LIKE '" & Echapper(m_Connexion_SQL.Utilisateur.Mail) & "') OR (LoginDe LIKE '" & Echapper(m_Message.Expediteur_Mail) & "' AND MessageInterne=1)) AND Classement IS NOT NULL"
                         End Select
                     Else
-                        Me.XpServerCollectionSource_Messages.FixedFilterString = "Id <> " & m_Message.MessageId & " AND LoginA LIKE '" & Echapper(m_Connexion_SQL.Utilisateur.Login) & "' AND (Mail_De LIKE '" & Echapper(m_Message.Expediteur_Mail) & "' AND Compte LIKE '" & Echapper(m_Connexion_SQL.Utilisateur.Mail) & "') OR (LoginDe LIKE '" & Echapper(m_Message.Expediteur_Mail) & "' AND MessageInterne=1) AND Classement IS NOT NULL"
+                        Me.XpServerCollectionSource_Messages.FixedFilterString = "Id <> " & m_Message.MessageId & " AND LoginA LIKE '" & Echapper(m_Connexion_SQL.Utilisateur.Login) & "' AND ((Mail_De LIKE '" & Echapper(m_Message.Expediteur_Mail) & "' AND Compte LIKE '" & Echapper(m_Connexion_SQL.Utilisateur.Mail) & "') OR (LoginDe LIKE '" & Echapper(m_Message.Expediteur_Mail) & "' AND MessageInterne=1)) AND Classement IS NOT NULL"
                     End If
 
                     Me.XpServerCollectionSource_Messages.Reload()
