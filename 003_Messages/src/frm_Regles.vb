@@ -109,8 +109,20 @@ Public Class frm_Regles
     Private Sub _FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Try
             If Modified Then
-                ' Only Cancel keeps the form open. Yes and No both let it close.
+                ' Yes saves the rule and No drops it; Cancel, or Yes on a rule not yet valid, keeps the form open.
                 Select Case XtraMessageBox.Show("Enregistrer les modifications ?", "Règle", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
+                    Case Windows.Forms.DialogResult.Yes
+                        If Not Me.btn_Valider.Enabled Then
+                            e.Cancel = True
+                        Else
+                            Select Case Me.m_ModeOuverture
+                                Case tModeOuverture.Nouveau
+                                    RaiseEvent AjouterRegle(Me)
+                                Case tModeOuverture.Modifier
+                                    RaiseEvent ModifierRegle(Me)
+                            End Select
+                            Modified = False
+                        End If
                     Case Windows.Forms.DialogResult.Cancel
                         e.Cancel = True
                 End Select
