@@ -280,7 +280,7 @@ Public Class frm_Selection_Mail
                     If dt_ListeDiffusion.Rows.Count > 0 Then
 
                         ' Lists are shown sorted by Libelle, and rows with no Libelle are skipped.
-                        Dim listePublicTrie As List(Of dst_ListeDiffusion.CONTACT_LISTE_DIFFUSIONRow) = ((From _Liste As dst_ListeDiffusion.CONTACT_LISTE_DIFFUSIONRow In dt_ListeDiffusion Order By _Liste.Libelle).ToList())
+                        Dim listePublicTrie As List(Of dst_ListeDiffusion.CONTACT_LISTE_DIFFUSIONRow) = ((From _Liste As dst_ListeDiffusion.CONTACT_LISTE_DIFFUSIONRow In dt_ListeDiffusion Where Not _Liste.IsLibelleNull Order By _Liste.Libelle).ToList())
                         For Each _ListeDiffusion As dst_ListeDiffusion.CONTACT_LISTE_DIFFUSIONRow In listePublicTrie
 
                             If Not _ListeDiffusion.IsLibelleNull Then
@@ -526,7 +526,7 @@ Public Class frm_Selection_Mail
                 Dim No As DevExpress.XtraTreeList.Nodes.TreeListNode = TreeListDestinataire.FocusedNode
 
                 Select Case CType(No(col_Type), tTypeDestinataire)
-                    Case tTypeDestinataire.Utilisateur
+                    Case tTypeDestinataire.Utilisateur, tTypeDestinataire.Liste
                         btn_A.Enabled = True
                         btn_Cc.Enabled = True
                         btn_Cci.Enabled = True
