@@ -312,7 +312,7 @@ Partial Public Class MesMessages : Implements IDisposable
             ' CInt(True) is -1 in Visual Basic, so Math.Abs turns the Boolean into 1 or 0
             ' before it goes into the statement. True gives 1 and False gives 0, so the
             ' concatenated value is always one of those two digits.
-            Using ExecuteCommande As SqlClient.SqlCommand = New SqlClient.SqlCommand("UPDATE UTILISATEURS SET Message_AvertirAvantOuvrirPJ=" & Math.Abs(CInt(_Valeur)) & " WHERE Login LIKE @Login", m_Connexion_Valnenia.Connection)
+            Using ExecuteCommande As SqlClient.SqlCommand = New SqlClient.SqlCommand("UPDATE UTILISATEURS SET Message_AvertirAvantOuvrirPJ=" & Math.Abs(CInt(_Valeur)) & " WHERE Login = @Login", m_Connexion_Valnenia.Connection)
                 ExecuteCommande.Parameters.AddWithValue("@Login", If(m_Connexion_Valnenia.Utilisateur.Login, ""))
                 ExecuteCommande.ExecuteNonQuery()
             End Using

@@ -49,9 +49,9 @@ Public Class frm_Signatures
             InitializeComponent()
             m_Connection = _Connexion
             If m_Connection.State <> ConnectionState.Open Then m_Connection.Open()
-            ' Login is matched with LIKE, so % or _ in it act as wildcards. Only the first row
+            ' Login is matched exactly. Only the first row
             ' read is used.
-            Using commande As SqlCommand = New SqlCommand("SELECT  * FROM " & tTableValneNia.TBL_USER & " WHERE Desactive = 0 AND Login LIKE @Login", m_Connection)
+            Using commande As SqlCommand = New SqlCommand("SELECT  * FROM " & tTableValneNia.TBL_USER & " WHERE Desactive = 0 AND Login = @Login", m_Connection)
                 commande.Parameters.AddWithValue("@Login", If(_Utilisateur, ""))
                 Using Lecteur As SqlDataReader = commande.ExecuteReader
                     If Lecteur.HasRows Then
@@ -71,6 +71,7 @@ Public Class frm_Signatures
             m_Signature = m_Utilisateur.SignatureMail
             m_bln_EnregistrerSurServeur = False
         Catch ex As Exception
+            If m_Connection IsNot Nothing Then m_Connection.Close()
             MessageErreur(ex.Message, MSG_TITLE, "NEW", MessageBoxIcon.Error)
         End Try
     End Sub
@@ -99,11 +100,12 @@ Public Class frm_Signatures
         End Try
     End Sub
     Private Sub Fermeture(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
-        ' After Yes, the form closes even if saving fails. Only Cancel keeps it open.
+        ' After Yes, the form stays open if saving fails. Cancel also keeps it open.
         If m_bln_Modified Then
             Select Case XtraMessageBox.Show("Des modifications ont été apportées. Souhaitez-vous les enregistrer ?", "Fermeture", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Asterisk)
                 Case Windows.Forms.DialogResult.Yes
                     Enregistrer()
+                    If m_bln_Modified Then e.Cancel = True
                 Case Windows.Forms.DialogResult.No
                 Case Windows.Forms.DialogResult.Cancel
                     e.Cancel = True
@@ -163,8 +165,8 @@ Public Class frm_Signatures
                 m_Connexion.Utilisateur.EnteteMail = m_Entete
                 m_Connexion.Utilisateur.SignatureMail = m_Signature
                 If m_Connexion.Connection.State <> ConnectionState.Open Then m_Connexion.Connection.Open()
-                ' Every row whose Login matches the LIKE pattern is updated.
-                Using commande As SqlCommand = New SqlCommand("UPDATE UTILISATEURS SET SignatureMail=@Signature, EnteteMail=@Entete WHERE Login LIKE @Login", m_Connexion.Connection)
+                ' Only the row whose Login equals the user's login is updated.
+                Using commande As SqlCommand = New SqlCommand("UPDATE UTILISATEURS SET SignatureMail=@Signature, EnteteMail=@Entete WHERE Login = @Login", m_Connexion.Connection)
                     commande.Parameters.AddWithValue("@Signature", If(m_Signature, ""))
                     commande.Parameters.AddWithValue("@Entete", If(m_Entete, ""))
                     commande.Parameters.AddWithValue("@Login", If(m_Connexion.Utilisateur.Login, ""))

@@ -509,7 +509,7 @@ Namespace dst_MessagesTableAdapters
                     ByVal _LibelleDossier As String, ByVal _IdDossierPere As Integer, ByVal _Login As String,  _
                     ByVal _Compte As String, ByVal _Imap As Boolean) As Integer
             Try
-                Dim selectCommand As New System.Data.SqlClient.SqlCommand("SELECT * FROM MESSAGE_CLASSEMENT WHERE Libelle LIKE @Libelle AND IdParent=@IdParent AND Login LIKE @Login AND Compte LIKE @Compte AND Imap=@Imap", Connection)
+                Dim selectCommand As New System.Data.SqlClient.SqlCommand("SELECT * FROM MESSAGE_CLASSEMENT WHERE Libelle LIKE @Libelle AND IdParent=@IdParent AND Login = @Login AND Compte LIKE @Compte AND Imap=@Imap", Connection)
                 selectCommand.Parameters.Add("@Libelle", System.Data.SqlDbType.VarChar).Value = If(_LibelleDossier, String.Empty)
                 selectCommand.Parameters.Add("@IdParent", System.Data.SqlDbType.Int).Value = _IdDossierPere
                 selectCommand.Parameters.Add("@Login", System.Data.SqlDbType.VarChar).Value = If(_Login, String.Empty)

@@ -492,9 +492,9 @@ Namespace dst_MessagesTableAdapters
             Try 
                 Dim requete As String = ""
                 If _Toutes Then
-                    requete = "SELECT * FROM MESSAGE_REGLE WHERE Login LIKE @Login AND Compte LIKE @Compte ORDER BY Ordre ASC"
+                    requete = "SELECT * FROM MESSAGE_REGLE WHERE Login = @Login AND Compte LIKE @Compte ORDER BY Ordre ASC"
                 Else
-                    requete = "SELECT * FROM MESSAGE_REGLE WHERE Login LIKE @Login AND Compte LIKE @Compte AND Ordre > 0 ORDER BY Ordre ASC"
+                    requete = "SELECT * FROM MESSAGE_REGLE WHERE Login = @Login AND Compte LIKE @Compte AND Ordre > 0 ORDER BY Ordre ASC"
                 End If
                 Me.Adapter.SelectCommand = New Global.System.Data.SqlClient.SqlCommand(requete, Me.Connection)
                 Me.Adapter.SelectCommand.Parameters.Add("@Login", Global.System.Data.SqlDbType.VarChar).Value = If(_Login, "")
@@ -511,7 +511,7 @@ Namespace dst_MessagesTableAdapters
         
         Public Overridable Function RechercherRegleIndesirable(ByVal dataTable As dst_Messages.MESSAGE_REGLEDataTable, ByVal _Login As String, ByVal _Compte As String, ByVal _Expediteur As String) As Integer
             Try 
-                Me.Adapter.SelectCommand = New Global.System.Data.SqlClient.SqlCommand("SELECT * FROM MESSAGE_REGLE WHERE Login LIKE @Login AND Compte LIKE @Compte AND Libelle LIKE @Expediteur AND Ordre=0", Me.Connection)
+                Me.Adapter.SelectCommand = New Global.System.Data.SqlClient.SqlCommand("SELECT * FROM MESSAGE_REGLE WHERE Login = @Login AND Compte LIKE @Compte AND Libelle LIKE @Expediteur AND Ordre=0", Me.Connection)
                 Me.Adapter.SelectCommand.Parameters.Add("@Login", Global.System.Data.SqlDbType.VarChar).Value = If(_Login, "")
                 Me.Adapter.SelectCommand.Parameters.Add("@Compte", Global.System.Data.SqlDbType.VarChar).Value = If(_Compte, "")
                 Me.Adapter.SelectCommand.Parameters.Add("@Expediteur", Global.System.Data.SqlDbType.VarChar).Value = If(_Expediteur, "")
