@@ -85,13 +85,15 @@ Public Class frm_Main
 
     Private Sub btn_Deployer_Click(sender As Object, e As EventArgs) Handles btn_Deployer.Click
         Try
-            ' Each step shows its own errors in a message box and does not rethrow them.
+            ' Each step shows its own errors in a message box, then stops the deploy.
             Creer_XML()
             Upload_XML()
             ' The wait form is closed before the message box so it does not stay over it.
             ' CloseWaitForm checks visibility, so the second call in Finally does nothing.
             CloseWaitForm()
             MsgBox("Création et chargement du fichier XML terminé")
+        Catch ex As System.OperationCanceledException
+            ' The step has already shown its message.
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         Finally
@@ -154,6 +156,7 @@ Public Class frm_Main
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Creer_XML")
+            Throw New System.OperationCanceledException(ex.Message, ex)
         End Try
     End Sub
 
@@ -169,9 +172,11 @@ Public Class frm_Main
             Else
                 Throw New Exception("Impossible de se connecter au FTP")
             End If
-            Call FermeFTP()
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Upload_XML")
+            Throw New System.OperationCanceledException(ex.Message, ex)
+        Finally
+            Call FermeFTP()
         End Try
     End Sub
 
