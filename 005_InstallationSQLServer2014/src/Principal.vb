@@ -145,9 +145,18 @@ Public Class Principal
                 myThreadPatience.Start()
                 Console.Write(vbCrLf & vbCrLf & "Installation en cours de SQL SERVER 2014, veuillez patienter")
                 .Start()
+                .BeginErrorReadLine()
                 ' Blocks until setup exits. The dot thread is stopped only after that.
                 .WaitForExit()
                 myThreadPatience.Abort()
+                If .ExitCode <> 0 AndAlso .ExitCode <> 3010 Then   ' 3010: installed, restart required
+                    Console.WriteLine(vbCrLf & vbCrLf & "Échec de l'installation de SQL SERVER 2014, code de sortie : " & .ExitCode)
+                    Console.WriteLine(vbCrLf & "Appuyez sur une touche pour fermer")
+                    Console.ReadKey(True)
+                    m_Resultat = False
+                    RaiseEvent Close()
+                    Exit Sub
+                End If
             End With
         End If
         Console.WriteLine(vbCrLf & vbCrLf & "Installation terminée")
@@ -187,12 +196,10 @@ Public Class Principal
                     End If
 
                     Dim wc As New System.Net.WebClient
+                    myThreadPatience = New Thread(AddressOf Patience)
                     myThreadPatience.Start()
                     Try
-                        ' DownloadFile is given a bare file name, so it writes into the current
-                        ' directory, while File.Exists below looks under StartupPath. The two only
-                        ' match when the process runs from its startup folder.
-                        wc.DownloadFile("https://download.microsoft.com/download/0/6/1/061F001C-8752-4600-A198-53214C69B51F/dotnetfx35setup.exe", "dotNetFx35setup.exe")
+                        wc.DownloadFile("https://download.microsoft.com/download/0/6/1/061F001C-8752-4600-A198-53214C69B51F/dotnetfx35setup.exe", dotNetFx35setupFilePath)
                     Catch ex As System.Exception
                         System.Windows.Forms.MessageBox.Show("Fichier introuvable, veuillez télécharger manuellement la framework 3.5 sur le site de microsoft", "Installation de SQL SERVER 2014")
                         Console.WriteLine(vbCrLf & "Appuyez sur une touche pour fermer")
@@ -333,9 +340,10 @@ Public Class Principal
                     Try
                         Console.Write("Téléchargement en cours de Windows Installer 4.5")
                         myThreadPatience.Start()
-                        wc.DownloadFile(strURL_Windows_Installer_4_5_x86, "WindowsInstaller" & System.IO.Path.GetExtension(strURL_Windows_Installer_4_5_x86))
+                        wc.DownloadFile(strURL_Windows_Installer_4_5_x86, WindowsInstaller_4_5_sFilePath)
                         myThreadPatience.Abort()
                     Catch ex As System.Exception
+                        myThreadPatience.Abort()
                         MessageBox.Show("Fichier introuvable pour cette version de windows, veuillez télécharger manuellement Windows installer 4.5 sur le site de microsoft", "Installation de SQL SERVER 2014")
                         Console.WriteLine("Appuyez sur une touche pour fermer")
                         Console.ReadKey(True)
@@ -346,7 +354,7 @@ Public Class Principal
                         Dim proc As Process
                         proc = New Process
                         proc.StartInfo.FileName = WindowsInstaller_4_5_sFilePath
-                        proc.StartInfo.UseShellExecute = False
+                        proc.StartInfo.UseShellExecute = True
                         proc.StartInfo.Arguments = " /passive /norestart "
                         Console.WriteLine(vbCrLf & "Installation de Windows 4.5")
                         Console.Write("Veuillez patienter...")
@@ -390,9 +398,8 @@ Public Class Principal
         If System.IO.File.Exists(strMsiserverFilePath) Then
             'Verifier la version du produit de msiexec est 4.5
             Dim fvi As FileVersionInfo = FileVersionInfo.GetVersionInfo(strMsiserverFilePath)
-            ' This condition reduces to a product major version of 4 or more, so 4.0 and 5.0 both
-            ' pass as well as 4.5.
-            If (fvi.ProductMajorPart = 4 AndAlso fvi.ProductMinorPart = 5) OrElse fvi.ProductMajorPart >= 4 Then
+            ' This condition accepts 4.5 or any later version, such as 5.0, and rejects 4.0.
+            If (fvi.ProductMajorPart = 4 AndAlso fvi.ProductMinorPart >= 5) OrElse fvi.ProductMajorPart > 4 Then
                 Return True
             Else
                 Return False
@@ -404,7 +411,7 @@ Public Class Principal
             If System.IO.File.Exists(strMsiserverFilePathwithoutReg) Then
                 'Verifier la version du produit de msiexec est 4.5
                 Dim fvi As FileVersionInfo = FileVersionInfo.GetVersionInfo(strMsiserverFilePathwithoutReg)
-                If (fvi.ProductMajorPart = 4 AndAlso fvi.ProductMinorPart = 5) OrElse fvi.ProductMajorPart >= 4 Then
+                If (fvi.ProductMajorPart = 4 AndAlso fvi.ProductMinorPart >= 5) OrElse fvi.ProductMajorPart > 4 Then
                     Return True
                 Else
                     Return False
@@ -467,7 +474,7 @@ Public Class Principal
                         ' An empty URL means an x86 install on a version other than 5.1 or 5.2.
                         ' The WS-Man stage is then skipped.
                         If strURL_WS_Man_X86 <> "" Then
-                            wc.DownloadFile(strURL_WS_Man_X86, "WS-Man.exe")
+                            wc.DownloadFile(strURL_WS_Man_X86, powerShellKB968929SetupFilePath)
                         End If
                     Catch ex As System.Exception
                     End Try
@@ -497,9 +504,9 @@ Public Class Principal
                     myThreadPatience.Start()
                     Try
                         If m_TypeInstallation = tTypeInstallation.Install_32 Then
-                            wc.DownloadFile("https://download.microsoft.com/download/b/a/6/ba6543bf-ffa6-43ef-9418-054d159b107e/PowerShell_Setup_x86.msi", "PowerShell_Setup.msi")
+                            wc.DownloadFile("https://download.microsoft.com/download/b/a/6/ba6543bf-ffa6-43ef-9418-054d159b107e/PowerShell_Setup_x86.msi", powerShellSetupFilePath)
                         Else
-                            wc.DownloadFile("https://download.microsoft.com/download/b/a/6/ba6543bf-ffa6-43ef-9418-054d159b107e/PowerShell_Setup_amd64.msi", "PowerShell_Setup.msi")
+                            wc.DownloadFile("https://download.microsoft.com/download/b/a/6/ba6543bf-ffa6-43ef-9418-054d159b107e/PowerShell_Setup_amd64.msi", powerShellSetupFilePath)
                         End If
                     Catch ex As System.Exception
                         System.Windows.Forms.MessageBox.Show("Fichier introuvable, veuillez télécharger manuellement Windows PowerShell 2.0 sur le site de microsoft", "Installation de SQL SERVER 2014")
@@ -559,8 +566,8 @@ Public Class Principal
                 Case tTypeInstallation.Install_32
                     Dim strPowerShellVersion As String = LectureDansBaseRegistre("SOFTWARE\Microsoft\PowerShell\1\PowerShellEngine", "PowerShellVersion", "0").ToString
                     ' This is a string comparison, character by character. "3.0" >= "2.0" passes,
-                    ' and "1.0" is accepted by the explicit test.
-                    If strPowerShellVersion >= "2.0" OrElse strPowerShellVersion = "1.0" Then
+                    ' and "1.0" fails.
+                    If strPowerShellVersion >= "2.0" Then
                         Return True
                     Else
                         Return False
@@ -619,11 +626,12 @@ Public Class Principal
             Try
                 Console.Write(vbCrLf & vbCrLf & "Telechargement en cours de SQL Server 2014 Express with Advanced Services")
                 myThreadPatience.Start()
-                ' This writes to the current directory by relative name, but strPathFichier points
-                ' under StartupPath. Main's File.Exists check is what notices when the two differ.
-                wc.DownloadFile(strURL, strFichier)
+                ' This writes to strPathFichier under StartupPath, where Main's File.Exists check
+                ' looks for it.
+                wc.DownloadFile(strURL, strPathFichier)
                 myThreadPatience.Abort()
             Catch ex As System.Exception
+                myThreadPatience.Abort()
                 System.Windows.Forms.MessageBox.Show("Fichier introuvable, veuillez télécharger manuellement SQL Server 2014 Express with Advanced Services", "Installation de SQL SERVER 2014")
                 Console.WriteLine("Appuyez sur une touche pour fermer")
                 Console.ReadKey(True)
@@ -697,6 +705,7 @@ Public Class Principal
         Else
             LectureDansBaseRegistre = result.GetValue(strClef, strValeurDefaut)
         End If
+        result.Close()
         result = Nothing
 
     End Function
