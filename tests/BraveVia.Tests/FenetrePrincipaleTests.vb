@@ -198,7 +198,7 @@ Public Class FenetrePrincipaleTests
             Cocher(f, 0)
             Controle(Of SimpleButton)(f, "btn_TelechargerInstaller").PerformClick()
             Dim etat = Controle(Of LabelControl)(f, "lbl_ActionEnCours")
-            Assert.True(Attendre(Function() etat.ToolTip <> "" AndAlso f.Text.StartsWith("Téléchargement terminé")))
+            Assert.True(Attendre(Function() etat.ToolTip <> "" AndAlso f.Text.StartsWith("Téléchargement annulé")))
             Assert.Contains("no licence", etat.ToolTip)
             Assert.False(File.Exists(Path.Combine(inst, liste(0).str_Fichier_Update)))
             Assert.True(Attendre(Function() Not f.m_MonThreadTelechargement.IsAlive))

@@ -267,7 +267,7 @@ Namespace AutoUpdate
 								'Chargement du fichier via HTTP
 								success = http.Download(strFile, monFichierACreer)
 
-								If Not success Then
+								If Not success And m_ActionEnCours <> tActionEnCours.Annulation Then
 									If File.Exists(monFichierACreer) Then
 										File.Delete(monFichierACreer)
 									End If
@@ -282,6 +282,7 @@ Namespace AutoUpdate
 								End If
 								Dim MonErreur As New Exception(http.LastErrorText)
 								RaiseEvent ProgressionTelechargement(tModeMaJ.Abandon, -1, -1, MonErreur, "", m_lngTailleFichier, -1)
+								Exit Sub
 							End If
 
 							If m_ActionEnCours = tActionEnCours.Annulation And BlnCasLocal = False Then
@@ -311,7 +312,7 @@ Namespace AutoUpdate
 								'--- Si c'est une MAJ AideMultidoc on lance l'installation directement
 								If m_TypeLogiciel = tLogiciel.AideMultidoc And success = True Then
 
-									Installer(False, False, True)
+									Installer(False, False, True, True)
 
 									If m_TypeLogiciel = tLogiciel.AideMultidoc And success = True Then
 										Try
