@@ -27,11 +27,11 @@ Module Fonctions
     Public Function ConvertireEnHeure(ByVal Seconde As Integer) As String
         Try
             Dim complet As String = ""
-            If Seconde > 60 Then
+            If Seconde >= 60 Then
                 Dim valeur As Double = Seconde / 60
                 Dim parti_entiere As Double = Math.Truncate(valeur)
                 Dim partie_decimale As Integer = CInt((valeur - parti_entiere) * 60)
-                If parti_entiere > 60 Then
+                If parti_entiere >= 60 Then
                     valeur = parti_entiere / 60
                     Dim new_parti_entiere As Double = Math.Truncate(valeur)
                     parti_entiere = Math.Round((valeur - new_parti_entiere) * 60)
@@ -559,17 +559,18 @@ Module Fonctions
                         nouvelleMaj.Dossier_Installation = g_DossierInstallation
                         MyListMaj.Add(nouvelleMaj)
                     Else
-                        Dim reader As New IO.StreamReader(YourApp.FullName)
-                        Dim strVersion As String = reader.ReadLine
-                        Dim VersionActual As New Version(strVersion)
-                        If nouvelleMaj.Version_Appli_Update.CompareTo(VersionActual) > 0 Then
-                            nouvelleMaj.Version_Fichier_Origine = VersionActual
-                            nouvelleMaj.Dossier_Installation = g_DossierInstallation
-                            MyListMaj.Add(nouvelleMaj)
-                        End If
-                        If Not IsNothing(reader) Then
-                            reader.Close()
-                        End If
+                        Using reader As New IO.StreamReader(YourApp.FullName)
+                            Dim strVersion As String = reader.ReadLine
+                            Dim VersionActual As New Version(strVersion)
+                            If nouvelleMaj.Version_Appli_Update.CompareTo(VersionActual) > 0 Then
+                                nouvelleMaj.Version_Fichier_Origine = VersionActual
+                                nouvelleMaj.Dossier_Installation = g_DossierInstallation
+                                MyListMaj.Add(nouvelleMaj)
+                            End If
+                            If Not IsNothing(reader) Then
+                                reader.Close()
+                            End If
+                        End Using
                     End If
             End Select
         Catch ex As Exception
@@ -842,13 +843,16 @@ CONTINUER_BOUCLE2:
             Dim nom_fic As String = ""
             Dim _zip As ZipFile
             _zip = New ZipFile(strFichierCompresse)
-            If m_paswword <> "" Then
-                _zip.Password = m_paswword
-            End If
-            If _zip(0).IsFile = True Then
-                nom_fic = _zip(0).Name
-            End If
-            _zip.Close()
+            Try
+                If m_paswword <> "" Then
+                    _zip.Password = m_paswword
+                End If
+                If _zip(0).IsFile = True Then
+                    nom_fic = _zip(0).Name
+                End If
+            Finally
+                _zip.Close()
+            End Try
             _zip = Nothing
             If nom_fic <> "" Then
                 Dim StrFichierAsupprimer As String = Path.Combine(DossierDestination, nom_fic)
