@@ -48,7 +48,7 @@ Module Main
                     Dim g_KeyREG_Multidoc = "SOFTWARE\PRIVILIX-BAT\MultiDoc12\"
 
 
-                    For Each arg As String In Args
+                    For Each arg As String In Args.Skip(1)
                         ' Each argument must be key=value; without "=" Param(1) throws, and the
                         ' outer Catch ends the run with no message.
                         Dim Param As String() = arg.Split("="c)
@@ -304,7 +304,7 @@ Module Main
             Dim coul_grp As SkinElement = User_Skin(header)
             g_Skin_Couleur_Texte.CouleurTexte = coul_grp.Color.ForeColor
             ' Each channel is written in hex, e.g. 255, 128, 64 gives "#FF8040".
-            g_Skin_Couleur_Texte.StrCoulHexa = "#" & Hex(g_Skin_Couleur_Texte.CouleurTexte.R) & Hex(g_Skin_Couleur_Texte.CouleurTexte.G) & Hex(g_Skin_Couleur_Texte.CouleurTexte.B)
+            g_Skin_Couleur_Texte.StrCoulHexa = "#" & g_Skin_Couleur_Texte.CouleurTexte.R.ToString("X2") & g_Skin_Couleur_Texte.CouleurTexte.G.ToString("X2") & g_Skin_Couleur_Texte.CouleurTexte.B.ToString("X2")
 
         Catch ex As Exception
             ' Skin errors are shown to the user and do not stop the update.
