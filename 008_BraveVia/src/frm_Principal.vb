@@ -171,7 +171,7 @@ Public Class frm_Principal
             SplashScreenManager1.CloseWaitForm()
             MessageErreur(ex.Message, MSG_TITLE, "Initialisation", MessageBoxIcon.Error)
         Finally
-            SplashScreenManager1.CloseWaitForm()
+            If SplashScreenManager1.IsSplashFormVisible Then SplashScreenManager1.CloseWaitForm()
             m_blnChargement = False
         End Try
 
@@ -243,7 +243,7 @@ Public Class frm_Principal
                     m_MaJ_Automatique.Abandonner(True)
                 End If
             End If
-        Else
+        ElseIf e.CloseReason <> CloseReason.WindowsShutDown AndAlso e.CloseReason <> CloseReason.ApplicationExitCall AndAlso e.CloseReason <> CloseReason.TaskManagerClosing Then
             e.Cancel = True
         End If
     End Sub
@@ -808,7 +808,8 @@ Public Class frm_Principal
     End Sub
 
     Private Sub NotifyItem_Quitter_Click(sender As Object, e As EventArgs) Handles NotifyItem_Quitter.Click
-        frm_Principal_FormClosing(Nothing, New FormClosingEventArgs(CloseReason.FormOwnerClosing, False))
+        bln_Close_Appele = True
+        Me.Close()
     End Sub
 
 
@@ -1075,6 +1076,7 @@ Public Class frm_Principal
             GridViewMAJ.MoveFirst()
             gridview_CheckedChanged()
         Catch ex As System.Exception
+            MessageErreur(ex.Message, MSG_TITLE, "InitGrid", MessageBoxIcon.Error)
         Finally
             Remplissageencours = False
             GridViewMAJ_FocusedRowChanged(GridViewMAJ, Nothing)
@@ -1176,7 +1178,9 @@ Public Class frm_Principal
         Else
             NoMatchesFoundText = "La liste des mises à jour est vide."
         End If
-        e.Graphics.DrawString(NoMatchesFoundText, New Font("Arial", 9), Brushes.Gray, New Point(CInt(gridviewsender.GridControl.Width / 2) - 100, e.Bounds.Location.Y + 10))
+        Using oFont As New Font("Arial", 9)
+            e.Graphics.DrawString(NoMatchesFoundText, oFont, Brushes.Gray, New Point(CInt(gridviewsender.GridControl.Width / 2) - 100, e.Bounds.Location.Y + 10))
+        End Using
 
 
     End Sub
@@ -1204,7 +1208,7 @@ Public Class frm_Principal
                 End Using
             End If
         Catch ex As System.Exception
-
+            MessageErreur(ex.Message, MSG_TITLE, "btn_Maintenance_Click", MessageBoxIcon.Error)
         End Try
     End Sub
 
