@@ -122,11 +122,11 @@ Public Class frm_RechercheMaJ
     ' Each Replace works on the result of the one before, so changing the order of these calls
     ' changes the output.
     Try
+      maChaine = maChaine.Replace("%", "%25")
       maChaine = maChaine.Replace(Chr(9), "%09")
       maChaine = maChaine.Replace(" ", "%20")
       maChaine = maChaine.Replace(Chr(34), "")
       maChaine = maChaine.Replace("#", "%23")
-      maChaine = maChaine.Replace("%", "%25")
       maChaine = maChaine.Replace("&", "%26")
       maChaine = maChaine.Replace("(", "%28")
       maChaine = maChaine.Replace(")", "%29")
@@ -144,7 +144,7 @@ Public Class frm_RechercheMaJ
       maChaine = maChaine.Replace("[", "%5B")
       maChaine = maChaine.Replace("]", "%5D")
       maChaine = maChaine.Replace("^", "%5E")
-      maChaine = maChaine.Replace("'", "%60")
+      maChaine = maChaine.Replace("'", "%27")
       maChaine = maChaine.Replace("{", "%7B")
       maChaine = maChaine.Replace("}", "%7D")
       maChaine = maChaine.Replace("~", "%7E")
