@@ -175,7 +175,7 @@ Partial Public Class Synchronisation_Contact
             Dim MesDossier As New List(Of Outlook.MAPIFolder)
             ' strDossierASynchroniser is a ';'-separated list of folder paths, each trimmed. A
             ' blank list falls back to the default Contacts folder. Returns Nothing when the form
-            ' is closing or on any error.
+            ' is closing; any error is passed on to the caller.
             If _InformationsOutlook.strDossierASynchroniser IsNot Nothing AndAlso InformationsOutlook.strDossierASynchroniser.Trim <> "" Then
                 For Each _Dossier As String In InformationsOutlook.strDossierASynchroniser.Split(";"c)
                     If blnFermer Then
@@ -188,7 +188,7 @@ Partial Public Class Synchronisation_Contact
             End If
             Return MesDossier
         Catch ex As Exception
-            Return Nothing
+            Throw
         End Try
     End Function
 
@@ -239,6 +239,9 @@ Partial Public Class Synchronisation_Contact
             Me.RafraichirAvancement(tEtatAvancement.Outlook_RechercheDossier)
             'récup de la liste des dossier à synchroniser 
             Dim MesDossiers As List(Of Outlook.MAPIFolder) = Me.RechercherDossier_A_Synchroniser
+            If MesDossiers Is Nothing Then
+                Exit Try
+            End If
             Dim intNombreElem As Integer = 0
             For Each _itm As Outlook.MAPIFolder In MesDossiers
                 'on additionne le nombre d'item de tous les dossiers récupérés
@@ -258,11 +261,13 @@ Partial Public Class Synchronisation_Contact
                     Exit Try
                 End If
                 Dim FolderRedemption As RDOFolder = maSessionRedemption.GetFolderFromPath(Dossier.FolderPath)
-                For Each ContactOutlook As RDOContactItem In FolderRedemption.Items
+                For Each ElementOutlook As Object In FolderRedemption.Items
                     If blnFermer Then
                         Exit Try
                     End If
                     RafraichirAvancement(tEtatAvancement.Avancement, 1)
+                    Dim ContactOutlook As RDOContactItem = TryCast(ElementOutlook, RDOContactItem)
+                    If ContactOutlook Is Nothing Then Continue For
                     Dim int As Integer = SynchroniserContactOutlook(ContactOutlook)
                     If int <> -1 Then
                         MaListeDesIdAverifierDansValnenia.Add(int)
@@ -276,11 +281,11 @@ Partial Public Class Synchronisation_Contact
             End If
 
             RafraichirAvancement(tEtatAvancement.Outlook_SynchronisationTermine)
-            ' A failed save is ignored and the export still runs.
+            ' A failed save ends the run with an error.
             Try
                 ContactTableAdapter1.Update(MesContacts.CONTACT)
             Catch ex As Exception
-
+                Throw
             End Try
 
             'EXPORT DANS OUTLOOK
@@ -321,6 +326,7 @@ Partial Public Class Synchronisation_Contact
             Return False
         Finally
             bln_SynchronisationContactOutlook = False
+            If maSessionRedemption IsNot Nothing AndAlso maSessionRedemption.LoggedOn Then maSessionRedemption.Logoff()
         End Try
        
     End Function

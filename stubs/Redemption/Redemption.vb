@@ -18,10 +18,14 @@ Namespace Redemption
     End Enum
 
     Public Class RDOSession
+        Public ReadOnly Property LoggedOn As Boolean
+
         Public Sub Logon(Optional ByVal ProfileName As Object = Nothing, Optional ByVal Password As Object = Nothing, Optional ByVal ShowDialog As Object = Nothing, Optional ByVal NewSession As Object = Nothing)
+            _LoggedOn = True
         End Sub
 
         Public Sub Logoff()
+            _LoggedOn = False
         End Sub
 
         ''' <summary>"\\Store\Folder\Sub" names a folder under the Outlook folder.</summary>
