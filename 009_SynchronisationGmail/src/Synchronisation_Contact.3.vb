@@ -161,8 +161,7 @@ Partial Public Class Synchronisation_Contact
                         MonCheminTemp = Environment.GetEnvironmentVariable("TEMP")
                         MonImageDsValnenia = m_ContactValnenia.Image
 
-                        Dim stream = New System.IO.MemoryStream(MonImageDsValnenia)
-                        Dim imageContact As Image = Image.FromStream(stream)
+                        Using stream = New System.IO.MemoryStream(MonImageDsValnenia), imageContact As Image = Image.FromStream(stream)
 
 
                         'Suppression de tous les caracteres invalide avant la sauvegarde :
@@ -181,6 +180,7 @@ Partial Public Class Synchronisation_Contact
                         MonChemainFichier = MonChemainFichier.Replace(" ", "")
                         imageContact.Save(MonChemainFichier)
                         m_ContactOutlook.AddPicture(MonChemainFichier)
+                        End Using
 
                     Catch ex As Exception
 
@@ -223,7 +223,7 @@ Partial Public Class Synchronisation_Contact
 
                 ' The Outlook item is saved only after the flag reset, and only in this direction.
                 m_ContactOutlook.Save()
-                StrDernierLogContacts.Append("Mise à jour du contact [" & m_ContactValnenia.Affiche_Comme & "] de Valnenia vers Outlook." & vbCrLf)
+                StrDernierLogContacts.Append("Mise à jour du contact [" & m_ContactValnenia("Affiche_Comme").ToString & "] de Valnenia vers Outlook." & vbCrLf)
 
             Else
 
@@ -557,13 +557,13 @@ Partial Public Class Synchronisation_Contact
 
 
                 ' This second write decides Mail_1. An address of type "EX" is cleared. Any other
-                ' address replaces the value set just above.
+                ' address keeps the value set just above.
                 If m_ContactOutlook.Email1AddressType = "EX" Then
                     m_ContactValnenia("Mail_1") = DBNull.Value
                 Else
                     m_ContactValnenia("Mail_1") = IIf(m_ContactOutlook.Email1Address Is Nothing, _
                                                           DBNull.Value, _
-                                                          m_ContactOutlook.Email1Address)
+                                                          m_ContactValnenia("Mail_1"))
                 End If
 
                 'Page web
@@ -820,6 +820,7 @@ Partial Public Class Synchronisation_Contact
                     For compt = 0 To strCategories.GetUpperBound(0)
 
                         Dim LeLibelle As String = strCategories(compt).Trim
+                        If LeLibelle = "" Then Continue For
                         ' The label is embedded in a quoted DataTable.Select filter, so it goes
                         ' through DoubleQuote before being concatenated.
                         Dim MaCat() As DataRow = MaListeCategories.Select("Libelle = '" & DoubleQuote(LeLibelle) & "'")
@@ -897,9 +898,10 @@ Partial Public Class Synchronisation_Contact
                             Using ms As New MemoryStream()
                                 ' The picture is re-encoded as JPEG before being stored as bytes,
                                 ' whatever format the attachment used.
-                                Dim img = Image.FromFile(MonChemainFichier)
-                                img.Save(ms, System.Drawing.Imaging.ImageFormat.Jpeg)
-                                ImageSortie = New Byte(CInt(ms.Length)) {}
+                                Using img = Image.FromFile(MonChemainFichier)
+                                    img.Save(ms, System.Drawing.Imaging.ImageFormat.Jpeg)
+                                End Using
+                                ImageSortie = New Byte(CInt(ms.Length) - 1) {}
                                 ms.Position = 0
                                 ms.Read(ImageSortie, 0, CInt(ms.Length))
                                 ms.Close()
