@@ -14,8 +14,8 @@ Partial Public Class Synchronisation_Contact
     ''' subfolders. Folder collections are 1-based.
     ''' </summary>
     Private Function CalculerNombreContactOutlook(ByVal DossierParent As Outlook.MAPIFolder) As Integer
+        Dim iTotal As Integer = 0
         Try
-            Dim iTotal As Integer = 0
             If Not DossierParent.AddressBookName Is Nothing Then
                 iTotal = DossierParent.Items.Count
             End If
@@ -23,8 +23,8 @@ Partial Public Class Synchronisation_Contact
             If DossierParent.Folders.Count > 0 Then
                 For ii As Integer = 1 To DossierParent.Folders.Count
                     Dim MonDossierContext As Outlook.MAPIFolder = DossierParent.Folders(ii)
-                    ' A failing subfolder returns 0 from its own call, so its siblings are still
-                    ' counted.
+                    ' A failing subfolder returns what it counted before the error from its own
+                    ' call, so its siblings are still counted.
                     iTotal += CalculerNombreContactOutlook(MonDossierContext)
                 Next
             End If
@@ -32,7 +32,7 @@ Partial Public Class Synchronisation_Contact
             Return iTotal
         Catch ex As Exception
 
-            Return 0
+            Return iTotal
         End Try
     End Function
 
@@ -245,8 +245,10 @@ Partial Public Class Synchronisation_Contact
                 ' address; otherwise this assignment replaces the Mail_1 value set above.
                 If _Contact.Email1AddressType = "EX" Then
                     !Mail_1 = DBNull.Value
+                ElseIf _Contact.Email1Address Is Nothing Then
+                    !Mail_1 = DBNull.Value
                 Else
-                    !Mail_1 = IIf(_Contact.Email1Address Is Nothing, DBNull.Value, _Contact.Email1Address)
+                    !Mail_1 = _Contact.Email1Address.Substring(0, Math.Min(_Contact.Email1Address.Length, 255))
                 End If
                 If _Contact.WebPage Is Nothing Then
                     !PageWeb = DBNull.Value
@@ -414,6 +416,7 @@ Partial Public Class Synchronisation_Contact
 
                     For iCategorie As Int32 = 0 To Categories.GetUpperBound(0)
                         Dim MaCategorie As String = Categories(iCategorie).Trim
+                        If MaCategorie = "" Then Continue For
                         ' The filter wraps the name in single quotes, so the name goes through
                         ' DoubleQuote before it is embedded.
                         Dim mesRows() As DataRow : mesRows = dtCat_Contact.Select("Libelle = '" & DoubleQuote(MaCategorie) & "'")
@@ -465,9 +468,10 @@ Partial Public Class Synchronisation_Contact
                             Using ms As MemoryStream = New MemoryStream()
                                 ' The image is decoded and re-encoded as JPEG into memory, so the
                                 ' stored bytes are always JPEG whatever the attachment held.
-                                Dim img As Image = Image.FromFile(mypath)
-                                img.Save(ms, ImageFormat.Jpeg)
-                                bytes = New [Byte](CInt(ms.Length)) {}
+                                Using img As Image = Image.FromFile(mypath)
+                                    img.Save(ms, ImageFormat.Jpeg)
+                                End Using
+                                bytes = New [Byte](CInt(ms.Length) - 1) {}
                                 ms.Position = 0
                                 ms.Read(bytes, 0, CInt(ms.Length))
                                 ms.Close()
@@ -504,7 +508,7 @@ Partial Public Class Synchronisation_Contact
 
     ''' <summary>
     ''' Creates a new contact in dossierExport from a database row, copying only non-null fields,
-    ''' and tags it with the row's id. Returns False on any error except a failed image or save.
+    ''' and tags it with the row's id. Returns False on any error except a failed image.
     ''' </summary>
     Private Function ExporterContactVersOutlook(ByVal monContact As Dst_Contacts.CONTACTRow, ByVal dossierExport As Outlook.MAPIFolder) As Boolean
         Try
@@ -570,8 +574,8 @@ Partial Public Class Synchronisation_Contact
                 Try
                     Dim EmplacementTemp As String : EmplacementTemp = Environment.GetEnvironmentVariable("TEMP")
                     Dim bytes() As Byte : bytes = monContact.Image
-                    Dim monstream As MemoryStream = New MemoryStream(bytes)
-                    Dim maPhotoContact As Image : maPhotoContact = Image.FromStream(monstream)
+                    Using monstream As MemoryStream = New MemoryStream(bytes)
+                    Using maPhotoContact As Image = Image.FromStream(monstream)
                     ' The file name comes from FullName with invalid file-name characters
                     ' stripped. Spaces are removed from the full path as well.
                     Dim mypath As String = "ImageContact" & monContactOutlook.FullName & ".jpg"
@@ -583,6 +587,8 @@ Partial Public Class Synchronisation_Contact
                     Dim CheminImage As String = IO.Path.Combine(EmplacementTemp, mypath).Replace(" ", "")
                     maPhotoContact.Save(CheminImage)
                     monContactOutlook.AddPicture(CheminImage)
+                    End Using
+                    End Using
                 Catch MonErreur As Exception
                     XtraMessageBox.Show("Un problème a été rencontré, en voici un descriptif : " & vbCrLf & vbCrLf & _
                                         MonErreur.Message & vbCrLf & _
@@ -597,11 +603,11 @@ Partial Public Class Synchronisation_Contact
 
             ' The link id is written before Save, so it is stored together with the new item.
             monContactOutlook.UserProperties.Item("IdContactValnenia").Value = EcrireIdValnenia(CStr(monContactOutlook.UserProperties.Item("IdContactValnenia").Value), monIdValnenia)
-            ' A failed save is ignored. The method still logs the creation and returns True.
+            ' A failed save returns False without logging the creation.
             Try
                 monContactOutlook.Save()
             Catch MonErreur As Exception
-
+                Return False
             End Try
             StrDernierLogContacts.Append("Création du contact [" & monContact.Affiche_Comme & "] dans Outlook." & vbCrLf)
             Return True
