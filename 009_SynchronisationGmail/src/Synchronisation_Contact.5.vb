@@ -291,8 +291,8 @@ Partial Public Class Synchronisation_Contact
 
             RafraichirAvancement(tEtatAvancement.GMail_RechercheDuGroupe, -1)
             StrDernierLogContacts.Append("Recherche du groupe Valnenia dans Gmail" & vbCrLf)
-            ' This must run before any query that filters on IdGroupeValnenia. On failure it only
-            ' logs, and IdGroupeValnenia keeps its previous value.
+            ' This must run before any query that filters on IdGroupeValnenia. Its error ends the
+            ' synchronisation, logged and shown by the Catch below.
             CreerGroupeValneniaDansGmail()
 
             ' With no previous sync date there is nothing to compare against, so the Valnenia list
@@ -604,8 +604,7 @@ Partial Public Class Synchronisation_Contact
             Me.IdGroupeValnenia = c.Id
 
         Catch ex As Exception
-            StrDernierLogContacts.Append("<!> ERREUR : " & ex.Message & vbCrLf)
-            XtraMessageBox.Show(ex.Message, "CreerGroupeValneniaDansGmail", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Throw
         End Try
     End Sub
 
