@@ -65,8 +65,9 @@ Partial Public Class Synchronisation_Contact
                 cr.Batch(contactsToSave, New Uri(feed.AtomFeed.Batch), GDataBatchOperationType.update)
 
                 ' Each pass only handles the entries one query returns, so the group is queried
-                ' again and the loop ends once it holds no contacts.
-                bln_PasTermine = cr.Get(Of Contact)(q).TotalResults > 0
+                ' again and the loop ends once it holds no contacts or a pass removes none.
+                Dim nbRestant As Integer = cr.Get(Of Contact)(q).TotalResults
+                bln_PasTermine = nbRestant > 0 AndAlso nbRestant < feed.TotalResults
 
             End While
         Catch ex As Exception
@@ -126,7 +127,7 @@ Partial Public Class Synchronisation_Contact
 
                 Dim strRue As String = r.Replace(strExpr, "$1")
                 ' Dashes in the street part become line breaks.
-                If strRue.Trim <> "" Then strRue = strRue.Replace("-", vbCrLf).Replace(" - ", vbCrLf)
+                If strRue.Trim <> "" Then strRue = strRue.Replace(" - ", vbCrLf).Replace("-", vbCrLf)
 
                 GetZipCode = strRue
             Case TypeInfoAdresse.CP
@@ -135,10 +136,10 @@ Partial Public Class Synchronisation_Contact
                 ' results mean there is no postcode.
                 If r.Replace(strExpr, "$2") <> r.Replace(strExpr, "$1") Then
                     Dim strCP As String = r.Replace(strExpr, "$2")
-                    ' A postcode that is too long is cut to MaxLength - 1 characters of the
+                    ' A postcode that is too long is cut to MaxLength characters of the
                     ' column.
                     If strCP.Length > Dst_Contacts1.CONTACT.Columns("CP_Bureau").MaxLength Then
-                        strCP = strCP.Substring(0, Dst_Contacts1.CONTACT.Columns("CP_Bureau").MaxLength - 1)
+                        strCP = strCP.Substring(0, Dst_Contacts1.CONTACT.Columns("CP_Bureau").MaxLength)
                     End If
                     GetZipCode = strCP
                 Else
@@ -151,7 +152,7 @@ Partial Public Class Synchronisation_Contact
                 If r.Replace(strExpr, "$3") <> r.Replace(strExpr, "$2") Then
                     Dim strVille As String = r.Replace(strExpr, "$3")
                     If strVille.Length > Dst_Contacts1.CONTACT.Columns("Ville_Bureau").MaxLength Then
-                        strVille = strVille.Substring(0, Dst_Contacts1.CONTACT.Columns("Ville_Bureau").MaxLength - 1)
+                        strVille = strVille.Substring(0, Dst_Contacts1.CONTACT.Columns("Ville_Bureau").MaxLength)
                     End If
                     GetZipCode = strVille
                 Else
@@ -261,8 +262,8 @@ Partial Public Class Synchronisation_Contact
                 End If
 
                 Dim _cmd As New SqlCommand("Update SYNCHRO_GMAIL Set LastmailUpdate= @LastmailUpdate WHERE IdSynchro = @IdSynchro", Me.ContactTableAdapter1.Connection)
-                ' The table receives the current time, while the field keeps the value passed.
-                _cmd.Parameters.AddWithValue("@LastmailUpdate", Now)
+                ' The table and the field both receive the value passed.
+                _cmd.Parameters.AddWithValue("@LastmailUpdate", value)
                 _cmd.Parameters.AddWithValue("@IdSynchro", IdCompteEncours)
                 _cmd.ExecuteNonQuery()
                 m_DateDerniere_Synchro = value
