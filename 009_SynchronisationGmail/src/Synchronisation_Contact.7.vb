@@ -62,7 +62,7 @@ Partial Public Class Synchronisation_Contact
 
             ' Recherche du nom complet
             Dim tmp As tNomComplet
-            Dim NomComplet As String = ocontact.Name.FullName
+            Dim NomComplet As String = If(ocontact.Name IsNot Nothing AndAlso ocontact.Name.FullName IsNot Nothing, ocontact.Name.FullName, "")
             tmp = Retrouver_Nom_Complet(NomComplet)
 
             ' An empty part is written as Null, so a name part missing online clears the stored
@@ -81,9 +81,7 @@ Partial Public Class Synchronisation_Contact
                     Else
                         If objContact.IsMail_2Null Then
                             objContact.Mail_2 = oMail.Address
-                        End If
-
-                        If objContact.IsMail_3Null Then
+                        ElseIf objContact.IsMail_3Null Then
                             objContact.Mail_3 = oMail.Address
                         End If
                     End If
@@ -420,11 +418,14 @@ ToujoursChargerImage:
                                 ' The photo is always stored as JPEG, whatever format it was
                                 ' served in.
                                 image__1.Save(mstream, System.Drawing.Imaging.ImageFormat.Jpeg)
-                                ReDim PhotoBytes(mstream.Length)
+                                ReDim PhotoBytes(CInt(mstream.Length) - 1)
                                 mstream.Position = 0
-                                mstream.Read(PhotoBytes, 0, PhotoBytes.Length - 1)
+                                mstream.Read(PhotoBytes, 0, PhotoBytes.Length)
                                 mstream.Close()
                             End Using
+
+                            image__1.Dispose()
+                            PhotoStream.Dispose()
 
                             objContact.Image = PhotoBytes
 
@@ -442,11 +443,15 @@ ToujoursChargerImage:
 
                             Using mstream As New MemoryStream()
                                 image__1.Save(mstream, System.Drawing.Imaging.ImageFormat.Jpeg)
-                                ReDim PhotoBytes(mstream.Length)
+                                ReDim PhotoBytes(CInt(mstream.Length) - 1)
                                 mstream.Position = 0
-                                mstream.Read(PhotoBytes, 0, PhotoBytes.Length - 1)
+                                mstream.Read(PhotoBytes, 0, PhotoBytes.Length)
                                 mstream.Close()
                             End Using
+
+                            image__1.Dispose()
+                            st.Close()
+                            response.Close()
 
                             objContact.Image = PhotoBytes
 
