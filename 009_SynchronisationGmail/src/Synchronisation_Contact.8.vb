@@ -87,7 +87,9 @@ Partial Public Class Synchronisation_Contact
                 monID.Name = "IdValnenia"
                 monID.Value = _ContactValnenia.IdContact
 
-                _ContactGMail.ExtendedProperties.Add(monID)
+                If Not _ContactGMail.ExtendedProperties.Any(Function(p) p.Name = "IdValnenia") Then
+                    _ContactGMail.ExtendedProperties.Add(monID)
+                End If
 
 
                 ' Le groupe "contacts"
@@ -95,7 +97,9 @@ Partial Public Class Synchronisation_Contact
                 ' New contacts are placed in the group whose href is IdGroupeValnenia.
                 monGroupe.HRef = IdGroupeValnenia
 
-                _ContactGMail.GroupMembership.Add(monGroupe)
+                If Not _ContactGMail.GroupMembership.Any(Function(g) g.HRef = IdGroupeValnenia) Then
+                    _ContactGMail.GroupMembership.Add(monGroupe)
+                End If
             End If
 
             'Mise à jour ou création
