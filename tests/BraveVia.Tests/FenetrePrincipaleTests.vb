@@ -208,4 +208,10 @@ Public Class FenetrePrincipaleTests
         End Try
     End Sub
 
+    ' The remaining time shown during the download, for an hour to go.
+    <Fact>
+    Public Sub L_estimation_du_temps_restant_compte_une_heure_pleine_en_heure()
+        Assert.Equal("1 heure 0 minute 0 seconde", ConvertireEnHeure(3600))
+    End Sub
+
 End Class

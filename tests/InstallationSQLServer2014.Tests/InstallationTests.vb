@@ -30,10 +30,11 @@ Public Class InstallationTests
         Return d
     End Function
 
-    ''' <summary>Runs the installer with the keys typed ahead; answers the message box if asked.</summary>
-    Private Shared Function Lancer(dossier As String, touches As String, Optional boite As Boolean = False) As (Sortie As String, Code As Integer)
-        Dim psi As New ProcessStartInfo("script", "-qfec ""mono InstallationSQLServer2014.exe"" /dev/null") With {
-            .WorkingDirectory = dossier, .UseShellExecute = False, .RedirectStandardInput = True,
+    ''' <summary>Runs the installer with the keys typed ahead; answers the message box if asked; from the
+    ''' folder courant by its full path if given.</summary>
+    Private Shared Function Lancer(dossier As String, touches As String, Optional boite As Boolean = False, Optional courant As String = Nothing) As (Sortie As String, Code As Integer)
+        Dim psi As New ProcessStartInfo("script", "-qfec ""mono " & If(courant Is Nothing, "", dossier & "/") & "InstallationSQLServer2014.exe"" /dev/null") With {
+            .WorkingDirectory = If(courant, dossier), .UseShellExecute = False, .RedirectStandardInput = True,
             .RedirectStandardOutput = True, .StandardOutputEncoding = Text.Encoding.UTF8}
         psi.EnvironmentVariables("TERM") = "xterm"
         psi.EnvironmentVariables("LANG") = "C.UTF-8"
@@ -85,6 +86,16 @@ Public Class InstallationTests
         Dim r = Lancer(d, "mx")
         Assert.Equal(0, r.Code)
         Assert.Contains("Telechargement en cours de SQL Server 2014", r.Sortie)
+        Assert.True(File.Exists(Path.Combine(d, Paquet & ".exe")))
+        Assert.Equal(Switches("NT AUTHORITY\Network Service", ""), Journal(d))
+    End Sub
+
+    <Fact>
+    Public Sub Monoposte_LanceDAilleurs_TelechargeLePaquetACoteDuProgramme()
+        Dim d = Dossier(False)
+        Dim ailleurs = Directory.CreateDirectory(Path.Combine(d, "ailleurs")).FullName
+        Dim r = Lancer(d, "mx", courant:=ailleurs)
+        Assert.Equal(0, r.Code)
         Assert.True(File.Exists(Path.Combine(d, Paquet & ".exe")))
         Assert.Equal(Switches("NT AUTHORITY\Network Service", ""), Journal(d))
     End Sub

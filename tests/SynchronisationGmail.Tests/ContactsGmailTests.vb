@@ -91,6 +91,26 @@ Public Class ContactsGmailTests
     End Sub
 
     <Fact>
+    Public Sub DeuxAdressesSecondairesVontDansMail2PuisMail3()
+        Dim b As New Banc()
+        Banc.AjouterContact("Durand", "Paul", "paul@durand.fr", "0102030405")
+        b.Synchroniser()
+        b.Vieillir()
+        Dim nouveau As New Contact()
+        nouveau.Name.FullName = "Petit Louis"
+        nouveau.Emails.Add(New EMail("louis@petit.fr") With {.Primary = True, .Rel = Google.GData.Contacts.ContactsRelationships.IsHome})
+        nouveau.Emails.Add(New EMail("louis@bureau.fr") With {.Rel = Google.GData.Contacts.ContactsRelationships.IsWork})
+        nouveau.Emails.Add(New EMail("louis@autre.fr") With {.Rel = Google.GData.Contacts.ContactsRelationships.IsOther})
+        nouveau.GroupMembership.Add(New GroupMembership With {.HRef = b.ContactsGmail()(0).GroupMembership(0).HRef})
+        b.Requete().Insert(New Uri(Google.GData.Contacts.ContactsQuery.CreateContactsUri("default")), nouveau)
+
+        b.Synchroniser()
+
+        Assert.Equal("louis@bureau.fr", Banc.Executer("SELECT Mail_2 FROM CONTACT WHERE Affiche_Comme = 'Petit Louis'"))
+        Assert.Equal("louis@autre.fr", Banc.Executer("SELECT Mail_3 FROM CONTACT WHERE Affiche_Comme = 'Petit Louis'"))
+    End Sub
+
+    <Fact>
     Public Sub LeFiltreDeCategorieNEnvoieQueLaCategorieChoisie()
         Dim b As New Banc()
         Banc.Reglage("CategorieValneniaASynchroniser") = 5

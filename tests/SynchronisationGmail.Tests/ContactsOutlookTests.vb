@@ -30,6 +30,25 @@ Public Class ContactsOutlookTests
     End Sub
 
     <Fact>
+    Public Sub LaPhotoOutlookEstStockeeSansOctetEnTrop()
+        Dim b As New Banc()
+        Banc.Reglage("GmailLogin") = ""
+        If Environment.GetEnvironmentVariable("TEMP") Is Nothing Then Environment.SetEnvironmentVariable("TEMP", Path.GetTempPath())
+        Dim c As Redemption.RDOContactItem = NouveauContactOutlook("Marc", "Leroy", "marc@leroy.fr")
+        Dim photo As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".png")
+        Using img As New Drawing.Bitmap(8, 8)
+            img.Save(photo, Drawing.Imaging.ImageFormat.Png)
+        End Using
+        c.AddPicture(photo)
+        c.Save()
+
+        b.Synchroniser()
+
+        Dim image As Byte() = CType(Banc.Executer("SELECT Image FROM CONTACT WHERE Nom = 'Leroy'"), Byte())
+        Assert.Equal(New Byte() {&HFF, &HD9}, image.Skip(image.Length - 2))
+    End Sub
+
+    <Fact>
     Public Sub UnChangementDeChaqueCoteUneSuppressionEtLesArchives()
         Dim b As New Banc()
         Banc.Reglage("GmailLogin") = ""

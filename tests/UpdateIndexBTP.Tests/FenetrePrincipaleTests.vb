@@ -161,6 +161,25 @@ Public Class FenetrePrincipaleTests
         Assert.Equal({131.2}, x.indexes(2).Valeurs.Select(Function(v) v.Value))
     End Sub
 
+    ' The XML cannot be written: the deploy stops at its message box, with no upload and no completion box.
+    <Fact>
+    Public Sub Deployer_EchecDuXml_ArreteSansAnnoncerLaFin()
+        Charger(CreerClasseur())
+        Controle("txt_Fichier_Export").Text = Path.Combine(m_Dossier, "absent", "IndexBTP")
+        Dim titres As New List(Of String)
+        Dim minuteur As New Timer With {.Interval = 200}
+        AddHandler minuteur.Tick, Sub()
+                                      For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) x IsNot m_Fenetre AndAlso x.Visible AndAlso x.Modal).ToList
+                                          titres.Add(f.Text)
+                                          f.Close()
+                                      Next
+                                  End Sub
+        minuteur.Start()
+        CType(Controle("btn_Deployer"), DevExpress.XtraEditors.SimpleButton).PerformClick()
+        minuteur.Dispose()
+        Assert.Equal({"Creer_XML"}, titres)
+    End Sub
+
     ' Behind the licence check of OuvreFTP (Chilkat's UnlockComponent refuses): the test logs in as
     ' OuvreFTP does after it, then runs UploadFTP and FermeFTP as Upload_XML does.
     <Fact>
