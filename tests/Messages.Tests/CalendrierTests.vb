@@ -218,6 +218,23 @@ Public Class CalendrierTests
         End Using
     End Sub
 
+    ' An invitation made from an appointment of the host with a reminder, for a POP and an IMAP user: the reminder
+    ' goes with it, and the attendee is asked to answer.
+    <Fact>
+    Public Sub Invitation_GardeSonRappel()
+        Dim rdv As New DevExpress.XtraScheduler.Appointment(DevExpress.XtraScheduler.AppointmentType.Normal) With {.Subject = "Réunion de chantier", .Start = New Date(2026, 12, 17, 9, 0, 0), .[End] = New Date(2026, 12, 17, 10, 30, 0)}
+        rdv.CustomFields("DateModif") = New Date(2026, 12, 14, 10, 0, 0)
+        rdv.CustomFields("Auteur") = "demo@messages.local"
+        rdv.Reminders.Add(New DevExpress.XtraScheduler.Reminder With {.Subject = "Réunion de chantier", .AlertTime = New Date(2026, 12, 17, 8, 45, 0)})
+        For Each m In {New MyMessage With {.ListeDestinataire = "collegue@messages.local"}, New MyMessage(New MyMessage_Imap With {.ListeDestinataire = "collegue@messages.local"})}
+            m.Definir_Calendrier(rdv)
+            ' Its text, lines unfolded.
+            Dim ical = New DDay.iCal.Serialization.iCalendar.iCalendarSerializer().SerializeToString(m.Calendrier).Replace(vbCrLf & " ", "")
+            Assert.Contains("BEGIN:VALARM", ical)
+            Assert.Contains("PARTSTAT=NEEDS-ACTION", ical)
+        Next
+    End Sub
+
     <Fact>
     Public Sub ReponseRecue_DitLaReponseDeLInviteSansBarre()
         Using banc As New Banc, m = Ouvrir(MyMessage.tEtatMessage.Calendrier_Accepte, Invitation("REPLY", "ACCEPTED", False))

@@ -207,6 +207,22 @@ Public Class DossiersTests
         End Using
     End Sub
 
+    ' A folder of the user at the root of the tree (beside "Dossiers d'archivage"): its menu opens, with no way down.
+    <Fact>
+    Public Sub MenuDuDossier_ALaRacine_SansErreur()
+        Using banc As New Banc, r As New Reponses(banc)
+            Dim vue = banc.Monter(attendu:=CStr(banc.IdDossier))
+            Dim racine = vue.Arbre.GererTree(Arbre_Dossier.tMode_GererDossiers.Ajouter, New TreeListNode With {.Tag = banc.IdDossier + 1}, Nothing, "Chantier Martin", 6, 7)
+            Banc.Attendre()
+            Dim vueArbre As TreeView = vue.Arbre.Arbre
+            Dim point = vueArbre.Nodes.Cast(Of TreeNode).First(Function(t) t.Tag Is racine).Bounds.Location
+            Evenement(vue.Arbre, "MouseClick", New MouseEventArgs(MouseButtons.Right, 1, point.X + 5, point.Y + 5, 0))
+            CType(Banc.Champ(vue.Arbre, "pm_MenuClassementMessages"), PopupMenu).HidePopup()
+            Assert.False(CType(Banc.Champ(vue.Arbre, "btn_MenuClassementMessage_Descendre"), BarItem).Enabled)
+            Assert.Empty(banc.Erreurs)
+        End Using
+    End Sub
+
     <Fact>
     Public Sub MarquerToutCommeLu_MarqueLesMessagesDuDossierSeulement()
         Using banc As New Banc, r As New Reponses(banc)

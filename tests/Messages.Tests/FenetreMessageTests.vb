@@ -213,6 +213,29 @@ Public Class FenetreMessageTests
         End Using
     End Sub
 
+    ' Two logins that differ only where a LIKE pattern has a wildcard ("_"): saving one's signature leaves the other's.
+    <Fact>
+    Public Sub Signatures_NeTouchePasUnAutreUtilisateur()
+        Using banc As New Banc
+            Banc.Executer(Banc.Catalogue, "UPDATE [UTILISATEURS] SET [Login] = 'j_dupont' WHERE [Login] = 'demo'")
+            Banc.Executer(Banc.Catalogue, "UPDATE [UTILISATEURS] SET [Login] = 'jxdupont', [SignatureMail] = N'Luc Bernard' WHERE [Login] = 'collegue'")
+            Dim m As New MesMessages(Banc.Serveur, Banc.Catalogue, "j_dupont")
+            Using f As New frm_Signatures(m.Connexion_Valnenia)
+                f.Show()
+                Banc.Attendre()
+                Dim editeur = CType(Banc.Champ(f, "RichEditControl"), DevExpress.XtraRichEdit.RichEditControl)
+                editeur.Text = "Cordialement, Jean"
+                editeur.Modified = True
+                CType(Banc.Champ(f, "btn_Enregistrer"), DevExpress.XtraBars.BarItem).PerformClick()
+                Banc.Attendre()
+            End Using
+            SansErreur(banc)
+            Assert.Contains("Cordialement, Jean", CStr(Banc.Lire(Banc.Catalogue, "SELECT [SignatureMail] FROM [UTILISATEURS] WHERE [Login] = 'j_dupont'")))
+            Assert.Equal("Luc Bernard", CStr(Banc.Lire(Banc.Catalogue, "SELECT [SignatureMail] FROM [UTILISATEURS] WHERE [Login] = 'jxdupont'")))
+            m.Dispose()
+        End Using
+    End Sub
+
     ' ---- The branches the jobs rest on ----
 
     <Fact>

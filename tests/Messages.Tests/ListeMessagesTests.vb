@@ -230,6 +230,9 @@ Public Class ListeMessagesTests
                 Banc.Executer(Banc.CatalogueMessages, "INSERT INTO [MESSAGE] ([DateAjout], [DateReception], [Flag], [Objet], [LoginA], [LoginDe], [Mail_De], [MessageInterne], [IdClassement], [Compte], [EstLu], [MessageLu]) " &
                                                       "VALUES ('2026-12-10', '2026-12-10', 0, @p0, 'demo', '', @p1, 0, @p2, 'demo@messages.local', 1, 1)", x(0), x(1), CInt(x(2)))
             Next
+            ' An internal message of that sender to another user: not listed.
+            Banc.Executer(Banc.CatalogueMessages, "INSERT INTO [MESSAGE] ([DateAjout], [DateReception], [Flag], [Objet], [LoginA], [LoginDe], [Mail_De], [MessageInterne], [IdClassement], [Compte], [EstLu], [MessageLu]) " &
+                                                  "VALUES ('2026-12-10', '2026-12-10', 0, 'Note interne', 'collegue', 'be@cab.fr', '', 1, -1, '', 1, 1)")
             Dim vue = banc.Monter(m, apercu:=False)
             Choisir(vue, Recue, "Plan A")
             Using f As New frm_Mails_Expediteur(vue.Liste.MessagesEnSelection.Single)
@@ -243,6 +246,20 @@ Public Class ListeMessagesTests
                 Assert.Equal({"Plan B", "Plan C"}, Enumerable.Range(0, grille.RowCount).Select(Function(i) grille.GetRowCellDisplayText(i, grille.Columns.ColumnByFieldName("Objet"))).OrderBy(Function(x) x))
                 Assert.Equal("Chantier Dupont", objets.Single(Function(x) x.Objet = "Plan B").Dossier)
             End Using
+            Assert.Empty(banc.Erreurs)
+        End Using
+    End Sub
+
+    ' A file attached from the disk whose name has no extension (as frm_Message attaches it).
+    <Fact>
+    Public Sub PieceJointe_FichierSansExtension()
+        Using banc As New Banc
+            Dim chemin = Path.Combine(Directory.CreateDirectory(Path.Combine(Path.GetTempPath, Path.GetRandomFileName)).FullName, "LISEZMOI")
+            File.WriteAllText(chemin, "Cotes du RDC")
+            Dim pj As New PiecesJointe(chemin)
+            Assert.Equal("LISEZMOI", pj.Nom)
+            Assert.Equal("", pj.Extension)
+            Assert.Equal(File.ReadAllBytes(chemin), pj.GetData)
             Assert.Empty(banc.Erreurs)
         End Using
     End Sub

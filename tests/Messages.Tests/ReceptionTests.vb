@@ -110,6 +110,19 @@ Public Class ReceptionTests
         End Using
     End Sub
 
+    ' An HTML body in Russian (no Windows-1252 character) is stored as received.
+    <Fact>
+    Public Sub Pop_CorpsHtmlHorsWindows1252_StockeTelQuel()
+        Using banc As New Banc
+            Utilisateur(1, 1110)
+            Dim corps = "<html><body><p>Чертежи готовы.</p></body></html>"
+            Dim objet = Envoyer(corps:=New MimeKit.TextPart("html") With {.Text = corps})
+            Stocker(banc.Monter(login:="testD").Liste, Recu(objet))
+            Assert.Contains("Чертежи готовы.", CStr(Banc.Lire(Banc.CatalogueMessages, "SELECT [Message] FROM [MESSAGE] WHERE [Objet] = @p0", objet)))
+            Assert.Empty(banc.Erreurs)
+        End Using
+    End Sub
+
     <Fact>
     Public Sub Interne_EnvoyeDeLaFenetre_RecuParLeDestinataire_QueSaRegleRange()
         Using banc As New Banc

@@ -213,6 +213,25 @@ Public Class ReglesListesJournalTests
         End Using
     End Sub
 
+    ' A copy rule: the message stays in the inbox, its copy goes to the rule's folder.
+    <Fact>
+    Public Sub Regles_CopieRangeLaCopie_EtLaisseLOriginal()
+        Using banc As New Banc
+            Nettoyer()
+            Regle(1, "Chantier", "Contains([Objet], 'chantier')", Editeur_Regle.tTypeAction.Deplacer_Copie_Dans_Dossier, CStr(banc.IdDossier))
+            Dim vue = banc.Monter(dossier:=CStr(banc.IdDossier))
+            Dim id = Recu("Point chantier", "paul@durand.example")
+            Using t As New dst_Messages.MESSAGEDataTable, ta As New dst_MessagesTableAdapters.MESSAGETableAdapter
+                ta.FillById(t, id)
+                Appeler(vue.Liste, "TraiterRegles", t, t(0), Nothing)
+                ta.Update(t)
+            End Using
+            Assert.Equal({"-1", CStr(banc.IdDossier)}, Lignes(Banc.CatalogueMessages, "SELECT IdClassement FROM MESSAGE WHERE Objet = 'Point chantier' ORDER BY Id"))
+            Assert.Empty(banc.Erreurs)
+            vue.M.Dispose()
+        End Using
+    End Sub
+
     ''' <summary>Blocking the sender of the selected message: its junk rule, the message in the junk folder; approving him drops the rule.</summary>
     <Fact>
     Public Sub ExpediteurBloquePuisApprouve()
