@@ -301,22 +301,22 @@ Partial Public Class Arbre_Dossier
                             e.Effect = DragDropEffects.None
                         ElseIf IsNumeric(item.Tag) AndAlso CInt(item.Tag) = -7 Then 'la corbeille
                             Dim mesMessagesCockpit As List(Of MyMessage_Imap) = CType(e.Data.GetData(GetType(List(Of MyMessage_Imap))), List(Of MyMessage_Imap))
-                            Dim MonThread As Boolean = True
+                            Dim DepotAccepte As Boolean = True
                             ' Every dragged IMAP message must come from a folder listed in
                             ' SessionValnenia.Mes_dossiers and not from -1, -2, -7 or -8; one
                             ' failing message refuses the whole drop. The flag is only ever set to
                             ' False, so the parallel writes cannot disagree. An empty list is
                             ' accepted.
                             Parallel.ForEach(mesMessagesCockpit,
-                                Sub(monTreatment)
+                                Sub(monMessage)
 
-                                    If monTreatment.IdBase_Dossier = -1 OrElse monTreatment.IdBase_Dossier = -2 OrElse monTreatment.IdBase_Dossier = -7 OrElse monTreatment.IdBase_Dossier = -8 OrElse SessionValnenia.Mes_dossiers.Exists(Function(x) x.Numero = CInt(monTreatment.IdBase_Dossier)) = False Then
-                                        MonThread = False
+                                    If monMessage.IdBase_Dossier = -1 OrElse monMessage.IdBase_Dossier = -2 OrElse monMessage.IdBase_Dossier = -7 OrElse monMessage.IdBase_Dossier = -8 OrElse SessionValnenia.Mes_dossiers.Exists(Function(x) x.Numero = CInt(monMessage.IdBase_Dossier)) = False Then
+                                        DepotAccepte = False
                                     End If
 
 
                                 End Sub)
-                            If MonThread = True Then
+                            If DepotAccepte = True Then
                                 e.Effect = DragDropEffects.Move
                             Else
                                 e.Effect = DragDropEffects.None
