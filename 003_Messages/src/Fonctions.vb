@@ -19,6 +19,24 @@ Module Fonctions
 
     Private Const MSG_TITLE As String = "Fonctions"
 
+    ''' <summary>
+    ''' The week of the month of a recurrence as the rule's BYSETPOS: 1 to 4, and -1 for the last.
+    ''' </summary>
+    Friend Sub AjouterSemaineDuMois(ByVal _Regle As DDay.iCal.RecurrencePattern, ByVal _Semaine As DevExpress.XtraScheduler.WeekOfMonth)
+        Select Case _Semaine
+            Case DevExpress.XtraScheduler.WeekOfMonth.First
+                _Regle.BySetPosition.Add(1)
+            Case DevExpress.XtraScheduler.WeekOfMonth.Second
+                _Regle.BySetPosition.Add(2)
+            Case DevExpress.XtraScheduler.WeekOfMonth.Third
+                _Regle.BySetPosition.Add(3)
+            Case DevExpress.XtraScheduler.WeekOfMonth.Fourth
+                _Regle.BySetPosition.Add(4)
+            Case DevExpress.XtraScheduler.WeekOfMonth.Last
+                _Regle.BySetPosition.Add(-1)
+        End Select
+    End Sub
+
     Friend Sub MessageErreur(ByVal str_Message As String, ByVal str_Fenetre As String, ByVal str_Titre As String, Optional ByVal Type_Icone As MessageBoxIcon = MessageBoxIcon.Error)
         ' The box title reads as "window [title]".
         XtraMessageBox.Show("Un problème a été rencontré, en voici un descriptif : " & vbNewLine & vbNewLine & str_Message, str_Fenetre & " [" & str_Titre & "]", MessageBoxButtons.OK, Type_Icone)

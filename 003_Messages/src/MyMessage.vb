@@ -371,18 +371,7 @@ Public Class MyMessage
                                 End Select
 
                                 ' Numéro de la semaine dans le mois.
-                                Select Case _RendezVous.RecurrenceInfo.WeekOfMonth
-                                    Case DevExpress.XtraScheduler.WeekOfMonth.First
-                                        _RecurrencePattern.BySetPosition.Add(1)
-                                    Case DevExpress.XtraScheduler.WeekOfMonth.Second
-                                        _RecurrencePattern.BySetPosition.Add(2)
-                                    Case DevExpress.XtraScheduler.WeekOfMonth.Third
-                                        _RecurrencePattern.BySetPosition.Add(3)
-                                    Case DevExpress.XtraScheduler.WeekOfMonth.Fourth
-                                        _RecurrencePattern.BySetPosition.Add(4)
-                                    Case DevExpress.XtraScheduler.WeekOfMonth.Last
-                                        _RecurrencePattern.BySetPosition.Add(-1)
-                                End Select
+                                AjouterSemaineDuMois(_RecurrencePattern, _RendezVous.RecurrenceInfo.WeekOfMonth)
                             End If
 
                         Case DevExpress.XtraScheduler.RecurrenceType.Yearly
@@ -429,18 +418,7 @@ Public Class MyMessage
                                         _RecurrencePattern.ByDay.Add(New DDay.iCal.WeekDay(DayOfWeek.Sunday))
                                 End Select
 
-                                Select Case _RendezVous.RecurrenceInfo.WeekOfMonth
-                                    Case DevExpress.XtraScheduler.WeekOfMonth.First
-                                        _RecurrencePattern.BySetPosition.Add(1)
-                                    Case DevExpress.XtraScheduler.WeekOfMonth.Second
-                                        _RecurrencePattern.BySetPosition.Add(2)
-                                    Case DevExpress.XtraScheduler.WeekOfMonth.Third
-                                        _RecurrencePattern.BySetPosition.Add(3)
-                                    Case DevExpress.XtraScheduler.WeekOfMonth.Fourth
-                                        _RecurrencePattern.BySetPosition.Add(4)
-                                    Case DevExpress.XtraScheduler.WeekOfMonth.Last
-                                        _RecurrencePattern.BySetPosition.Add(-1)
-                                End Select
+                                AjouterSemaineDuMois(_RecurrencePattern, _RendezVous.RecurrenceInfo.WeekOfMonth)
                             End If
 
                     End Select

@@ -485,18 +485,7 @@ Public Class MyMessage_Exchange
                                     _ReccurencePattern.ByDay.Add(New WeekDay(DayOfWeek.Saturday))
                                     _ReccurencePattern.ByDay.Add(New WeekDay(DayOfWeek.Sunday))
                             End Select
-                            Select Case _RendezVous.RecurrenceInfo.WeekOfMonth
-                                Case DevExpress.XtraScheduler.WeekOfMonth.First
-                                    _ReccurencePattern.BySetPosition.Add(1)
-                                Case DevExpress.XtraScheduler.WeekOfMonth.Second
-                                    _ReccurencePattern.BySetPosition.Add(2)
-                                Case DevExpress.XtraScheduler.WeekOfMonth.Third
-                                    _ReccurencePattern.BySetPosition.Add(3)
-                                Case DevExpress.XtraScheduler.WeekOfMonth.Fourth
-                                    _ReccurencePattern.BySetPosition.Add(4)
-                                Case DevExpress.XtraScheduler.WeekOfMonth.Last
-                                    _ReccurencePattern.BySetPosition.Add(-1)
-                            End Select
+                            AjouterSemaineDuMois(_ReccurencePattern, _RendezVous.RecurrenceInfo.WeekOfMonth)
                         End If
 
                     Case DevExpress.XtraScheduler.RecurrenceType.Weekly
@@ -567,18 +556,7 @@ Public Class MyMessage_Exchange
                                 Case WeekDays.Sunday
                                     _ReccurencePattern.ByDay.Add(New WeekDay(DayOfWeek.Sunday))
                             End Select
-                            Select Case _RendezVous.RecurrenceInfo.WeekOfMonth
-                                Case DevExpress.XtraScheduler.WeekOfMonth.First
-                                    _ReccurencePattern.BySetPosition.Add(1)
-                                Case DevExpress.XtraScheduler.WeekOfMonth.Second
-                                    _ReccurencePattern.BySetPosition.Add(2)
-                                Case DevExpress.XtraScheduler.WeekOfMonth.Third
-                                    _ReccurencePattern.BySetPosition.Add(3)
-                                Case DevExpress.XtraScheduler.WeekOfMonth.Fourth
-                                    _ReccurencePattern.BySetPosition.Add(4)
-                                Case DevExpress.XtraScheduler.WeekOfMonth.Last
-                                    _ReccurencePattern.BySetPosition.Add(-1)
-                            End Select
+                            AjouterSemaineDuMois(_ReccurencePattern, _RendezVous.RecurrenceInfo.WeekOfMonth)
                         End If
                 End Select
                 ' OccurrenceCount becomes COUNT and EndByDate becomes UNTIL. Any other range

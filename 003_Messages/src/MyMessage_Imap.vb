@@ -521,18 +521,7 @@ Public Class MyMessage_Imap
                             End Select
 
                             ' Numéro de la semaine dans le mois.
-                            Select Case _RendezVous.RecurrenceInfo.WeekOfMonth
-                                Case DevExpress.XtraScheduler.WeekOfMonth.First
-                                    Recurrence_Iclal.BySetPosition.Add(1)
-                                Case DevExpress.XtraScheduler.WeekOfMonth.Second
-                                    Recurrence_Iclal.BySetPosition.Add(2)
-                                Case DevExpress.XtraScheduler.WeekOfMonth.Third
-                                    Recurrence_Iclal.BySetPosition.Add(3)
-                                Case DevExpress.XtraScheduler.WeekOfMonth.Fourth
-                                    Recurrence_Iclal.BySetPosition.Add(4)
-                                Case DevExpress.XtraScheduler.WeekOfMonth.Last
-                                    Recurrence_Iclal.BySetPosition.Add(-1)
-                            End Select
+                            AjouterSemaineDuMois(Recurrence_Iclal, _RendezVous.RecurrenceInfo.WeekOfMonth)
                         End If
 
                     Case DevExpress.XtraScheduler.RecurrenceType.Weekly
@@ -613,18 +602,7 @@ Public Class MyMessage_Imap
                             End Select
 
                             ' Numéro de la semaine dans le mois.
-                            Select Case _RendezVous.RecurrenceInfo.WeekOfMonth
-                                Case DevExpress.XtraScheduler.WeekOfMonth.First
-                                    Recurrence_Iclal.BySetPosition.Add(1)
-                                Case DevExpress.XtraScheduler.WeekOfMonth.Second
-                                    Recurrence_Iclal.BySetPosition.Add(2)
-                                Case DevExpress.XtraScheduler.WeekOfMonth.Third
-                                    Recurrence_Iclal.BySetPosition.Add(3)
-                                Case DevExpress.XtraScheduler.WeekOfMonth.Fourth
-                                    Recurrence_Iclal.BySetPosition.Add(4)
-                                Case DevExpress.XtraScheduler.WeekOfMonth.Last
-                                    Recurrence_Iclal.BySetPosition.Add(-1)
-                            End Select
+                            AjouterSemaineDuMois(Recurrence_Iclal, _RendezVous.RecurrenceInfo.WeekOfMonth)
                         End If
                 End Select
 
