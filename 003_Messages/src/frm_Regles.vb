@@ -115,13 +115,7 @@ Public Class frm_Regles
                         If Not Me.btn_Valider.Enabled Then
                             e.Cancel = True
                         Else
-                            Select Case Me.m_ModeOuverture
-                                Case tModeOuverture.Nouveau
-                                    RaiseEvent AjouterRegle(Me)
-                                Case tModeOuverture.Modifier
-                                    RaiseEvent ModifierRegle(Me)
-                            End Select
-                            Modified = False
+                            Enregistrer()
                         End If
                     Case Windows.Forms.DialogResult.Cancel
                         e.Cancel = True
@@ -133,17 +127,23 @@ Public Class frm_Regles
     End Sub
 
 #Region "Boutons"
+    ''' <summary>
+    ''' Hands the rule to the handler of the opening mode, then clears Modified.
+    ''' </summary>
+    Private Sub Enregistrer()
+        Select Case Me.m_ModeOuverture
+            Case tModeOuverture.Nouveau
+                RaiseEvent AjouterRegle(Me)
+            Case tModeOuverture.Modifier
+                RaiseEvent ModifierRegle(Me)
+        End Select
+        Modified = False
+    End Sub
     Private Sub Valider(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn_Valider.Click
         Try
-            Select Case Me.m_ModeOuverture
-                Case tModeOuverture.Nouveau
-                    RaiseEvent AjouterRegle(Me)
-                Case tModeOuverture.Modifier
-                    RaiseEvent ModifierRegle(Me)
-            End Select
-            ' Cleared before Close so FormClosing does not ask again. If a handler throws, the
-            ' catch runs and the form stays open.
-            Modified = False
+            ' Modified is cleared before Close so FormClosing does not ask again. If a handler
+            ' throws, the catch runs and the form stays open.
+            Enregistrer()
             Me.Close()
         Catch Ex As Exception
             Fonctions.MessageErreur(Ex.Message, MSG_TITLE, "Valider", MessageBoxIcon.Hand)
