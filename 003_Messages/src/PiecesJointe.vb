@@ -361,6 +361,24 @@ Public Class PiecesJointe
     End Function
 
     ''' <summary>
+    ''' The attachment's bytes from the IMAP server: its folder is selected for the fetch, and the
+    ''' session's previous selection is given back afterwards, also on an error.
+    ''' </summary>
+    Private Function LireDonneesImap() As Byte()
+        Dim FolderPrecedente As String = _Imap.SelectedMailbox
+        Try
+            If FolderPrecedente <> _FolderImap Then
+                _Imap.SelectMailbox(_FolderImap)
+            End If
+            Return _Imap.FetchAttachmentBytes(_Email, _IndexPJ)
+        Finally
+            If _Imap.SelectedMailbox <> FolderPrecedente Then
+                _Imap.SelectMailbox(FolderPrecedente)
+            End If
+        End Try
+    End Function
+
+    ''' <summary>
     ''' Retourne un tableau de bytes des données du fichier
     ''' </summary>
     Public Function GetData() As Byte()
@@ -379,17 +397,7 @@ Public Class PiecesJointe
                     End If
                 Else
                     If _Mode = tTypePieceJointe.Imap Then
-                        Dim FolderPrecedente As String = _Imap.SelectedMailbox
-                        Try
-                            If FolderPrecedente <> _FolderImap Then
-                                _Imap.SelectMailbox(_FolderImap)
-                            End If
-                            _Data = _Imap.FetchAttachmentBytes(_Email, _IndexPJ)
-                        Finally
-                            If _Imap.SelectedMailbox <> FolderPrecedente Then
-                                _Imap.SelectMailbox(FolderPrecedente)
-                            End If
-                        End Try
+                        _Data = LireDonneesImap()
                         Return _Data
                     ElseIf _Mode = tTypePieceJointe.Exchange Then
                         Dim PJ As FileAttachment = CType(_EmailExchange.Attachments(_IndexPJ), FileAttachment)
@@ -574,18 +582,8 @@ Public Class PiecesJointe
                             Return ""
                         End If
                     End If
-                    Dim FolderPrecedente As String = _Imap.SelectedMailbox
-                    Try
-                        If FolderPrecedente <> _FolderImap Then
-                            _Imap.SelectMailbox(_FolderImap)
-                        End If
-                        _Data = _Imap.FetchAttachmentBytes(_Email, _IndexPJ)
-                        Defaut.CreerFichierDepuisByte(_Data, _CheminComplet)
-                    Finally
-                        If _Imap.SelectedMailbox <> FolderPrecedente Then
-                            _Imap.SelectMailbox(FolderPrecedente)
-                        End If
-                    End Try
+                    _Data = LireDonneesImap()
+                    Defaut.CreerFichierDepuisByte(_Data, _CheminComplet)
                 Case tTypePieceJointe.Base
                     If _NomFichier <> "" Then
                         _CheminComplet = IO.Path.Combine(_CheminDossier, _NomFichier)
