@@ -428,15 +428,7 @@ Public Class Apercu_Fichier
                                         Dim Noeud As TreeListNode = Nothing
 
                                         For Each fld As String In folders
-                                            Dim NoeudsNiveau As TreeListNodes = If(Noeud Is Nothing, tlArborescence.Nodes, Noeud.Nodes)
-                                            Dim NoeudTrouve As TreeListNode = Nothing
-                                            For Each n As TreeListNode In NoeudsNiveau
-                                                If n("Fichier") = fld Then
-                                                    NoeudTrouve = n
-                                                    Exit For
-                                                End If
-                                            Next
-                                            Noeud = NoeudTrouve
+                                            Noeud = RechercherNoeud(tlArborescence, fld, Noeud)
                                         Next
                                         CheminFichier = CheminFichier.Split("\"c, "/"c).ToList.Last
 
@@ -490,6 +482,9 @@ Public Class Apercu_Fichier
 
     End Sub
 
+    ''' <summary>
+    ''' The node of that name among the children of _NoeudPere, or among the roots when it is Nothing.
+    ''' </summary>
     Private Function RechercherNoeud(_TreeList As TreeList, _ValeurRecherche As String, Optional _NoeudPere As TreeListNode = Nothing) As TreeListNode
         Try
             Dim NoeudRecherche As TreeListNode = Nothing
@@ -506,12 +501,6 @@ Public Class Apercu_Fichier
                 If noeud("Fichier") = _ValeurRecherche Then
                     NoeudRecherche = noeud
                     Exit For
-                Else
-                    NoeudRecherche = RechercherNoeud(_TreeList, _ValeurRecherche, noeud)
-
-                    If NoeudRecherche IsNot Nothing Then
-                        Exit For
-                    End If
                 End If
 
             Next
