@@ -582,30 +582,25 @@ Partial Public Class Synchronisation_Contact
     'Créer un groupe/libéllé dans Google pour stocker uniquermnt les contacts Valnenia
 
     Private Sub CreerGroupeValneniaDansGmail()
-        Try
-            'On vérifie s'il existe déjà
-            Dim GroupCQ As New GroupsQuery(GroupsQuery.CreateGroupsUri("default"))
-            Dim GroupFeed As Feed(Of Google.Contacts.Group) = cr.Get(Of Google.Contacts.Group)(GroupCQ)
-            For Each GroupTest As Google.Contacts.Group In GroupFeed.Entries
-                ' The group is matched by exact, case-sensitive title and the first match wins. If
-                ' the group is renamed in Gmail, a new "Valnenia" group is created.
-                If GroupTest.Title = "Valnenia" Then
-                    IdGroupeValnenia = GroupTest.Id
-                    Exit Sub
-                End If
-            Next
+        'On vérifie s'il existe déjà
+        Dim GroupCQ As New GroupsQuery(GroupsQuery.CreateGroupsUri("default"))
+        Dim GroupFeed As Feed(Of Google.Contacts.Group) = cr.Get(Of Google.Contacts.Group)(GroupCQ)
+        For Each GroupTest As Google.Contacts.Group In GroupFeed.Entries
+            ' The group is matched by exact, case-sensitive title and the first match wins. If
+            ' the group is renamed in Gmail, a new "Valnenia" group is created.
+            If GroupTest.Title = "Valnenia" Then
+                IdGroupeValnenia = GroupTest.Id
+                Exit Sub
+            End If
+        Next
 
-            Dim group As New Group
-            group.Title = "Valnenia"
+        Dim group As New Group
+        group.Title = "Valnenia"
 
-            'Cration du group
-            Dim feedUri As New Uri(GroupsQuery.CreateGroupsUri("default"))
-            Dim c As Google.Contacts.Group = cr.Insert(feedUri, group)
-            Me.IdGroupeValnenia = c.Id
-
-        Catch ex As Exception
-            Throw
-        End Try
+        'Cration du group
+        Dim feedUri As New Uri(GroupsQuery.CreateGroupsUri("default"))
+        Dim c As Google.Contacts.Group = cr.Insert(feedUri, group)
+        Me.IdGroupeValnenia = c.Id
     End Sub
 
 
