@@ -567,9 +567,6 @@ Module Fonctions
                                 nouvelleMaj.Dossier_Installation = g_DossierInstallation
                                 MyListMaj.Add(nouvelleMaj)
                             End If
-                            If Not IsNothing(reader) Then
-                                reader.Close()
-                            End If
                         End Using
                     End If
             End Select
