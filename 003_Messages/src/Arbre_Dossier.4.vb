@@ -384,16 +384,21 @@ Partial Public Class Arbre_Dossier
 
                             ' Création du dossier
                             Try
-                                ' The folder is always saved under the message folder root,
-                                ' whatever node was selected, and no tree node is added here.
+                                ' The folder is saved under the selected node's folder (its tag is
+                                ' the folder id), and its node is added under that node.
                                 Dim MonNewDossier As New Folder(m_Messages.ConnexionExchange)
                                 MonNewDossier.DisplayName = NomDossier
 
-                                ' Save runs on its own thread, so this Catch only covers building
-                                ' the folder. An exception thrown by Save does not reach it.
+                                ' Save runs on its own thread, so its failure is shown from there.
                                 Dim TheadRenommer As New Thread(Sub()
-                                                                    MonNewDossier.Save(WellKnownFolderName.MsgFolderRoot)
-
+                                                                    Try
+                                                                        MonNewDossier.Save(New FolderId(TreeNoeud.Tag.ToString))
+                                                                        Dim TreeNode As New TreeListNode()
+                                                                        TreeNode.Tag = MonNewDossier.Id.ToString
+                                                                        GererTree(tMode_GererDossiers.Ajouter, TreeNode, TreeNoeud, NomDossier, 6, 7)
+                                                                    Catch ex As Exception
+                                                                        monTree_DossierBAL.Invoke(Sub() XtraMessageBox.Show("Impossible de créer le dossier." & vbNewLine & vbNewLine & ex.Message, "Créer dossier", MessageBoxButtons.OK, MessageBoxIcon.Error))
+                                                                    End Try
                                                                 End Sub)
 
                                 TheadRenommer.Start()

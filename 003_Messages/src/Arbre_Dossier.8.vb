@@ -120,7 +120,7 @@ Partial Public Class Arbre_Dossier
                 Dim th As New Thread(Sub()
                                          Try
                                              Dim myDossierOrigine As Microsoft.Exchange.WebServices.Data.Folder = Microsoft.Exchange.WebServices.Data.Folder.Bind(m_Messages.ConnexionExchange, str_DossierOrigine)
-                                             Dim myDossierDestination As Microsoft.Exchange.WebServices.Data.Folder = Microsoft.Exchange.WebServices.Data.Folder.Bind(m_Messages.ConnexionExchange, _DossierDestination.Tag.ToString)
+                                             Dim myDossierDestination As Microsoft.Exchange.WebServices.Data.Folder = Microsoft.Exchange.WebServices.Data.Folder.Bind(m_Messages.ConnexionExchange, If(IsNumeric(_DossierDestination.Tag) AndAlso CInt(_DossierDestination.Tag) = -1, New Microsoft.Exchange.WebServices.Data.FolderId(Microsoft.Exchange.WebServices.Data.WellKnownFolderName.Inbox), New Microsoft.Exchange.WebServices.Data.FolderId(_DossierDestination.Tag.ToString)))
                                              ' The new folder is created under the destination
                                              ' before the messages are moved. The origin is
                                              ' soft-deleted only if the move returns without
@@ -136,7 +136,7 @@ Partial Public Class Arbre_Dossier
 
                 If _DossierOrigine.Nodes.Count > 0 Then
                     For Each N As TreeListNode In _DossierOrigine.Nodes
-                        CopierDossier(N, MESSAGE_CopierDossier(N, _DossierDestination))
+                        CopierDossier_Exchange(N, MESSAGE_CopierDossier(N, _DossierDestination))
                     Next
                 End If
             Catch ex As Exception

@@ -120,13 +120,9 @@ Partial Public Class Arbre_Dossier
         End Try
     End Sub
 
-    ''' <summary>Creates the mailbox _Chemin on the IMAP server and its folder under the folder tagged _Pere.</summary>
+    ''' <summary>Adds the folder of the mailbox _Chemin, which the folder dialog created on the IMAP server, under the folder tagged _Pere.</summary>
     Public Sub Message_CreerNouveauDossierImap(ByVal _Texte As String, ByVal _Chemin As String, ByVal _Pere As String)
         Try
-            If m_Messages.ConnexionIMAP Is Nothing OrElse Not m_Messages.ConnexionIMAP.CreateMailbox(_Chemin) Then
-                DevExpress.XtraEditors.XtraMessageBox.Show("Impossible de créer le dossier sur le serveur." & vbCrLf & If(m_Messages.ConnexionIMAP Is Nothing, "", m_Messages.ConnexionIMAP.LastErrorText), "Créer dossier", MessageBoxButtons.OK, MessageBoxIcon.Error)
-                Exit Sub
-            End If
             Dim Pere As TreeListNode = RechercherDossierParTag(_Pere, Nothing)
             If Pere IsNot Nothing Then
                 Dim Nouveau As New TreeListNode
@@ -138,20 +134,13 @@ Partial Public Class Arbre_Dossier
         End Try
     End Sub
 
-    ''' <summary>Creates the Exchange folder _Texte under the folder tagged _Pere.</summary>
+    ''' <summary>Adds the Exchange folder _Texte (id _Chemin), which the folder dialog saved on the server, under the folder tagged _Pere.</summary>
     Public Sub Message_CreerNouveauDossierExchange(ByVal _Texte As String, ByVal _Chemin As String, ByVal _Pere As String)
         Try
-            Dim Dossier As New Microsoft.Exchange.WebServices.Data.Folder(m_Messages.ConnexionExchange)
-            Dossier.DisplayName = _Texte
-            If IsNumeric(_Pere) AndAlso CInt(_Pere) = -1 Then
-                Dossier.Save(Microsoft.Exchange.WebServices.Data.WellKnownFolderName.Inbox)
-            Else
-                Dossier.Save(New Microsoft.Exchange.WebServices.Data.FolderId(_Pere))
-            End If
             Dim Pere As TreeListNode = RechercherDossierParTag(_Pere, Nothing)
             If Pere IsNot Nothing Then
                 Dim Nouveau As New TreeListNode
-                Nouveau.Tag = Dossier.Id.ToString
+                Nouveau.Tag = _Chemin
                 GererTree(tMode_GererDossiers.Ajouter, Nouveau, Pere, _Texte, 6, 7)
             End If
         Catch ex As Exception

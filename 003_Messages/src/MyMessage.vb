@@ -1076,7 +1076,7 @@ Public Class MyMessage
                     Dim _Extension As String = _Node.GetElementsByTagName("Extension").Item(0).FirstChild.Value
                     Dim _IsCompressed As Boolean = CBool(_Node.GetElementsByTagName("IsCompressed").Item(0).FirstChild.Value)
                     Dim _RelatedID As String = ""
-                    If _Node.GetElementsByTagName("RelatedID").Item(0) IsNot Nothing Then _RelatedID = _Node.GetElementsByTagName("RelatedID").Item(0).FirstChild.Value
+                    If _Node.GetElementsByTagName("RelatedID").Item(0) IsNot Nothing AndAlso _Node.GetElementsByTagName("RelatedID").Item(0).FirstChild IsNot Nothing Then _RelatedID = _Node.GetElementsByTagName("RelatedID").Item(0).FirstChild.Value
                     Dim _Data As XmlNode = _Node.GetElementsByTagName("Data").Item(0).FirstChild
                     If Not _Data Is Nothing Then
                         Dim _ByteData As Byte() = Nothing

@@ -277,8 +277,8 @@ Public Class frm_DeplacerDossier
 
                     Dim FocusedNode As TreeListNode = Me.monTree_DossierBAL.FocusedNode
                     Dim NomDossier As String = ""
-                    ' For Exchange the tag of the new node is the bare display name, not a path,
-                    ' and children are compared against that name.
+                    ' For Exchange the name is the bare display name, not a path, and children are
+                    ' compared against that name; the new node's tag is the saved folder's id.
                     NomDossier = Me.txt_Popup_NouveauDossier.Text
 
                     Dim DejaExistant As Boolean = False
@@ -304,11 +304,10 @@ Public Class frm_DeplacerDossier
                                                                                                      Dim ListeDossiers As New List(Of Folder)
                                                                                                      MailHelper.MailHelper.GetAllFolders(Me.m_ConexionEXCHANGE, ListeDossiers, Nothing)
                                                                                                      ' The parent is looked up by the focused node's
-                                                                                                     ' caption, and List.Find returns the first folder
-                                                                                                     ' with that DisplayName. StrToFind carries the
-                                                                                                     ' caption into FindFolder because the predicate
-                                                                                                     ' takes only the folder.
-                                                                                                     Me.StrToFind = FocusedNode.GetDisplayText(0)
+                                                                                                     ' tag, its folder id. StrToFind carries the id
+                                                                                                     ' into FindFolder because the predicate takes
+                                                                                                     ' only the folder.
+                                                                                                     Me.StrToFind = FocusedNode.Tag.ToString
                                                                                                      Dim DossierParent As Folder = ListeDossiers.Find(AddressOf FindFolder)
                                                                                                      DossierExchange.Save(DossierParent.Id)
                                                                                                  Catch ex As Exception
@@ -322,10 +321,10 @@ Public Class frm_DeplacerDossier
                             End If
 
                             Dim NewChild As New TreeListNode
-                            NewChild = Me.monTree_DossierBAL.AppendNode(New Object() {Me.txt_Popup_NouveauDossier.Text}, FocusedNode, NomDossier)
+                            NewChild = Me.monTree_DossierBAL.AppendNode(New Object() {Me.txt_Popup_NouveauDossier.Text}, FocusedNode, DossierExchange.Id.ToString)
                             NewChild.ImageIndex = 6
                             NewChild.SelectImageIndex = 7
-                            RaiseEvent NouveauDossier_Exchange(Me.txt_Popup_NouveauDossier.Text, NomDossier, FocusedNode.Tag)
+                            RaiseEvent NouveauDossier_Exchange(Me.txt_Popup_NouveauDossier.Text, DossierExchange.Id.ToString, FocusedNode.Tag)
 
                         Catch ex As Exception
                             DevExpress.XtraEditors.XtraMessageBox.Show("Impossible de créer le dossier." & vbNewLine & vbNewLine & ex.Message, "Créer dossier", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
@@ -342,7 +341,7 @@ Public Class frm_DeplacerDossier
     End Sub
     Private Function FindFolder(_str As Folder) As Boolean
         Try
-            If _str.DisplayName = Me.StrToFind Then
+            If _str.Id.ToString = Me.StrToFind Then
                 Return True
             Else
                 Return False

@@ -170,8 +170,8 @@ Public Class frm_Mails_Expediteur
 
                     Me.pan_ProgressBar.Visible = False
 
-                ' Exchange uses the same MyMessage_Imap storage and session as Imap, but keeps "/"
-                ' as the separator.
+                ' Exchange uses the same session as Imap, with its rows as MyMessage_Exchange, but
+                ' keeps "/" as the separator.
                 Case cls_Utilisateur.TtypeMail.Exchange
                     Me.gcDossier.FieldName = "Classement"
                     Me.gcDossier.UnboundType = DevExpress.Data.UnboundColumnType.Bound
@@ -179,7 +179,7 @@ Public Class frm_Mails_Expediteur
                     Dim ClassInfo As XPClassInfo
 
                     Me.UnitOfWork_Imap.ConnectionString = m_Connexion_SQL.str_Messages_Chaine_Connexion
-                    ClassInfo = Me.UnitOfWork_Imap.GetClassInfo(GetType(MyMessage_Imap))
+                    ClassInfo = Me.UnitOfWork_Imap.GetClassInfo(GetType(MyMessage_Exchange))
 
                     ' Creation de la source de donnée pour le grid
                     Me.XpServerCollectionSource_Messages = New XPServerCollectionSource(Me.UnitOfWork_Imap, ClassInfo)

@@ -304,12 +304,15 @@ Public Class frm_Principal
                     m_MaJ_Automatique.DossierInstallation = GridViewMAJ.GetRowCellValue(i, "DossierInstallation")
 
                     '  On initialise un nouveau Lookandfeel pour y récupérer la skin. On l'affecte ensuite au lookandfeel par défaut du logiciel
-                    DevExpress.UserSkins.BonusSkins.Register()
-                    g_DefaultLookAndFeel_General = New DevExpress.LookAndFeel.DefaultLookAndFeel
-                    g_DefaultLookAndFeel_General.LookAndFeel.SetSkinStyle(m_str_Skin)
-                    DevExpress.LookAndFeel.UserLookAndFeel.Default.Assign(g_DefaultLookAndFeel_General.LookAndFeel)
-                    ' Creation de la fênêtre
-                    m_MaJ_Automatique.FenetreInstallation = New frm_Installation(m_lst_MAJ_Dispo)
+                    ' (skin and window on the UI thread: this method runs on the download thread)
+                    Me.Invoke(Sub()
+                                  DevExpress.UserSkins.BonusSkins.Register()
+                                  g_DefaultLookAndFeel_General = New DevExpress.LookAndFeel.DefaultLookAndFeel
+                                  g_DefaultLookAndFeel_General.LookAndFeel.SetSkinStyle(m_str_Skin)
+                                  DevExpress.LookAndFeel.UserLookAndFeel.Default.Assign(g_DefaultLookAndFeel_General.LookAndFeel)
+                                  ' Creation de la fênêtre
+                                  m_MaJ_Automatique.FenetreInstallation = New frm_Installation(m_lst_MAJ_Dispo)
+                              End Sub)
 
                     If m_MaJ_Automatique.Connecte Then
                         m_MaJ_Automatique.Telecharger(CBool(GridViewMAJ.GetDataRow(i)("Local")))
@@ -353,9 +356,9 @@ Public Class frm_Principal
                 AddHandler monEnd.ConnexionImpossible, AddressOf DefinirConnexionImpossible
                 AddHandler monEnd.LancerMaintenance, AddressOf LancerMaintenance
                 AddHandler monEnd.RefreshGridView, AddressOf MajGridTelechargement
-                If monEnd.FenetreInstallation.ShowDialog = Windows.Forms.DialogResult.OK Then
+                If Me.Invoke(Function() monEnd.FenetreInstallation.ShowDialog) = Windows.Forms.DialogResult.OK Then
                     Installer_Batic(ListInstallBatic)
-                    monEnd.Installer(True, True, False, False)
+                    Me.Invoke(Sub() monEnd.Installer(True, True, False, False))
                 Else
                     LancerMiseAJourGraphique_Telechargement(AutoUpdate.tModeMaJ.Abandon2, -1, 0, Nothing, "", -1, -1)
                 End If
@@ -373,8 +376,8 @@ Public Class frm_Principal
                 AddHandler monBatiC.ConnexionImpossible, AddressOf DefinirConnexionImpossible
                 AddHandler monBatiC.LancerMaintenance, AddressOf LancerMaintenance
                 AddHandler monBatiC.RefreshGridView, AddressOf MajGridTelechargement
-                If monBatiC.FenetreInstallation.ShowDialog = Windows.Forms.DialogResult.OK Then
-                    monBatiC.Installer(True, True, False, False)
+                If Me.Invoke(Function() monBatiC.FenetreInstallation.ShowDialog) = Windows.Forms.DialogResult.OK Then
+                    Me.Invoke(Sub() monBatiC.Installer(True, True, False, False))
                 Else
                     LancerMiseAJourGraphique_Telechargement(AutoUpdate.tModeMaJ.Abandon2, -1, 0, Nothing, "", -1, -1)
                 End If
@@ -387,9 +390,9 @@ Public Class frm_Principal
             ElseIf ListInstallBatic.Count > 0 Then
                 LancerMiseAJourGraphique_Telechargement(AutoUpdate.tModeMaJ.AvantInstallation, -1, 0, Nothing, "", -1, -1)
                 m_MaJ_Automatique.FenetreInstallation.m_Besoin_Fermeture_Appli = False
-                If m_MaJ_Automatique.FenetreInstallation.ShowDialog = Windows.Forms.DialogResult.OK Then
+                If Me.Invoke(Function() m_MaJ_Automatique.FenetreInstallation.ShowDialog) = Windows.Forms.DialogResult.OK Then
                     Installer_Batic(ListInstallBatic)
-                    DevExpress.XtraEditors.XtraMessageBox.Show("L'installation s'est terminée avec succès.", "Mises à jour TALSAVAN", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    Me.Invoke(Sub() DevExpress.XtraEditors.XtraMessageBox.Show("L'installation s'est terminée avec succès.", "Mises à jour TALSAVAN", MessageBoxButtons.OK, MessageBoxIcon.Information))
                 Else
                     LancerMiseAJourGraphique_Telechargement(AutoUpdate.tModeMaJ.Abandon2, -1, 0, Nothing, "", -1, -1)
                 End If

@@ -1291,9 +1291,11 @@ ProgressBarControl2:
                             ori.IdOriginal = idmaster
                             ori.Href = oCompleteEvent.EditUri.Content()
                             objEntry.OriginalEvent = ori
-                            Me.oCalendarService.Insert(New Uri(IdCalendrierValnenia), objEntry)
-                            tabIdGmailTraite.Add(objEntry.SelfUri.ToString())
+                            ' As for the master, the link is set before Insert so that it travels
+                            ' with the event, and the entry as stored is kept.
                             SetValneniaId(objEntry, rdvValnenia.CustomFields("Id"))
+                            objEntry = Me.oCalendarService.Insert(New Uri(IdCalendrierValnenia), objEntry)
+                            tabIdGmailTraite.Add(objEntry.SelfUri.ToString())
                         End If
 
                     Next

@@ -93,8 +93,8 @@ Partial Public Class Synchronisation_Contact
                 If Not m_ContactValnenia.IsMail_2Null Then m_ContactOutlook.Email2Address = m_ContactValnenia.Mail_2
                 If Not m_ContactValnenia.IsMail_3Null Then m_ContactOutlook.Email3Address = m_ContactValnenia.Mail_3
                 If Not m_ContactValnenia.IsPageWebNull Then m_ContactOutlook.WebPage = m_ContactValnenia.PageWeb
-                ' TypeMail is written as its string form into Email1AddressType.
-                If m_ContactValnenia.IsTypeMailNull = False Then m_ContactOutlook.Email1AddressType = m_ContactValnenia.TypeMail.ToString
+                ' The address type is the transport: the addresses kept here are plain SMTP addresses.
+                If m_ContactValnenia.IsTypeMailNull = False Then m_ContactOutlook.Email1AddressType = "SMTP"
                 If Not m_ContactValnenia.IsRue_BureauNull Then m_ContactOutlook.BusinessAddressStreet = m_ContactValnenia.Rue_Bureau
                 If Not m_ContactValnenia.IsRue_DomicileNull Then m_ContactOutlook.HomeAddressStreet = m_ContactValnenia.Rue_Domicile
                 If Not m_ContactValnenia.IsRue_AutreNull Then m_ContactOutlook.OtherAddressStreet = m_ContactValnenia.Rue_Autre

@@ -535,8 +535,8 @@ Partial Public Class Synchronisation_Contact
             If Not monContact.IsMail_2Null Then monContactOutlook.Email2Address = monContact.Mail_2
             If Not monContact.IsMail_3Null Then monContactOutlook.Email3Address = monContact.Mail_3
             If Not monContact.IsPageWebNull Then monContactOutlook.WebPage = monContact.PageWeb
-            ' The numeric mail type is written as its decimal text.
-            If Not monContact.IsTypeMailNull Then monContactOutlook.Email1AddressType = monContact.TypeMail.ToString
+            ' The address type is the transport: the addresses kept here are plain SMTP addresses.
+            If Not monContact.IsTypeMailNull Then monContactOutlook.Email1AddressType = "SMTP"
             If Not monContact.IsRue_BureauNull Then monContactOutlook.BusinessAddressStreet = monContact.Rue_Bureau
             If Not monContact.IsRue_DomicileNull Then monContactOutlook.HomeAddressStreet = monContact.Rue_Domicile
             If Not monContact.IsRue_AutreNull Then monContactOutlook.OtherAddressStreet = monContact.Rue_Autre

@@ -575,9 +575,10 @@ Namespace Microsoft.Exchange.WebServices.Data
             End Get
         End Property
 
-        ''' <summary>Creates the new folder under the parent.</summary>
+        ''' <summary>Creates the new folder under the parent, which refuses a name it already holds (as Exchange does).</summary>
         Public Sub Save(parentFolderId As FolderId)
             Dim parent = Service.ImapFolder(parentFolderId)
+            If parent.GetSubfolders().Any(Function(f) f.Name = m_NewName) Then Throw New InvalidOperationException("A folder with the specified name already exists.")
             m_Folder = parent.Create(m_NewName, True)
         End Sub
 

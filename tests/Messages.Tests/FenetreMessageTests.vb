@@ -73,13 +73,15 @@ Public Class FenetreMessageTests
     <Fact>
     Public Sub Exporter_PuisOuvrirLeFichierMailx()
         Using banc As New Banc
-            Banc.Executer(Banc.CatalogueMessages, "UPDATE [MESSAGE] SET [TypeBody] = 2, [ListeDestinataireCc] = 'be@cabinet.example' WHERE [Objet] = N'Plans modifiés'")
+            Banc.Executer(Banc.CatalogueMessages, "UPDATE [MESSAGE] SET [TypeBody] = 2, [RelatedContent] = 1, [ListeDestinataireCc] = 'be@cabinet.example' WHERE [Objet] = N'Plans modifiés'")
             Dim contenu = AjouterPieceJointe()
             Dim ms As New MemoryStream
             Using d As New IO.Compression.DeflateStream(ms, IO.Compression.CompressionMode.Compress)
                 d.Write(contenu, 0, contenu.Length)
             End Using
             Banc.Executer(Banc.CatalogueMessages, "UPDATE [FICHIER] SET [Data] = @p0, [IsCompressed] = 1", ms.ToArray)
+            ' An image of the body with no RelatedID (written as an empty element).
+            Banc.Executer(Banc.CatalogueMessages, "INSERT INTO [FICHIER] ([IdMessage], [Libelle], [Extension], [Data], [IsCompressed], [TypePJ]) SELECT [IdMessage], N'logo', N'.png', [Data], 1, 0 FROM [FICHIER]")
             Dim vue = banc.Monter(dossier:=CStr(banc.IdDossier))
             banc.CompressionDerriereLaLicence()
             Dim dossier = Path.Combine(Path.GetTempPath, "mailx_" & Guid.NewGuid.ToString("N"))
@@ -91,6 +93,7 @@ Public Class FenetreMessageTests
             Assert.Equal(MyMessage.tTypeTexte.Texte, relu.TypeTexte)
             Assert.Equal("be@cabinet.example", relu.DestinataireCc)
             Assert.Equal(contenu, Assert.Single(CType(Banc.Champ(relu, "m_PiecesJointes"), List(Of PiecesJointe))).GetData)
+            Assert.Equal(contenu, Assert.Single(CType(Banc.Champ(relu, "_ImagesEmbedded"), List(Of PiecesJointe))).GetData)
             vue.Liste.OuvrirMailDepuisFichier(fichier)
             Banc.Attendre()
             Dim f = Assert.Single(Fenetres())

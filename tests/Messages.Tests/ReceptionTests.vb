@@ -1,4 +1,4 @@
-' Receiving in part 003: POP3 and IMAP (both stop at Chilkat's licence check: behind it the test opens the session
+﻿' Receiving in part 003: POP3 and IMAP (both stop at Chilkat's licence check: behind it the test opens the session
 ' itself and hands the module what it fetches), Exchange (its stand-in over the IMAP server), the automatic receive
 ' and internal messages, into the messages base. Mail of test1@exemple.local on stubs/Mail.
 Imports Messages
@@ -170,10 +170,13 @@ Public Class ReceptionTests
     Public Sub Imap_SArreteAuVerrouDeLicence()
         Using banc As New Banc
             Utilisateur(2, 1143)
-            Dim etats = Recevoir(banc.Monter(login:="testD").Liste)
+            Dim liste = banc.Monter(login:="testD").Liste
+            Dim etats = Recevoir(liste)
             Assert.Contains("Erreur: Erreur d'enregistrement de la DLL.", etats)
             Assert.DoesNotContain("Fin: Tous les dossiers sont à jour.", etats)
             Assert.False(InterneRecu())
+            ' The pass that stopped lets the folder changes through again.
+            Assert.True(CBool(Banc.Champ(Banc.Champ(liste, "_SelectionDossier"), "Autoriser")))
         End Using
     End Sub
 
@@ -194,6 +197,34 @@ Public Class ReceptionTests
             Recevoir(liste)
             Assert.Equal(total, Compter("1 = 1"))
         End Using
+    End Sub
+
+    ''' <summary>A folder created under the folder chosen in the tree, twice: the second time the server refuses it.</summary>
+    <Fact>
+    Public Sub Exchange_NouveauDossier_SousLeDossierChoisi_OuLeRefusDuServeurEstSignale()
+        Try
+            Environment.SetEnvironmentVariable("EXCHANGE_URL", UrlExchange)
+            Using banc As New Banc
+                Utilisateur(3, 0)
+                Dim vue = banc.Monter(login:="testD")
+                Assert.True(Banc.Attendre(Function() vue.Arbre.RechercherDossierParTag("INBOX", Nothing) IsNot Nothing))
+                Dim inbox = vue.Arbre.RechercherDossierParTag("INBOX", Nothing)
+                Dim nom = "Chantier " & Guid.NewGuid.ToString("N").Substring(0, 8)
+                Dim crees = Function() inbox.Nodes.Cast(Of DevExpress.XtraTreeList.Nodes.TreeListNode).Where(Function(n) n.GetDisplayText(0) = nom).ToList
+                For Each essai In {1, 2}
+                    vue.Arbre.NoeudSelection = inbox
+                    CType(Banc.Champ(vue.Arbre, "btn_MenuClassementMessage_NouveauDossier"), DevExpress.XtraBars.BarItem).PerformClick()
+                    CType(Banc.Champ(vue.Arbre, "txt_Popup_NouveauDossier"), Control).Text = nom
+                    CType(Banc.Champ(vue.Arbre, "btn_NouveauDossier_Valider"), Button).PerformClick()
+                    Assert.True(Banc.Attendre(Function() crees().Count = 1 AndAlso banc.Erreurs.Count = essai - 1))
+                Next
+                Dim cree = crees().Single
+                Assert.StartsWith("Créer dossier: Impossible de créer le dossier.", banc.Erreurs.Single)
+                SessionImap().DeleteMailbox(CStr(cree.Tag))
+            End Using
+        Finally
+            Environment.SetEnvironmentVariable("EXCHANGE_URL", Nothing)
+        End Try
     End Sub
 
     <Fact>

@@ -15,6 +15,7 @@ Public Class ContactsOutlookTests
         Dim b As New Banc()
         Banc.Reglage("GmailLogin") = ""
         Dim durand As Integer = Banc.AjouterContact("Durand", "Paul", "paul@durand.fr", "0102030405")
+        Banc.Executer("UPDATE CONTACT SET TypeMail = 0 WHERE IdContact = @p0", durand)
         NouveauContactOutlook("Marc", "Leroy", "marc@leroy.fr")
 
         b.Synchroniser()
@@ -24,6 +25,7 @@ Public Class ContactsOutlookTests
         Dim outlook As List(Of Redemption.RDOContactItem) = Banc.ContactsOutlook()
         Assert.Equal({"Durand Paul", "Leroy Marc"}, outlook.Select(Function(c) c.FileAs).OrderBy(Function(n) n).ToArray())
         Assert.Equal("0102030405", outlook.First(Function(c) c.FileAs = "Durand Paul").BusinessTelephoneNumber)
+        Assert.Equal("SMTP", outlook.First(Function(c) c.FileAs = "Durand Paul").Email1AddressType)
         Assert.All(outlook, Sub(c) Assert.NotNull(c.UserProperties("IdContactValnenia")))
         Assert.Equal(1, CInt(Banc.Executer("SELECT COUNT(*) FROM CONTACT WHERE Nom = 'Leroy' AND Mail_1 = 'marc@leroy.fr'")))
         Assert.Equal(2, CInt(Banc.Executer("SELECT COUNT(*) FROM CONTACT")))

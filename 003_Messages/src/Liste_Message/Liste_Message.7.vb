@@ -35,8 +35,9 @@ Partial Public Class Liste_Message
                     ' The stored Uidl is used as the Exchange item id to load the server copy.
                     MimeMessage = EmailMessage.Bind(_Message.ExchangeService, New ItemId(_Message.Uidl))
                 Catch ex As Exception
-                    If UnitOfWork_Message.InTransaction Then UnitOfWork_Message.RollbackTransaction()
-                    Exit Sub
+                    ' A message that can no longer be bound on the server stays where it is;
+                    ' the others are still moved.
+                    Continue For
                 End Try
 
                 ' The full message is fetched only when it is not already loaded.

@@ -128,6 +128,7 @@ Partial Public Class Liste_Message
                                     Dim erreur = GetLastErrorConnexion()
                                     RaiseEvent RafraichirAvancementMessage(erreur.Titre, 0, tModeRafraichirEtatMessage.Erreur, erreur.Contenu)
                                     m_ThreadActualiserMessage_EnCours = False
+                                    _SelectionDossier.Autoriser = True
                                     ' Exit Sub leaves the loop without reaching the reset of
                                     ' m_bln_Arreter_EnvoyerRecevoir after it.
                                     Exit Sub
@@ -164,11 +165,13 @@ Partial Public Class Liste_Message
                                         ' switch to a different dialup networking connection, and try the search again.
                                         ' This decision is app-dependent.
 
-                                        nb_messages_imap += messages.Count
-                                        ' Dictionary.Add throws on a duplicate key. Mailboxes that
-                                        ' could not be selected are left out, so the second loop
-                                        ' does not visit them.
-                                        ListDesAJout.Add(namedossier, messages)
+                                        If messages IsNot Nothing Then
+                                            nb_messages_imap += messages.Count
+                                            ' Dictionary.Add throws on a duplicate key. Mailboxes
+                                            ' that could not be selected or searched are left out,
+                                            ' so the second loop does not visit them.
+                                            ListDesAJout.Add(namedossier, messages)
+                                        End If
 
                                     End If
 
@@ -501,6 +504,7 @@ Partial Public Class Liste_Message
                                                     While j < (lst_uidl_Newmail.Count)
                                                         Dim v_uidlMessage As String = lst_uidl_Newmail(j)
                                                         Dim email = MyMailMan.FetchEmail(v_uidlMessage)
+                                                        Dim Telecharge As Boolean = email IsNot Nothing
 
                                                         If email IsNot Nothing Then
                                                             ' The last argument is True only when fewer than 5
@@ -515,6 +519,7 @@ Partial Public Class Liste_Message
                                                             ' UIDL.
                                                             If v_uidlMessage <> "" Then
                                                                 email = MyMailMan.FetchEmail(v_uidlMessage)
+                                                                Telecharge = email IsNot Nothing
                                                                 If email IsNot Nothing Then
                                                                     AjouterNouveauMessage(email, "", nb_ligneTotal < 5)
                                                                     email.Dispose()
@@ -545,9 +550,9 @@ Partial Public Class Liste_Message
                                                             End If
                                                         End If
 
-                                                        ' Runs for every new UIDL of this pass, whether it
-                                                        ' was fetched or recorded as an anomaly.
-                                                        If Not m_Messages.Connexion_Valnenia.Utilisateur.GarderMessageServeur Then
+                                                        ' Only a fetched message leaves the server; one recorded
+                                                        ' as an anomaly stays there.
+                                                        If Telecharge AndAlso Not m_Messages.Connexion_Valnenia.Utilisateur.GarderMessageServeur Then
                                                             MyMailMan.DeleteByUidl(v_uidlMessage)
                                                         End If
                                                         RaiseEvent RafraichirAvancementMessage("Actualisation des messages...", 1, tModeRafraichirEtatMessage.Avancement, "")
@@ -921,10 +926,12 @@ Partial Public Class Liste_Message
             Catch ex1 As System.Threading.ThreadAbortException
                 ' On ferme le thread d'écriture
                 m_ThreadActualiserMessage_EnCours = False
+                If _SelectionDossier IsNot Nothing Then _SelectionDossier.Autoriser = True
 
             Catch ex As Exception
                 ' On ferme le thread d'écriture
                 m_ThreadActualiserMessage_EnCours = False
+                If _SelectionDossier IsNot Nothing Then _SelectionDossier.Autoriser = True
                 ' clef identifies the last Exchange step reached, to help locate the failure.
                 Fonctions.MessageErreur(ex.Message, MSG_TITLE, "RechercherNouveauMessage" & clef, MessageBoxIcon.Error)
 

@@ -575,10 +575,10 @@ Namespace MailHelper
             Dim tList As New List(Of System.Threading.Tasks.Task)
 
 
-            For Each _fd As Folder In _folders
+            For Each _fd As Folder In _folders.ToList
                 Dim t = System.Threading.Tasks.Task.Run(Of List(Of Folder))(Function() mysub(_fd, _folders))
                 tList.Add(t)
-                _folders.AddRange(t.Result)
+                If t.Result IsNot Nothing Then _folders.AddRange(t.Result)
             Next
             Await System.Threading.Tasks.Task.WhenAll(tList)
 

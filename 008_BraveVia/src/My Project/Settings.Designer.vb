@@ -18,7 +18,7 @@ Namespace My
 
         ''' <summary>Site of the update configs and of the maintenance verification.</summary>
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),
-         Global.System.Configuration.DefaultSettingValueAttribute("http://www.majlogiciels.example")>
+         Global.System.Configuration.DefaultSettingValueAttribute("https://www.majlogiciels.example")>
         Public ReadOnly Property SiteMaJ As String
             Get
                 Return CStr(Me("SiteMaJ"))
@@ -27,7 +27,7 @@ Namespace My
 
         ''' <summary>Site of the update files (main window) and of the update notes.</summary>
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),
-         Global.System.Configuration.DefaultSettingValueAttribute("http://www.editeur-logiciels.example")>
+         Global.System.Configuration.DefaultSettingValueAttribute("https://www.editeur-logiciels.example")>
         Public ReadOnly Property SiteEditeurLogiciels As String
             Get
                 Return CStr(Me("SiteEditeurLogiciels"))
@@ -45,7 +45,7 @@ Namespace My
 
         ''' <summary>Site the updates are downloaded from.</summary>
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),
-         Global.System.Configuration.DefaultSettingValueAttribute("http://www.updates.example")>
+         Global.System.Configuration.DefaultSettingValueAttribute("https://www.updates.example")>
         Public ReadOnly Property SiteUpdates As String
             Get
                 Return CStr(Me("SiteUpdates"))
