@@ -199,9 +199,12 @@ Public Class ReceptionTests
         End Using
     End Sub
 
-    ''' <summary>A folder created under the folder chosen in the tree, twice: the second time the server refuses it.</summary>
+    ''' <summary>
+    ''' A folder created under the folder chosen in the tree, twice: the second time the server refuses it. Then one
+    ''' created in the folder dialog (moving that folder), under the inbox, and chosen there as the destination.
+    ''' </summary>
     <Fact>
-    Public Sub Exchange_NouveauDossier_SousLeDossierChoisi_OuLeRefusDuServeurEstSignale()
+    Public Sub Exchange_NouveauDossier_DansLArbreEtDansLaFenetreDeChoix()
         Try
             Environment.SetEnvironmentVariable("EXCHANGE_URL", UrlExchange)
             Using banc As New Banc
@@ -220,7 +223,36 @@ Public Class ReceptionTests
                 Next
                 Dim cree = crees().Single
                 Assert.StartsWith("Créer dossier: Impossible de créer le dossier.", banc.Erreurs.Single)
-                SessionImap().DeleteMailbox(CStr(cree.Tag))
+                banc.Erreurs.Clear()
+                Dim nom2 = nom & " bis", vu As Boolean = False
+                Using veille As New Threading.Timer(Sub(o)
+                                                        Dim d = Application.OpenForms.OfType(Of frm_DeplacerDossier).FirstOrDefault(Function(x) x.IsHandleCreated AndAlso x.Visible)
+                                                        If d Is Nothing OrElse vu Then Return
+                                                        vu = True
+                                                        d.BeginInvoke(New MethodInvoker(Sub()
+                                                                                            Try
+                                                                                                Dim t = CType(Banc.Champ(d, "monTree_DossierBAL"), DevExpress.XtraTreeList.TreeList)
+                                                                                                t.FocusedNode = t.Nodes.Cast(Of DevExpress.XtraTreeList.Nodes.TreeListNode).First(Function(n) CStr(n.Tag) = "INBOX")
+                                                                                                CType(Banc.Champ(d, "btn_Nouveau"), Button).PerformClick()
+                                                                                                CType(Banc.Champ(d, "txt_Popup_NouveauDossier"), Control).Text = nom2
+                                                                                                CType(Banc.Champ(d, "btn_NouveauDossier_Valider"), Button).PerformClick()
+                                                                                                t.FocusedNode = t.FocusedNode.Nodes.Cast(Of DevExpress.XtraTreeList.Nodes.TreeListNode).First(Function(n) n.GetDisplayText(0) = nom2)
+                                                                                                CType(Banc.Champ(d, "btn_OK"), Button).PerformClick()
+                                                                                            Catch ex As Exception
+                                                                                                ' A step that failed closes the dialog; the checks below then fail.
+                                                                                                d.Close()
+                                                                                            End Try
+                                                                                        End Sub))
+                                                    End Sub, Nothing, 200, 200)
+                    vue.Arbre.NoeudSelection = cree
+                    CType(Banc.Champ(vue.Arbre, "btn_MenuClassementMessage_DeplacerVers"), DevExpress.XtraBars.BarItem).PerformClick()
+                End Using
+                Dim dossier2 = Function() inbox.Nodes.Cast(Of DevExpress.XtraTreeList.Nodes.TreeListNode).FirstOrDefault(Function(n) n.GetDisplayText(0) = nom2)
+                Assert.True(Banc.Attendre(Function() dossier2() IsNot Nothing AndAlso dossier2().Nodes.Count = 1 AndAlso crees().Count = 0))
+                Assert.Equal(nom, dossier2().Nodes(0).GetDisplayText(0))
+                Assert.Empty(banc.Erreurs)
+                SessionImap().DeleteMailbox(CStr(dossier2().Nodes(0).Tag))
+                SessionImap().DeleteMailbox(CStr(dossier2().Tag))
             End Using
         Finally
             Environment.SetEnvironmentVariable("EXCHANGE_URL", Nothing)
