@@ -167,18 +167,18 @@ Namespace Microsoft.Exchange.WebServices.Data
             End Using
         End Sub
 
-        ''' <summary>The IMAP folder of a folder id (a well-known name or a full IMAP name).</summary>
-        Friend Function ImapFolder(id As FolderId) As IMailFolder
+        ''' <summary>The IMAP folder of a folder id (a well-known name or a full IMAP name); a missing well-known one is made unless creer is False.</summary>
+        Friend Function ImapFolder(id As FolderId, Optional creer As Boolean = True) As IMailFolder
             Dim c = Imap()
             If id.FolderName.HasValue Then
                 Select Case id.FolderName.Value
                     Case WellKnownFolderName.Inbox : Return c.Inbox
                     Case WellKnownFolderName.MsgFolderRoot, WellKnownFolderName.Root : Return c.GetFolder(c.PersonalNamespaces(0))
-                    Case WellKnownFolderName.DeletedItems : Return If(Special(c, SpecialFolder.Trash), Named(c, "Trash"))
-                    Case WellKnownFolderName.SentItems : Return If(Special(c, SpecialFolder.Sent), Named(c, "Sent"))
-                    Case WellKnownFolderName.Drafts : Return If(Special(c, SpecialFolder.Drafts), Named(c, "Drafts"))
-                    Case WellKnownFolderName.JunkEmail : Return If(Special(c, SpecialFolder.Junk), Named(c, "Junk"))
-                    Case Else : Return Named(c, id.FolderName.Value.ToString)
+                    Case WellKnownFolderName.DeletedItems : Return If(Special(c, SpecialFolder.Trash), Named(c, "Trash", creer))
+                    Case WellKnownFolderName.SentItems : Return If(Special(c, SpecialFolder.Sent), Named(c, "Sent", creer))
+                    Case WellKnownFolderName.Drafts : Return If(Special(c, SpecialFolder.Drafts), Named(c, "Drafts", creer))
+                    Case WellKnownFolderName.JunkEmail : Return If(Special(c, SpecialFolder.Junk), Named(c, "Junk", creer))
+                    Case Else : Return Named(c, id.FolderName.Value.ToString, creer)
                 End Select
             End If
             Return c.GetFolder(id.UniqueId)
@@ -192,11 +192,11 @@ Namespace Microsoft.Exchange.WebServices.Data
             Return Nothing
         End Function
 
-        ''' <summary>A folder under the root, created when missing.</summary>
-        Private Shared Function Named(c As ImapClient, name As String) As IMailFolder
+        ''' <summary>A folder under the root, created when missing (if creer).</summary>
+        Private Shared Function Named(c As ImapClient, name As String, creer As Boolean) As IMailFolder
             Dim root = c.GetFolder(c.PersonalNamespaces(0))
             Dim f = root.GetSubfolders(False).FirstOrDefault(Function(x) x.Name.Equals(name, StringComparison.OrdinalIgnoreCase))
-            Return If(f, root.Create(name, True))
+            Return If(f IsNot Nothing OrElse Not creer, f, root.Create(name, True))
         End Function
 
         Public Function FindFolders(parentFolderId As FolderId, view As FolderView) As FindFoldersResults
@@ -515,7 +515,8 @@ Namespace Microsoft.Exchange.WebServices.Data
             Get
                 For Each n As Data.WellKnownFolderName In {Data.WellKnownFolderName.Inbox, Data.WellKnownFolderName.SentItems, Data.WellKnownFolderName.Drafts, Data.WellKnownFolderName.DeletedItems, Data.WellKnownFolderName.JunkEmail}
                     Try
-                        If Service.ImapFolder(New FolderId(n)).FullName = m_Folder.FullName Then Return n
+                        Dim w = Service.ImapFolder(New FolderId(n), False)
+                        If w IsNot Nothing AndAlso w.FullName = m_Folder.FullName Then Return n
                     Catch ex As Exception
                     End Try
                 Next

@@ -168,15 +168,20 @@ Public Class FenetrePrincipaleTests
         Dim f = Ouvrir(Verification(tMaintenance.Batic), liste)
         Try
             Cocher(f, 0)
+            ' The installation window, then the message that ends it: modal, on the main window's thread.
+            Dim fil As Threading.Thread = Threading.Thread.CurrentThread, filFenetre As Threading.Thread = Nothing, message As String = Nothing
+            Repondre(Of frm_Installation)(Sub(fi)
+                                              filFenetre = Threading.Thread.CurrentThread
+                                              Controle(Of SimpleButton)(fi, "btn_Installer").PerformClick()
+                                          End Sub)
+            Repondre(Of XtraMessageBoxForm)(Sub(m)
+                                               message = m.Message
+                                               m.Close()
+                                           End Sub)
             Controle(Of SimpleButton)(f, "btn_TelechargerInstaller").PerformClick()
-            Assert.True(Attendre(Function() Ouverte(Of frm_Installation)() IsNot Nothing))
-            Dim fi = Ouverte(Of frm_Installation)()
-            Sur(fi, Sub() Controle(Of SimpleButton)(fi, "btn_Installer").PerformClick())
-            Assert.True(Attendre(Function() Ouverte(Of XtraMessageBoxForm)() IsNot Nothing))
-            Dim m = Ouverte(Of XtraMessageBoxForm)()
-            Assert.Equal("L'installation s'est terminée avec succès.", m.Message)
-            Sur(m, Sub() m.Close())
-            Assert.True(Attendre(Function() Not f.Visible))
+            Assert.True(Attendre(Function() message IsNot Nothing AndAlso Not f.Visible))
+            Assert.Same(fil, filFenetre)
+            Assert.Equal("L'installation s'est terminée avec succès.", message)
         Finally
             m_blnForcerFermeture = True
             f.Dispose()
