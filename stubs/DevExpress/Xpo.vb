@@ -697,6 +697,14 @@ Namespace DevExpress.Xpo.Metadata
             Dim members = PersistentMembers(s)
             Dim result As New List(Of Object)
             Dim condition = DevExpress.Data.Filtering.CriteriaOperator.ToSql(criteria)
+            ' A criteria names members: one stored under another column name is read from that column (outside quoted values).
+            For Each m In members.Where(Function(x) Not x.Name.Equals(x.MappingField, StringComparison.OrdinalIgnoreCase))
+                Dim parts = condition.Split("'"c)
+                For i = 0 To parts.Length - 1 Step 2
+                    parts(i) = System.Text.RegularExpressions.Regex.Replace(parts(i), "(?<![\w\[@])" & System.Text.RegularExpressions.Regex.Escape(m.Name) & "(?![\w\]])", "[" & m.MappingField & "]")
+                Next
+                condition = String.Join("'", parts)
+            Next
             Dim rows As New DataTable
             Using c = s.Command("SELECT * FROM [" & TableName & "]" & If(String.IsNullOrWhiteSpace(condition), "", " WHERE " & condition))
                 For i = 0 To If(criteria Is Nothing, 0, criteria.Values.Count) - 1

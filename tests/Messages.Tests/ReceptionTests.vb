@@ -285,6 +285,25 @@ Public Class ReceptionTests
                 Assert.Contains("Fin: Tous les dossiers sont à jour.", Recevoir(liste))
                 Assert.True(Banc.Attendre(Function() objets.All(Function(o) Compter("[Objet] = @p0 AND [Classement] = 'INBOX' AND [MessageID] LIKE 'INBOX|%'", o) = 1)))
                 Assert.True(InterneRecu())
+                ' The sender's other messages, as the preview opens them for one of its messages: a double-click on one opens it.
+                Dim grille As Object = CType(Banc.Champ(liste, "gridControl_Message"), DevExpress.XtraGrid.GridControl).MainView
+                Dim premier = Enumerable.Range(0, grille.RowCount).Select(Function(i) CType(grille.GetRow(i), MyMessage_Exchange)).First(Function(x) x.Objet = objets(0))
+                Using f As New frm_Mails_Expediteur(New MyMessage(premier))
+                    f.Connexion_SQL = vue.M.Connexion_Valnenia
+                    f.Connexion_Exchagne = vue.M.ConnexionExchange
+                    f.Show()
+                    Banc.Attendre()
+                    Dim g As Object = Banc.Champ(f, "gridView_Mails")
+                    g.ClearSelection()
+                    For i = 0 To g.RowCount - 1
+                        If CStr(g.GetRow(i).Objet) = objets(1) Then g.SelectRow(i)
+                    Next
+                    GetType(frm_Mails_Expediteur).GetMethod("OuvrirMail", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f, {g, EventArgs.Empty})
+                    Banc.Attendre()
+                    Dim fenetre = Assert.Single(Application.OpenForms.OfType(Of frm_Message))
+                    Assert.Equal(objets(1), CType(Banc.Champ(fenetre, "txt_Objet"), Control).Text)
+                    fenetre.Close()
+                End Using
                 ' One more, pushed by the streaming notification with no F9.
                 Dim pousse = Envoyer()
                 Assert.True(Banc.Attendre(Function() Compter("[Objet] = @p0 AND [Classement] = 'INBOX'", pousse) = 1))
