@@ -122,20 +122,16 @@ Partial Public Class Arbre_Dossier
 
     ''' <summary>Adds the folder of the mailbox _Chemin, which the folder dialog created on the IMAP server, under the folder tagged _Pere.</summary>
     Public Sub Message_CreerNouveauDossierImap(ByVal _Texte As String, ByVal _Chemin As String, ByVal _Pere As String)
-        Try
-            Dim Pere As TreeListNode = RechercherDossierParTag(_Pere, Nothing)
-            If Pere IsNot Nothing Then
-                Dim Nouveau As New TreeListNode
-                Nouveau.Tag = _Chemin
-                GererTree(tMode_GererDossiers.Ajouter, Nouveau, Pere, _Texte, 6, 7)
-            End If
-        Catch ex As Exception
-            MessageErreur(ex.Message, MSG_TITLE, "Message_CreerNouveauDossierImap", MessageBoxIcon.Error)
-        End Try
+        AjouterDossierCree(_Texte, _Chemin, _Pere, "Message_CreerNouveauDossierImap")
     End Sub
 
     ''' <summary>Adds the Exchange folder _Texte (id _Chemin), which the folder dialog saved on the server, under the folder tagged _Pere.</summary>
     Public Sub Message_CreerNouveauDossierExchange(ByVal _Texte As String, ByVal _Chemin As String, ByVal _Pere As String)
+        AjouterDossierCree(_Texte, _Chemin, _Pere, "Message_CreerNouveauDossierExchange")
+    End Sub
+
+    ''' <summary>The node (tag _Chemin) of a folder the folder dialog made on the server, under the folder tagged _Pere.</summary>
+    Private Sub AjouterDossierCree(ByVal _Texte As String, ByVal _Chemin As String, ByVal _Pere As String, ByVal _Appelant As String)
         Try
             Dim Pere As TreeListNode = RechercherDossierParTag(_Pere, Nothing)
             If Pere IsNot Nothing Then
@@ -144,7 +140,7 @@ Partial Public Class Arbre_Dossier
                 GererTree(tMode_GererDossiers.Ajouter, Nouveau, Pere, _Texte, 6, 7)
             End If
         Catch ex As Exception
-            MessageErreur(ex.Message, MSG_TITLE, "Message_CreerNouveauDossierExchange", MessageBoxIcon.Error)
+            MessageErreur(ex.Message, MSG_TITLE, _Appelant, MessageBoxIcon.Error)
         End Try
     End Sub
 

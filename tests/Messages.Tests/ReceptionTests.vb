@@ -1,4 +1,4 @@
-﻿' Receiving in part 003: POP3 and IMAP (both stop at Chilkat's licence check: behind it the test opens the session
+' Receiving in part 003: POP3 and IMAP (both stop at Chilkat's licence check: behind it the test opens the session
 ' itself and hands the module what it fetches), Exchange (its stand-in over the IMAP server), the automatic receive
 ' and internal messages, into the messages base. Mail of test1@exemple.local on stubs/Mail.
 Imports Messages
@@ -213,15 +213,15 @@ Public Class ReceptionTests
                 Assert.True(Banc.Attendre(Function() vue.Arbre.RechercherDossierParTag("INBOX", Nothing) IsNot Nothing))
                 Dim inbox = vue.Arbre.RechercherDossierParTag("INBOX", Nothing)
                 Dim nom = "Chantier " & Guid.NewGuid.ToString("N").Substring(0, 8)
-                Dim crees = Function() inbox.Nodes.Cast(Of DevExpress.XtraTreeList.Nodes.TreeListNode).Where(Function(n) n.GetDisplayText(0) = nom).ToList
+                Dim fils = Function(texte As String) inbox.Nodes.Cast(Of DevExpress.XtraTreeList.Nodes.TreeListNode).Where(Function(n) n.GetDisplayText(0) = texte).ToList
                 For Each essai In {1, 2}
                     vue.Arbre.NoeudSelection = inbox
                     CType(Banc.Champ(vue.Arbre, "btn_MenuClassementMessage_NouveauDossier"), DevExpress.XtraBars.BarItem).PerformClick()
                     CType(Banc.Champ(vue.Arbre, "txt_Popup_NouveauDossier"), Control).Text = nom
                     CType(Banc.Champ(vue.Arbre, "btn_NouveauDossier_Valider"), Button).PerformClick()
-                    Assert.True(Banc.Attendre(Function() crees().Count = 1 AndAlso banc.Erreurs.Count = essai - 1))
+                    Assert.True(Banc.Attendre(Function() fils(nom).Count = 1 AndAlso banc.Erreurs.Count = essai - 1))
                 Next
-                Dim cree = crees().Single
+                Dim cree = fils(nom).Single
                 Assert.StartsWith("Créer dossier: Impossible de créer le dossier.", banc.Erreurs.Single)
                 banc.Erreurs.Clear()
                 Dim nom2 = nom & " bis", vu As Boolean = False
@@ -247,8 +247,8 @@ Public Class ReceptionTests
                     vue.Arbre.NoeudSelection = cree
                     CType(Banc.Champ(vue.Arbre, "btn_MenuClassementMessage_DeplacerVers"), DevExpress.XtraBars.BarItem).PerformClick()
                 End Using
-                Dim dossier2 = Function() inbox.Nodes.Cast(Of DevExpress.XtraTreeList.Nodes.TreeListNode).FirstOrDefault(Function(n) n.GetDisplayText(0) = nom2)
-                Assert.True(Banc.Attendre(Function() dossier2() IsNot Nothing AndAlso dossier2().Nodes.Count = 1 AndAlso crees().Count = 0))
+                Dim dossier2 = Function() fils(nom2).FirstOrDefault
+                Assert.True(Banc.Attendre(Function() dossier2() IsNot Nothing AndAlso dossier2().Nodes.Count = 1 AndAlso fils(nom).Count = 0))
                 Assert.Equal(nom, dossier2().Nodes(0).GetDisplayText(0))
                 Assert.Empty(banc.Erreurs)
                 SessionImap().DeleteMailbox(CStr(dossier2().Nodes(0).Tag))
